@@ -1,0 +1,4 @@
+Partial Class FAlumnos
+    Inherits System.Windows.Forms.Form
+
+End Class

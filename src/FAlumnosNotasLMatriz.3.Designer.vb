@@ -1,0 +1,4 @@
+Partial Class FAlumnosNotasLMatriz
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FArmadoDeCursos
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,93 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FArmadoDeCursos
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PEncabezado As System.Windows.Forms.Panel
+    Friend WithEvents LBAnioLectivo As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents CBCarreras As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents CBMaterias As System.Windows.Forms.ComboBox
+    Friend WithEvents PHorB As System.Windows.Forms.Panel
+    Friend WithEvents BtnCerrar As System.Windows.Forms.Button
+    Friend WithEvents BtnImprimirListado As System.Windows.Forms.Button
+    Friend WithEvents BtnVerListas As System.Windows.Forms.Button
+    Friend WithEvents PLista3 As System.Windows.Forms.Panel
+    Friend WithEvents PLista2 As System.Windows.Forms.Panel
+    Friend WithEvents PLista1 As System.Windows.Forms.Panel
+    Friend WithEvents DGDiviA As System.Windows.Forms.DataGridView
+    Friend WithEvents DGDiviB As System.Windows.Forms.DataGridView
+    Friend WithEvents DGDiviC As System.Windows.Forms.DataGridView
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents PFunciones As System.Windows.Forms.Panel
+    Friend WithEvents TxGrupos As System.Windows.Forms.TextBox
+    Friend WithEvents TxAnioAca As System.Windows.Forms.TextBox
+    Friend WithEvents TxDivisiones As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents PHorC As System.Windows.Forms.Panel
+    Friend WithEvents PHorA As System.Windows.Forms.Panel
+    Friend WithEvents DGHorC As System.Windows.Forms.DataGridView
+    Friend WithEvents DGHorB As System.Windows.Forms.DataGridView
+    Friend WithEvents DGHorA As System.Windows.Forms.DataGridView
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolDivisiones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolADivA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolADivB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolADivC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolGrupos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolAGrupo1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolAGrupo2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolAGrupo3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolCondiciones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolALibre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolARegular As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cIdHorC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cProfeC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cGrupoC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cDiaC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cHoraC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cHsC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cIdHorB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cProfeB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cGrupoB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cDiaB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cHoraB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cHsB As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cIdHorA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cProfeA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cGrupoA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cDiaA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cHoraA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cHsA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents BtnPlanillaAsistencia As System.Windows.Forms.Button
+    Friend WithEvents LBDivC As System.Windows.Forms.Label
+    Friend WithEvents LBDivB As System.Windows.Forms.Label
+    Friend WithEvents LBDivA As System.Windows.Forms.Label
+    Friend WithEvents BtnPlanillaParciales As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,4 @@
+Partial Class FEgresadosDatos
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class FFonoaudiologia
+    Inherits System.Windows.Forms.Form
+
+End Class

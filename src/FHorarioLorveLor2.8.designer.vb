@@ -1,0 +1,52 @@
+Partial Class FHorarioLorveLor2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BHsMa4 As System.Windows.Forms.Button
+    Friend WithEvents BReseMa4 As System.Windows.Forms.Button
+    Friend WithEvents BProfeMa4 As System.Windows.Forms.Button
+    Friend WithEvents BMateMa4 As System.Windows.Forms.Button
+    Friend WithEvents TLPSa3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents BHsSa3 As System.Windows.Forms.Button
+    Friend WithEvents BReseSa3 As System.Windows.Forms.Button
+    Friend WithEvents BProfeSa3 As System.Windows.Forms.Button
+    Friend WithEvents BMateSa3 As System.Windows.Forms.Button
+    Friend WithEvents TLPVi3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents BHsVi3 As System.Windows.Forms.Button
+    Friend WithEvents BReseVi3 As System.Windows.Forms.Button
+    Friend WithEvents BProfeVi3 As System.Windows.Forms.Button
+    Friend WithEvents BMateVi3 As System.Windows.Forms.Button
+    Friend WithEvents TLPJu3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents BHsJu3 As System.Windows.Forms.Button
+    Friend WithEvents BReseJu3 As System.Windows.Forms.Button
+    Friend WithEvents BProfeJu3 As System.Windows.Forms.Button
+    Friend WithEvents BMateJu3 As System.Windows.Forms.Button
+    Friend WithEvents TLPMi3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents BHsMi3 As System.Windows.Forms.Button
+    Friend WithEvents BReseMi3 As System.Windows.Forms.Button
+    Friend WithEvents BProfeMi3 As System.Windows.Forms.Button
+    Friend WithEvents BMateMi3 As System.Windows.Forms.Button
+    Friend WithEvents TLPMa3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents BHsMa3 As System.Windows.Forms.Button
+    Friend WithEvents BReseMa3 As System.Windows.Forms.Button
+    Friend WithEvents BProfeMa3 As System.Windows.Forms.Button
+    Friend WithEvents BMateMa3 As System.Windows.Forms.Button
+    Friend WithEvents TLPSa2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents BHsSa2 As System.Windows.Forms.Button
+    Friend WithEvents BReseSa2 As System.Windows.Forms.Button
+    Friend WithEvents BProfeSa2 As System.Windows.Forms.Button
+    Friend WithEvents BMateSa2 As System.Windows.Forms.Button
+    Friend WithEvents TLPJu2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents BHsJu2 As System.Windows.Forms.Button
+    Friend WithEvents BReseJu2 As System.Windows.Forms.Button
+    Friend WithEvents BProfeJu2 As System.Windows.Forms.Button
+    Friend WithEvents BMateJu2 As System.Windows.Forms.Button
+    Friend WithEvents TLPMi2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents BHsMi2 As System.Windows.Forms.Button
+    Friend WithEvents BReseMi2 As System.Windows.Forms.Button
+    Friend WithEvents BProfeMi2 As System.Windows.Forms.Button
+    Friend WithEvents BMateMi2 As System.Windows.Forms.Button
+    Friend WithEvents TLPMa2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents BHsMa2 As System.Windows.Forms.Button
+    Friend WithEvents BReseMa2 As System.Windows.Forms.Button
+    Friend WithEvents BProfeMa2 As System.Windows.Forms.Button
+End Class

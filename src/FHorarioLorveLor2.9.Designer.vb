@@ -1,0 +1,52 @@
+Partial Class FHorarioLorveLor2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BMateMa2 As System.Windows.Forms.Button
+    Friend WithEvents TLPSa1 As TableLayoutPanel
+    Friend WithEvents BHsSa1 As Button
+    Friend WithEvents BReseSa1 As Button
+    Friend WithEvents BProfeSa1 As Button
+    Friend WithEvents BMateSa1 As Button
+    Friend WithEvents TLPVi1 As TableLayoutPanel
+    Friend WithEvents BHsVi1 As Button
+    Friend WithEvents BReseVi1 As Button
+    Friend WithEvents BProfeVi1 As Button
+    Friend WithEvents BMateVi1 As Button
+    Friend WithEvents TLPJu1 As TableLayoutPanel
+    Friend WithEvents BHsJu1 As Button
+    Friend WithEvents BReseJu1 As Button
+    Friend WithEvents BProfeJu1 As Button
+    Friend WithEvents BMateJu1 As Button
+    Friend WithEvents TLPMi1 As TableLayoutPanel
+    Friend WithEvents BHsMi1 As Button
+    Friend WithEvents BReseMi1 As Button
+    Friend WithEvents BProfeMi1 As Button
+    Friend WithEvents BMateMi1 As Button
+    Friend WithEvents TLPMa1 As TableLayoutPanel
+    Friend WithEvents BHsMa1 As Button
+    Friend WithEvents BReseMa1 As Button
+    Friend WithEvents BProfeMa1 As Button
+    Friend WithEvents BMateMa1 As Button
+    Friend WithEvents TLPVi0 As TableLayoutPanel
+    Friend WithEvents BHsVi0 As Button
+    Friend WithEvents BReseVi0 As Button
+    Friend WithEvents BProfeVi0 As Button
+    Friend WithEvents BMateVi0 As Button
+    Friend WithEvents TLPJu0 As TableLayoutPanel
+    Friend WithEvents BHsJu0 As Button
+    Friend WithEvents BReseJu0 As Button
+    Friend WithEvents BProfeJu0 As Button
+    Friend WithEvents BMateJu0 As Button
+    Friend WithEvents TLPMi0 As TableLayoutPanel
+    Friend WithEvents BHsMi0 As Button
+    Friend WithEvents BReseMi0 As Button
+    Friend WithEvents BProfeMi0 As Button
+    Friend WithEvents BMateMi0 As Button
+    Friend WithEvents TLPVi2 As TableLayoutPanel
+    Friend WithEvents BHsVi2 As Button
+    Friend WithEvents BReseVi2 As Button
+    Friend WithEvents BProfeVi2 As Button
+    Friend WithEvents BMateVi2 As Button
+    Friend WithEvents MenuHs As ContextMenuStrip
+    Friend WithEvents Tool1Hs As ToolStripMenuItem
+End Class

@@ -1,0 +1,4 @@
+Partial Class FInactivosDatos
+    Inherits System.Windows.Forms.Form
+
+End Class

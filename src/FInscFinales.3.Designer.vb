@@ -1,0 +1,4 @@
+Partial Class FInscFinales
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FReclamos
+
+End Class
