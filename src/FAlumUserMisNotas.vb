@@ -733,7 +733,7 @@ Public Class FAlumUserMisNotas
 
                     ' The closing sentence is built from today's date, with the day padded to two
                     ' digits.
-                    .Range("A76:A76").Value = "En fe de lo cual se expide el presente certificado, (1). ORIGINAL, sin raspaduras ni enmiendas, en la ciudad de RAMOS MEJIA a los " & Format(Day(Today), "00") & " días del mes de " & MesLeter(Month(Today)) & " del año " & Year(Today) & ""
+                    .Range("A76:A76").Value = "En fe de lo cual se expide el presente certificado, (1). ORIGINAL, sin raspaduras ni enmiendas, en la ciudad de RAMOS MEJIA a los " & Format(DateAndTime.Day(Today), "00") & " días del mes de " & MesLeter(Month(Today)) & " del año " & Year(Today) & ""
                 End If
 
                 .ActiveWorkbook.PrintOut()

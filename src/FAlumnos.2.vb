@@ -356,7 +356,7 @@ Partial Public Class FAlumnos
                         ' code "ENF" and LegajoNro 1234567 give Right("1234567", 4) = "ENF4567".
                         ' If the code is longer than the number's digits, the length goes negative
                         ' and Right throws.
-                        LBLegajo.Text = "" & TxCodCarrera.Text & "" & Right(CStr(LegajoNro), Len(CStr(LegajoNro)) - Len(TxCodCarrera.Text)) & ""
+                        LBLegajo.Text = "" & TxCodCarrera.Text & "" & Strings.Right(CStr(LegajoNro), Len(CStr(LegajoNro)) - Len(TxCodCarrera.Text)) & ""
                     End If
 
                     If Not IsDBNull(.Item("ApyNom")) = True Then TxApellidoyNombres.Text = .Item("ApyNom")

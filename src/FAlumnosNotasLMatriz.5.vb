@@ -131,7 +131,7 @@ Partial Public Class FAlumnosNotasLMatriz
                     End Select
                     ' Leaves one blank row between the average and the closing line.
                     NFila = NFila + 2
-                    .Range("A" & NFila & ":A" & NFila & "").value = "En fe de lo cual se expide el presente certificado, (1). ORIGINAL, sin raspaduras ni enmiendas, en la ciudad de RAMOS MEJIA a los " & Format(Day(Today), "00") & " días del mes de " & MesLeter(Month(Today)) & " del año " & Year(Today) & ""
+                    .Range("A" & NFila & ":A" & NFila & "").value = "En fe de lo cual se expide el presente certificado, (1). ORIGINAL, sin raspaduras ni enmiendas, en la ciudad de RAMOS MEJIA a los " & Format(DateAndTime.Day(Today), "00") & " días del mes de " & MesLeter(Month(Today)) & " del año " & Year(Today) & ""
                 End If
                 .ActiveWorkbook.PrintOut()
                 ' False closes without saving, so the template file itself is never changed.

@@ -111,7 +111,7 @@ Partial Public Class FArmadoDeCursos
 
                 If Dias33(F33) < LunesAyuda Or Dias33(F33) > Dia33 Then
                     Col33 = Col33 + 1
-                    xxls.Cells(6, Col33) = Day(Dias33(F33 - 1))
+                    xxls.Cells(6, Col33) = DateAndTime.Day(Dias33(F33 - 1))
                     xxls.Cells(7, Col33) = Month(Dias33(F33 - 1))
                 End If
             Next

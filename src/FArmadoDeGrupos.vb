@@ -525,7 +525,7 @@ Public Class FArmadoDeGrupos
                     If Dias33(nD) > xFechaFeriadoIni Then Exit For
                     If Dias33(nD) < xFechaVacaJulio Or Dias33(nD) > xFechaVacaAgost Then
                         xChau += 1
-                        xXL.Cells(6, xChau) = Day(Dias33(nD - 1))
+                        xXL.Cells(6, xChau) = DateAndTime.Day(Dias33(nD - 1))
                         xXL.Cells(7, xChau) = Month(Dias33(nD - 1))
                     End If
                 Next

@@ -881,7 +881,7 @@ Public Class FEgresadosNotas
                             .Range("E74:E74").Value = "DIEZ " & MyS2 & "/100"
                     End Select
                     ' The day is zero-padded, so 5 prints as "05".
-                    .Range("A76:A76").Value = "En fe de lo cual se expide el presente certificado, (1). ORIGINAL, sin raspaduras ni enmiendas, en la ciudad de RAMOS MEJIA a los " & Format(Day(Today), "00") & " días del mes de " & MesLeter(Month(Today)) & " del año " & Year(Today) & ""
+                    .Range("A76:A76").Value = "En fe de lo cual se expide el presente certificado, (1). ORIGINAL, sin raspaduras ni enmiendas, en la ciudad de RAMOS MEJIA a los " & Format(DateAndTime.Day(Today), "00") & " días del mes de " & MesLeter(Month(Today)) & " del año " & Year(Today) & ""
                 End If
                 ' Printing happens even when no approved subjects were found. In that case only
                 ' rows 12 to 15 differ from the template.

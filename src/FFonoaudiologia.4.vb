@@ -353,7 +353,7 @@ Partial Public Class FFonoaudiologia
             ' name without a dot leaves the target as the bare LBLegajo text.
             If InStrRev(MiStr, ".") <> 0 Then
                 K = InStrRev(MiStr, ".")
-                MiBox = Right(MiStr, Len(MiStr) - (InStrRev(MiStr, ".") - 1))
+                MiBox = Strings.Right(MiStr, Len(MiStr) - (InStrRev(MiStr, ".") - 1))
                 FotoDestino = "" + FotoDestino + "" + MiBox + ""
             End If
         End If

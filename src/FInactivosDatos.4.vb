@@ -40,7 +40,7 @@ Partial Public Class FInactivosDatos
             ' the legajo alone.
             If InStr(MiStr, ".") <> 0 Then
                 K = InStr(MiStr, ".")
-                MiBox = Right(MiStr, Len(MiStr) - (InStr(MiStr, ".") - 1))
+                MiBox = Strings.Right(MiStr, Len(MiStr) - (InStr(MiStr, ".") - 1))
                 FotoDestino = "" & FotoDestino & "" & MiBox & ""
             End If
         End If

@@ -1009,7 +1009,7 @@ Public Class FInactivosNotas
                             .Range("E74:E74").Value = "DIEZ " & MesS & "/100"
                     End Select
                     ' The day is padded to two digits; for example, the 5th prints as "05".
-                    .Range("A76:A76").Value = "En fe de lo cual se expide el presente certificado, (1). ORIGINAL, sin raspaduras ni enmiendas, en la ciudad de RAMOS MEJIA a los " & Format(Day(Today), "00") & " días del mes de " & MesLeter(Month(Today)) & " del año " & Year(Today) & ""
+                    .Range("A76:A76").Value = "En fe de lo cual se expide el presente certificado, (1). ORIGINAL, sin raspaduras ni enmiendas, en la ciudad de RAMOS MEJIA a los " & Format(DateAndTime.Day(Today), "00") & " días del mes de " & MesLeter(Month(Today)) & " del año " & Year(Today) & ""
                 End If
 
                 .ActiveWorkbook.PrintOut()
