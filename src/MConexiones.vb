@@ -20,8 +20,8 @@ Module MConexiones
     Friend CxEvnevia As New MySqlConnection
     Friend VCxACCESS, VCxEvnevia As String
     Friend RutaACCESS, RutaEvnevia As String
-    Friend CxACCESS As New OleDbConnection
-    Friend CxEvneviaACC As New OleDbConnection
+    Friend CxACCESS As OleDbConnection
+    Friend CxEvneviaACC As OleDbConnection
     Friend dbDataTable As DataTable
     Friend dbDataSet As DataSet
     Friend dbDataAdapter As OleDbDataAdapter
@@ -36,7 +36,7 @@ Module MConexiones
 
     Friend Sub MisParametros()
 
-        mStrConn.Server = "203.0.113.10"
+        mStrConn.Server = My.Settings.ServidorDB
         mStrConn.Database = "presen"
         QConex = "presen"
         mStrConn.UserID = "usuario_app"
@@ -81,6 +81,7 @@ Module MConexiones
         Try
             ' The connection string cannot be replaced while the connection is open, so an open
             ' connection is closed first.
+            If CxACCESS Is Nothing Then CxACCESS = New OleDbConnection
             If CxACCESS.State.ToString = "Open" Then CxACCESS.Close()
 
             ' This sets CxACCESS.ConnectionString itself. Any name other than "Evnevia" leaves the
