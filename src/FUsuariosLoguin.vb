@@ -17,7 +17,7 @@ Public Class FUsuariosLoguin
 
             ' Only the exact reply "Adelante" counts as success; any other value leaves
             ' UserValidado False.
-            If ChequeaUsuario(TxUser.Text, TxClave.Text) = "Adelante" Then
+            If Ingresa() Then
                 UserValidado = True
             End If
 
@@ -44,7 +44,7 @@ Public Class FUsuariosLoguin
                 e.SuppressKeyPress = True
                 UserValidado = False
 
-                If ChequeaUsuario(TxUser.Text, TxClave.Text) = "Adelante" Then
+                If Ingresa() Then
                     UserValidado = True
                 End If
 
@@ -89,6 +89,13 @@ Public Class FUsuariosLoguin
             Menbox(ex.Message)
         End Try
     End Sub
+
+    ' Staff (profiles other than PRO and ALU) log in with their DNI and password; teachers and students with
+    ' their user name.
+    Private Function Ingresa() As Boolean
+        If ControlUsuario(TxUser.Text, TxClave.Text) AndAlso Perfil <> "PRO" AndAlso Perfil <> "ALU" Then Return True
+        Return ChequeaUsuario(TxUser.Text, TxClave.Text) = "Adelante"
+    End Function
 
     Private Sub BtnOlvideContrasenia_Click(sender As Object, e As EventArgs) Handles BtnOlvideContrasenia.Click
         Try
