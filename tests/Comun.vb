@@ -1,0 +1,112 @@
+Imports System.Reflection
+Imports MySql.Data.MySqlClient
+
+' One job at a time: the program keeps its session in module globals.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Closes the modal windows a job opens (message boxes, dialogs) from a timer on the UI thread and keeps the
+' message boxes' texts. A dialog other than a message box goes to Atiende, which answers it.
+Friend Class Modales
+    Implements IDisposable
+    Friend ReadOnly Textos As New List(Of String)
+    Private ReadOnly Atiende As Action(Of Form)
+    Private ReadOnly Reloj As New Timer With {.Interval = 150}
+
+    Friend Sub New(Optional atiende As Action(Of Form) = Nothing)
+        Me.Atiende = atiende
+        AddHandler Reloj.Tick, AddressOf Revisa
+        Reloj.Start()
+    End Sub
+
+    Private Sub Revisa(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.Close()
+            ElseIf f.Modal AndAlso f.Visible AndAlso Atiende IsNot Nothing Then
+                Atiende(f)
+            End If
+        Next
+    End Sub
+
+    Friend ReadOnly Property Todo As String
+        Get
+            Return String.Join(" | ", Textos)
+        End Get
+    End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Reloj.Stop()
+        Reloj.Dispose()
+    End Sub
+End Class
+
+' The database, reached as the program reaches it (MisParametros), for the tests' own rows and checks.
+Friend Module Bd
+    Private Function Comando(sql As String, valores As Object()) As MySqlCommand
+        Dim Cx As New MySqlConnection(MConexiones.mStrConn.ConnectionString)
+        Cx.Open()
+        Dim Cmd As New MySqlCommand(sql, Cx)
+        For i = 0 To valores.Length - 1
+            Cmd.Parameters.AddWithValue("@p" & i, valores(i))
+        Next
+        Return Cmd
+    End Function
+
+    Friend Sub Ejecuta(sql As String, ParamArray valores As Object())
+        Using Cmd = Comando(sql, valores)
+            Cmd.ExecuteNonQuery()
+            Cmd.Connection.Close()
+        End Using
+    End Sub
+
+    Friend Function Valor(sql As String, ParamArray valores As Object()) As Object
+        Using Cmd = Comando(sql, valores)
+            Valor = Cmd.ExecuteScalar()
+            Cmd.Connection.Close()
+        End Using
+    End Function
+
+    Friend Function Filas(sql As String, ParamArray valores As Object()) As DataTable
+        Filas = New DataTable
+        Using Cmd = Comando(sql, valores)
+            Call New MySqlDataAdapter(Cmd).Fill(Filas)
+            Cmd.Connection.Close()
+        End Using
+    End Function
+
+    ' Empties the given evnevia tables (the lookup tables stay as db/ loads them).
+    Friend Sub Vacia(ParamArray tablas As String())
+        For Each t In tablas
+            Ejecuta("DELETE FROM evnevia." & t)
+        Next
+    End Sub
+End Module
+
+' What the start does, without the seat-licence check: FPrincipal.Inicio, then a login through the login form
+' (FPrincipal.Ingreso), as a user of the given profile that the test creates.
+Friend Module Sesion
+    Friend Principal As FPrincipal
+
+    Friend Sub Inicia()
+        Principal = New FPrincipal
+        Principal.Inicio()
+    End Sub
+
+    ' Creates the user (staff log in by DNI, teachers and students by user name) and logs in through FUsuariosLoguin.
+    Friend Sub Entra(perfil As String, dni As String, Optional apeyNom As String = "PRUEBA, Usuario")
+        Inicia()
+        Bd.Ejecuta("DELETE FROM evnevia.usuarios WHERE DNI = @p0 OR Usuario = @p1", dni, "u" & dni)
+        Bd.Ejecuta("INSERT INTO evnevia.usuarios (Usuario, Clave, Perfil, ApeyNom, DNI, Email) VALUES (@p0, 'Clave1234', @p1, @p2, @p3, 'prueba@correo.com')", "u" & dni, perfil, apeyNom, dni)
+        Dim Ingreso As String = If(perfil = "PRO" OrElse perfil = "ALU", "u" & dni, dni)
+        Using New Modales(Sub(f)
+                                        Dim Login = TryCast(f, FUsuariosLoguin)
+                                        If Login Is Nothing Then Exit Sub
+                                        Login.TxUser.Text = Ingreso
+                                        Login.TxClave.Text = "Clave1234"
+                                        Login.BtnAceptar.PerformClick()
+                                    End Sub)
+            Principal.Ingreso()
+        End Using
+    End Sub
+End Module
