@@ -91,6 +91,8 @@ Friend Module Sesion
     Friend Sub Inicia()
         Principal = New FPrincipal
         Principal.Inicio()
+        ' A developer may point the tests at a server of their own; the program itself reads My.Settings.
+        If Environment.GetEnvironmentVariable("CALRILIA_BD") <> "" Then MConexiones.mStrConn.Server = Environment.GetEnvironmentVariable("CALRILIA_BD")
     End Sub
 
     ' Creates the user (staff log in by DNI, teachers and students by user name) and logs in through FUsuariosLoguin.
