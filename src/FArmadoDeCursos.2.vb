@@ -181,10 +181,7 @@ Partial Public Class FArmadoDeCursos
 
             Dim MiExcel As Microsoft.Office.Interop.Excel.Application
             Dim mihoja As Microsoft.Office.Interop.Excel.Application
-            ' Creates the COM object from its class id. The result is used as an Excel
-            ' Application.
-            Dim kEx As New Guid("00024500-0000-0000-C000-000000000046")
-            MiExcel = Activator.CreateInstance(Type.GetTypeFromCLSID(kEx))
+            MiExcel = New Excel.Application
             mihoja = MiExcel.Application
             mihoja.Workbooks.Add()
 

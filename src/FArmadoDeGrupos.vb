@@ -484,8 +484,7 @@ Public Class FArmadoDeGrupos
                 ' The count comes from DGGrupos, the shown group, and sets how many rows the sheet
                 ' needs.
                 Dim nFilasXProfe As Long = xDG.Rows.Count
-                Dim DocuXLType As Type = Type.GetTypeFromCLSID(New Guid("00024500-0000-0000-C000-000000000046"))
-                DocuXL = DirectCast(Activator.CreateInstance(DocuXLType), Excel.Application)
+                DocuXL = New Excel.Application
                 Dim xXL = DocuXL.Application
                 xXL.Workbooks.Open("" & MiUbi & "LAulaPracticas.xlt")
                 'Administrar renglones

@@ -199,11 +199,7 @@ Public Class FProfesores
                 End With
                 Dim xlApp As Excel.Application
                 Dim xlAplicacion As Excel.Application
-                Const GuidXlApplication As String = "00024500-0000-0000-C000-000000000046"
-                ' Excel is created from its COM class id. If that fails, the exception ends the
-                ' export and the cursor is restored.
-                Dim tipoExcel As Type = System.Type.GetTypeFromCLSID(New Guid(GuidXlApplication))
-                xlApp = CType(Activator.CreateInstance(tipoExcel), Excel.Application)
+                xlApp = New Excel.Application
                 xlAplicacion = xlApp.Application
                 xlAplicacion.Workbooks.Add()
                 ' The paste starts at row 2, so the block ends at row L + 1: header in row 2, data
