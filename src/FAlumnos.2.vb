@@ -4,7 +4,7 @@ Imports MySql.Data.Types
 Imports System.Math
 Imports System.IO
 Partial Public Class FAlumnos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
 
 #Region "ARMA EL LISTADO DE ALUMNOS"

@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 
 Partial Public Class FAlumnos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     Private Sub TxPciaEnsMedia_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxPciaEnsMedia.GotFocus
         Try

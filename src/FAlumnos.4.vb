@@ -1,5 +1,5 @@
 Partial Public Class FAlumnos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     ''' <summary>
     ''' Doubles backslashes and single quotes so the value can sit inside a quoted SQL literal. For

@@ -3,7 +3,7 @@ Imports System.IO
 Imports Microsoft.VisualBasic.FileIO
 
 Partial Public Class FAlumnos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     Private Sub GuardarArchivoYRef(ByVal xRutaFotoOrigen As String, ByVal xFotoDestino As String) 'xRutaFotoOrigen XXXXXXXXXXX xFotoDestino XXXXXXXX.jpg
         Try

@@ -1,5 +1,5 @@
 Partial Public Class FAlumnos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     Public Sub New()
         InitializeComponent()

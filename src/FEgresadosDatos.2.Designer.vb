@@ -1,5 +1,5 @@
 Partial Class FEgresadosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
     'Se puede modificar usando el Diseñador de Windows Forms.  

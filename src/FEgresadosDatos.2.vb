@@ -1,5 +1,5 @@
 Partial Public Class FEgresadosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     Private Sub CBCarreras_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CBCarreras.SelectedIndexChanged
 

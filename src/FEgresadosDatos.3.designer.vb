@@ -1,4 +1,4 @@
 Partial Class FEgresadosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
 End Class

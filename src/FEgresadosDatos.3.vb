@@ -1,5 +1,5 @@
 Partial Public Class FEgresadosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     ''' <summary>
     ''' Backslashes are doubled as well as single quotes because MySQL reads a backslash inside a

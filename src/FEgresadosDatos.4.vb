@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 
 Partial Public Class FEgresadosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     Private Sub TxAnioEnsMedia_Validated(sender As System.Object, e As System.EventArgs) Handles TxAnioEnsMedia.Validated
         Try

@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 
 Partial Public Class FEgresadosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
 #Region "DiseñadorComponentes"
 #End Region

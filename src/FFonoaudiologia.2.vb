@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 
 Partial Public Class FFonoaudiologia
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     ''' <summary>
     ''' Rebuilds the student list from the filter boxes. The file-number filter wins over every

@@ -1,7 +1,7 @@
 Imports MySql.Data
 Imports MySql.Data.MySqlClient
 Partial Public Class FFonoaudiologia
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     ''' <summary>
     ''' Each GotFocus stores the text as it was on entry. HabilitaM compares against it, and

@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 
 Partial Public Class FFonoaudiologia
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
 #Region "Funciones Generales Para Campos"
     Private Sub TxCohorte_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxCohorte.Validated

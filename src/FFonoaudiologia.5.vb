@@ -1,7 +1,7 @@
 Imports Microsoft.VisualBasic.FileIO
 Imports MySql.Data.MySqlClient
 Partial Public Class FFonoaudiologia
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
 #Region "Tortuguismos"
     ''' <summary>

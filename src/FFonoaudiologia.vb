@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Imports MySql.Data.MySqlClient
 Partial Public Class FFonoaudiologia
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     Public Sub New()
         InitializeComponent()

@@ -2,7 +2,7 @@ Imports System.IO
 Imports MySql.Data.MySqlClient
 
 Partial Public Class FInactivosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     '****************************************************************************************
     'Busco Inactivos para data

@@ -1,4 +1,4 @@
 Partial Class FInactivosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
 End Class

@@ -1,5 +1,5 @@
 Partial Public Class FInactivosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     ''' <summary>
     ''' Enter moves focus to the next field in the data-entry order. Leaving a field raises its

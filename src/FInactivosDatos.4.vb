@@ -1,5 +1,5 @@
 Partial Public Class FInactivosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     Private Sub TxHijos_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxHijos.Validated
         Try

@@ -2,7 +2,7 @@ Imports MySql.Data.MySqlClient
 Imports System.Windows.Forms
 
 Partial Public Class FInactivosDatos
-    Inherits System.Windows.Forms.Form
+    Inherits FormNoValidaAlCerrar
 
     Public Sub New()
         InitializeComponent()
