@@ -8,11 +8,7 @@ Partial Public Class FHorarioLorveLor2
 
     End Sub
 
-    ''' <summary>
-    ''' This method has no Handles clause. It runs only when it is attached to the Load event with
-    ''' AddHandler.
-    ''' </summary>
-    Private Sub FHorarioUnidadCarga_Load(sender As Object, e As EventArgs)
+    Private Sub FHorarioUnidadCarga_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' NoJodas stays True while the whole load sequence runs. It is set back to False only
             ' after every step has finished without an exception.
@@ -39,6 +35,98 @@ Partial Public Class FHorarioLorveLor2
             ' the earlier steps loaded.
             Menbox(ex.Message)
         End Try
+    End Sub
+
+    ' The Load's steps have no Try of their own: an exception goes to the Load's Catch, as it says.
+
+    ''' <summary>
+    ''' Fills the per-cell control arrays, indexed by the panel Tag 0..28. PSa0 has no Tag and no cell.
+    ''' </summary>
+    Private Sub TomaReferencias()
+        ReDim misPanels(28), misDGs(28), misBtMate(28), misBtProfeTit(28), misBtProfeAcargo(28), misBtHs(28)
+        For Each Dia As String In {"Lu", "Ma", "Mi", "Ju", "Vi", "Sa"}
+            For H As Integer = 0 To 4
+                Dim P As Panel = Controls.Find("P" & Dia & H, True)(0)
+                If P.Tag Is Nothing Then Continue For
+                Dim N As Integer = P.Tag
+                misPanels(N) = P
+                misDGs(N) = Controls.Find("DG" & N, True)(0)
+                misBtMate(N) = Controls.Find("BMate" & Dia & H, True)(0)
+                misBtProfeTit(N) = Controls.Find("BProfe" & Dia & H, True)(0)
+                misBtProfeAcargo(N) = Controls.Find("BRese" & Dia & H, True)(0)
+                misBtHs(N) = Controls.Find("BHs" & Dia & H, True)(0)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Day text and order (Lunes 1 .. Sábado 6), slot start time and order (PH 0, 1ra..4ta 1..4) and
+    ''' hours of each cell, read from the headers and the hours buttons. Cells 0..24 are Monday..Friday,
+    ''' 5 per day; cells 25..28 are Saturday slots 1..4, whose times are the "S:8 hs".."S:11 hs" labels.
+    ''' </summary>
+    Private Sub TomaCeldas()
+        ReDim DiaTxs(28), DiaOrds(28), HoraTxs(28), HoraOrds(28), HorasQ(28)
+        Dim Dias() As TextBox = {TxLunes, TxMartes, TxMiercoles, TxJueves, TxViernes, TxSabado}
+        Dim Horas() As Label = {LBHoraPH, LBHora1, LBHora2, LBHora3, LBHora4}
+        Dim HorasSa() As Label = {Nothing, Label3, Label5, Label7, Label8}
+        For N As Integer = 0 To 28
+            Dim D As Integer = If(N < 25, N \ 5, 5)
+            Dim H As Integer = If(N < 25, N Mod 5, N - 24)
+            DiaTxs(N) = Dias(D).Text
+            DiaOrds(N) = D + 1
+            HoraTxs(N) = If(D < 5, Horas(H).Text, Format(Val(Mid(HorasSa(H).Text, 3)), "00") & ":00")
+            HoraOrds(N) = H
+            HorasQ(N) = CInt(misBtHs(N).Text)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The careers of this year's load sequence, as FArmadoDeCursos lists them, with the text blanked.
+    ''' </summary>
+    Private Sub ArmaCarreras()
+        With CBCarreras
+            .DataSource = Nothing
+            Dim DTCC As DataTable = Populate("SELECT secuenciacarga.IdC, carreras.DenomInter " _
+                & "FROM evnevia.secuenciacarga LEFT JOIN evnevia.carreras " _
+                & "ON carreras.IdC = secuenciacarga.IdC WHERE secuenciacarga.Anio = YEAR(CURDATE()) ORDER BY carreras.DenomInter")
+            If DTCC.Rows.Count > 0 Then
+                .DataSource = DTCC
+                .ValueMember = "IdC"
+                .DisplayMember = "DenomInter"
+                .Text = ""
+            End If
+        End With
+    End Sub
+
+    Private Sub LimpiaMenuMaterias()
+        MenuMates.Items.Clear()
+    End Sub
+
+    Private Sub LimpiaMenuProfes()
+        For Each CB As ToolStripComboBox In {ToolCBTit, ToolCBPaC, ToolCBPaCPareja}
+            CB.ComboBox.DataSource = Nothing
+            CB.Items.Clear()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The three combos sit in context menus, outside the form, so each gets the form's BindingContext
+    ''' (or it shows no items) and its own view of the teachers (or all three move together).
+    ''' </summary>
+    Private Sub ArmaMenuProfes()
+        Dim DTP As DataTable = Populate("SELECT IdP, Profesor FROM evnevia.profesores ORDER BY Profesor")
+        For Each CB As ToolStripComboBox In {ToolCBTit, ToolCBPaC, ToolCBPaCPareja}
+            With CB.ComboBox
+                .BindingContext = Me.BindingContext
+                .DataSource = New DataView(DTP)
+                .ValueMember = "IdP"
+                .DisplayMember = "Profesor"
+            End With
+        Next
+    End Sub
+
+    Private Sub LimpiaPromos()
+        LBPromos.Items.Clear()
     End Sub
 
 End Class
