@@ -29,7 +29,7 @@ servicios() {
   mysqladmin ping >/dev/null 2>&1 || service mariadb start >/dev/null
   grep -q 'files\.example' /etc/hosts || echo '127.0.0.1 files.example' >> /etc/hosts
   if ! (exec 3<>/dev/tcp/127.0.0.1/21) 2>/dev/null; then
-    nohup python3 - "$raiz/files" >/tmp/calrilia-ftp.log 2>&1 <<'PY' &
+    nohup /usr/bin/python3 - "$raiz/files" >/tmp/calrilia-ftp.log 2>&1 <<'PY' &
 import sys
 from pyftpdlib.authorizers import DummyAuthorizer, AuthenticationFailed
 from pyftpdlib.handlers import FTPHandler
