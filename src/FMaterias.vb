@@ -919,9 +919,9 @@ Public Class FMaterias
                       "B.-El ordenamiento según libro matriz y título." & vbCr &
                       "C.- CORRELATIVIDADES." & vbCr & vbCr &
                       "¿Desea continuar?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Lea atentamente, por favor") <> MsgBoxResult.Yes Then Exit Sub
-            ' Records who convalidated the structure and on which day. PoneDatosCarrera then shows
-            ' this in LBSituacion.
-            MiBool = UpWGral("evnevia.carreras", "EstructuraCurricular=1,Usuario='" & TextoSQL(UserCompleto) & "',Fecha='" & (QuitaHora(Today)) & "'", "WHERE IdC=" & IdC & "")
+            ' Records who convalidated the structure and on which day, and the number of subjects that the
+            ' certificates count (QMate). PoneDatosCarrera then shows this in LBSituacion.
+            MiBool = UpWGral("evnevia.carreras", "EstructuraCurricular=1,QMate=(SELECT COUNT(*) FROM evnevia.materias WHERE materias.IdC=carreras.IdC),Usuario='" & TextoSQL(UserCompleto) & "',Fecha='" & (QuitaHora(Today)) & "'", "WHERE IdC=" & IdC & "")
             'controlo la presencia del año en la secuencia de carga'
             MiBox = SelectValorMy("esta", "SELECT Idsec FROM evnevia.secuenciacarga WHERE IdC = " & IdC & " AND Anio=" & Year(Today) & "")
             If MiBox = "Nulo" Then
