@@ -251,6 +251,8 @@ Public Class FUsuariosRegistro
                 Menbox("Seleccione Perfil")
                 Exit Sub
             End If
+            ' A profile changed after the DNI check: the DNI is checked again for the profile shown.
+            If PicDNIOK.Visible AndAlso Perfil <> If(CBPerfil.Text = "Profesor/a", "PRO", "ALU") Then TxDNI_Validated(sender, e)
             If PicDNIOK.Visible = False Then
                 Menbox("Los 6 campos deben ser válidos")
                 Exit Sub
