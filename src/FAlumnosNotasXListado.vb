@@ -447,6 +447,8 @@ Public Class FAlumnosNotasXListado
             If IsNothing(Dgx.CurrentRow) Then Exit Sub
             ' The selected Idhis is left in K before FObservacionesVer opens.
             K = CLng(Dgx.Rows(Dgx.CurrentRow.Index).Cells("Idhis").Value)
+            ' Closed first, so that a viewer still open loads the chosen observation.
+            FObservacionesVer.Close()
             FObservacionesVer.Show()
             Dgx = Nothing
         Catch ex As Exception
@@ -464,6 +466,7 @@ Public Class FAlumnosNotasXListado
                 Dgx = DGObservaciones
                 If IsNothing(Dgx.CurrentRow) Then Exit Sub
                 K = CLng(Dgx.Rows(Dgx.CurrentRow.Index).Cells("Idhis").Value)
+                FObservacionesVer.Close()
                 FObservacionesVer.Show()
                 Dgx = Nothing
             End If
