@@ -8,7 +8,7 @@ Public Class UsuariosTests
     Public Sub New()
         Sesion.Inicia()
         Bd.Vacia("usuarios", "profesores", "alumnos", "carreras", "materias", "notas", "reinscripcionanual", "hisobsalu")
-        ' As in a program just started: no registration pending and no teacher's DNI (a staff login leaves UserDNI).
+        ' As in a program just started: no registration pending and no teacher's DNI (a staff login does not set UserDNI).
         NewRegistro = False : UserDNI = ""
     End Sub
 
@@ -19,7 +19,7 @@ Public Class UsuariosTests
         NewRegistro = False
     End Sub
 
-    ' Raises the event a control raises as a user leaves it, or a key or a double click reaches it.
+    ' Raises the event a control raises as a user leaves it, or as a key reaches it.
     Private Shared Sub Dispara(c As Control, metodo As String, e As EventArgs)
         c.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
