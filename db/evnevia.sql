@@ -60,7 +60,7 @@ CREATE TABLE carreras_a_cargo (
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 -- IdC = MiMax+1 (FCarreras). AnioFIN 0 = still takes cohorts (entered before validation).
--- QMate is read, never written.
+-- QMate: the number of subjects, recorded when the curriculum is validated (FMaterias).
 CREATE TABLE carreras (
   IdC INT NOT NULL PRIMARY KEY,
   CodCarrera VARCHAR(20), DenomInter VARCHAR(100), Denominacion VARCHAR(255), Titulo VARCHAR(255),

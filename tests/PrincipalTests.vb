@@ -1,0 +1,62 @@
+' The start (FPrincipal behind the seat check): the session each kind of user reaches, and the menu.
+Public Class PrincipalTests
+    Public Sub New()
+        Sesion.Inicia()
+        Bd.Vacia("usuarios", "profesores", "alumnos", "carreras")
+    End Sub
+
+    <Fact>
+    Public Sub Ingreso_CadaPerfilLlegaALaSesionQueLeenLosFormularios()
+        Bd.Ejecuta("INSERT INTO evnevia.profesores (Profesor, DNI) VALUES ('GÓMEZ, Ana', '20111222')")
+        Sesion.Entra("PRO", "20111222")
+        Assert.Equal("PRO", Perfil)
+        Assert.Equal(CLng(Bd.Valor("SELECT IdP FROM evnevia.profesores")), IdP)
+        Assert.Equal("GÓMEZ, Ana", Profesor)
+        Assert.Equal(Year(Today), AnioLec)
+        Principal.Dispose()
+
+        Bd.Ejecuta("INSERT INTO evnevia.carreras (IdC, DenomInter, AniosAca, QMate, Vigente) VALUES (7, 'Prof. Inglés', 4, 30, 1)")
+        Bd.Ejecuta("INSERT INTO evnevia.alumnos (IdC, LegajoNro, ApyNom, DNI, MatrizLF) VALUES (7, 10700001, 'PÉREZ, Luis', '30111222', '3-12')")
+        Sesion.Entra("ALU", "30111222")
+        Assert.Equal("ALU", Perfil)
+        Assert.Equal(10700001L, LegajoNro)
+        Assert.Equal(7L, IdC)
+        Assert.Equal("Prof. Inglés", Carrera)
+        Assert.Equal(30L, QMaterias)
+        Assert.Equal(New String() {"FAlumUserMisDatos", "FAlumUserMisNotas", "FAlumUserInscripcionesEstados"},
+                     Principal.MenuPrincipal.Items.Cast(Of ToolStripItem).Select(Function(i) CStr(i.Tag)).ToArray())
+        Principal.Dispose()
+
+        Sesion.Entra("DIR", "25333444")
+        Assert.Equal("DIR", Perfil)
+        Assert.True(PerfilNro >= 40)
+        Principal.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Menu_AbreCadaFormularioSinError()
+        Sesion.Entra("DES", "25333445")
+        Using Ventanas As New Modales(Sub(f) f.Close())
+            For Each Item As ToolStripItem In Principal.MenuPrincipal.Items
+                If Item.Tag Is Nothing Then Continue For
+                Item.PerformClick()
+                Application.DoEvents()
+                Dim Abierto = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = CStr(Item.Tag))
+                Assert.True(Abierto IsNot Nothing, CStr(Item.Tag) & ": " & Ventanas.Todo)
+                Abierto.Close()
+                Application.DoEvents()
+            Next
+            Assert.Equal("", Ventanas.Todo)
+        End Using
+        Principal.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Recursos_CadaFormularioQueLosLeeSeConstruye()
+        For Each t In GetType(FPrincipal).Assembly.GetTypes().Where(Function(x) GetType(Form).IsAssignableFrom(x) AndAlso Not x.IsAbstract)
+            Using f = CType(Activator.CreateInstance(t), Form)
+                Assert.NotNull(f)
+            End Using
+        Next
+    End Sub
+End Class
