@@ -61,24 +61,28 @@ Public Class FPrincipal
     Private Sub ArmaMenu()
         Dim Opciones As String()
         If Perfil = "ALU" Then
-            Opciones = {"Mis datos|FAlumUserMisDatos", "Mis calificaciones|FAlumUserMisNotas", "Mis inscripciones|FAlumUserInscripcionesEstados"}
+            Opciones = {"Alumna/o|Mis datos|FAlumUserMisDatos", "Alumna/o|Mis calificaciones|FAlumUserMisNotas", "Alumna/o|Mis inscripciones|FAlumUserInscripcionesEstados"}
         Else
-            Opciones = {"Alumnos|FAlumnos", "Fonoaudiología|FFonoaudiologia", "Ingreso nueva cohorte|FAlumnosNuevaCohorte", "Reinscripción anual|FAlumnosReinscripAnual",
-                        "Libro matriz|FAlumnosNotasLMatriz", "Egresados|FEgresadosDatos", "Egresados: calificaciones|FEgresadosNotas", "Inactivos|FInactivosDatos",
-                        "Inactivos: calificaciones|FInactivosNotas", "Carreras|FCarreras", "Materias|FMaterias", "Profesores|FProfesores", "Cargos|FCargos",
-                        "Divisiones del año|FDivisionesAnual", "Armado de cursos|FArmadoDeCursos", "Armado de grupos|FArmadoDeGrupos", "Horario por grupos|FHorarioMateXGrupos",
-                        "Horarios unidad de carga|FHorarioLorveLor2", "Inscripción a finales|FInscFinales", "Informes|FInformes", "Reclamos|FReclamos",
-                        "Usuarios|FUsuarios", "Actualizar mis datos|FUsuariosRenovacion"}
+            Opciones = {"Alumnos|Alumnos|FAlumnos", "Alumnos|Fonoaudiología|FFonoaudiologia", "Alumnos|Ingreso nueva cohorte|FAlumnosNuevaCohorte",
+                        "Alumnos|Reinscripción anual|FAlumnosReinscripAnual", "Alumnos|Egresados|FEgresadosDatos", "Alumnos|Inactivos|FInactivosDatos",
+                        "Calificaciones|Libro matriz|FAlumnosNotasLMatriz", "Calificaciones|Egresados|FEgresadosNotas", "Calificaciones|Inactivos|FInactivosNotas",
+                        "Carreras|Carreras|FCarreras", "Carreras|Materias|FMaterias", "Carreras|Profesores|FProfesores", "Carreras|Cargos|FCargos",
+                        "Carreras|Divisiones del año|FDivisionesAnual", "Carreras|Informes|FInformes", "Cursos|Armado de cursos|FArmadoDeCursos",
+                        "Cursos|Armado de grupos|FArmadoDeGrupos", "Cursos|Horario por grupos|FHorarioMateXGrupos", "Cursos|Horarios unidad de carga|FHorarioLorveLor2",
+                        "Cursos|Inscripción a finales|FInscFinales", "Usuarios|Usuarios|FUsuarios", "Usuarios|Actualizar mis datos|FUsuariosRenovacion", "Usuarios|Reclamos|FReclamos"}
+        End If
+        For Each Op As String In Opciones
+            Dim Partes As String() = Op.Split("|"c)
+            Dim Grupo As ToolStripMenuItem = MenuPrincipal.Items.OfType(Of ToolStripMenuItem).FirstOrDefault(Function(i) i.Text = Partes(0))
+            If Grupo Is Nothing Then Grupo = CType(MenuPrincipal.Items.Add(Partes(0)), ToolStripMenuItem)
+            Grupo.DropDownItems.Add(Partes(1), Nothing, AddressOf AbreForm).Tag = Partes(2)
+        Next
+        If Perfil <> "ALU" Then
             Dim Cursos As New ToolStripMenuItem("Calificaciones por curso")
             Cursos.DropDownItems.Add("...")
             AddHandler Cursos.DropDownOpening, AddressOf ArmaCursos
-            MenuPrincipal.Items.Add(Cursos)
+            CType(MenuPrincipal.Items(1), ToolStripMenuItem).DropDownItems.Add(Cursos)
         End If
-        For Each Op As String In Opciones
-            Dim Item As New ToolStripMenuItem(Op.Split("|"c)(0)) With {.Tag = Op.Split("|"c)(1)}
-            AddHandler Item.Click, AddressOf AbreForm
-            MenuPrincipal.Items.Insert(MenuPrincipal.Items.Count - If(Perfil = "ALU", 0, 1), Item)
-        Next
     End Sub
 
     ' Opens the form's default instance, the one the other forms read.
