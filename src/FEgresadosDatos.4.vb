@@ -199,18 +199,8 @@ Partial Public Class FEgresadosDatos
             PicFoto.SizeMode = PictureBoxSizeMode.StretchImage
             RutaFotoOrigen = fileFoto.FileName
 
-            FotoDestino = (LBLegajo.Text)
-
-            MiStr = RutaFotoOrigen
-
-            ' The extension is taken from the last dot, dot included. With legajo "1234" and
-            ' "C:\fotos\a.b.jpg", FotoDestino becomes "1234.jpg". With no dot, it is the legajo
-            ' alone.
-            If InStr(MiStr, ".") Then
-                K = InStrRev(MiStr, ".")
-                MiBox = Strings.Right(MiStr, Len(MiStr) - (InStrRev(MiStr, ".") - 1))
-                FotoDestino = "" & FotoDestino & "" & MiBox & ""
-            End If
+            ' Stored under the name TomaDatosEgresados looks for: LegajoCarrera plus ".png".
+            FotoDestino = LegajoCarrera & ".png"
         End If
     End Sub
 

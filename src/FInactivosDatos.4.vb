@@ -33,16 +33,8 @@ Partial Public Class FInactivosDatos
             PicFoto.ImageLocation = MiDia.FileName
             PicFoto.SizeMode = PictureBoxSizeMode.StretchImage
             RutaFotoOrigen = MiDia.FileName
-            FotoDestino = LBLegajo.Text
-            MiStr = RutaFotoOrigen
-            ' The extension is taken from the first "." in the full path. For example,
-            ' "C:\fotos\foto.jpg" with legajo "1540" gives "1540.jpg". With no dot, the name is
-            ' the legajo alone.
-            If InStr(MiStr, ".") <> 0 Then
-                K = InStr(MiStr, ".")
-                MiBox = Strings.Right(MiStr, Len(MiStr) - (InStr(MiStr, ".") - 1))
-                FotoDestino = "" & FotoDestino & "" & MiBox & ""
-            End If
+            ' Stored under the name TomaDatosAlumnos looks for: LegajoCarrera plus ".png".
+            FotoDestino = LegajoCarrera & ".png"
         End If
     End Sub
 
