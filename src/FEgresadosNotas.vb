@@ -244,6 +244,7 @@ Public Class FEgresadosNotas
                         miFila = GDataSet.Tables("xA").Rows(0)
                         If Not IsDBNull(miFila("LegajoNro")) AndAlso Not IsDBNull(miFila("ApyNom")) Then
                             aluDNI = TxFilDNI.Text
+                            LBDNI.Text = aluDNI
                             LegajoNro = miFila("LegajoNro")
                             TxAlumnoActivo.Text = miFila("ApyNom")
                             ' The combo is blanked so it does not show a different student from
@@ -850,11 +851,10 @@ Public Class FEgresadosNotas
                         End If
                         .Range("D" & I & ":D" & I & "").Value = miFila("NotaDefinitiva")
                     Next
-                    ' D74 is read back as text once the rows are filled. A leading "1" is taken as
+                    ' D74 (the average) is read back as text with two decimals. A leading "1" is taken as
                     ' a two-digit whole part. For example, "7,35" gives MyS "7" and MyS2 "35", so
-                    ' E74 becomes "SIETE 35/100", and "10,00" gives "10" and "00". The parsing
-                    ' assumes the separator sits at the second or third character.
-                    MiStr = .Range("D74:D74").Value
+                    ' E74 becomes "SIETE 35/100", and "10,00" gives "10" and "00".
+                    MiStr = Format(.Range("D74:D74").Value, "0.00")
                     If Strings.Left(MiStr, 1) = "1" Then
                         MyS = Strings.Left(MiStr, 2)
                         MyS2 = Mid(MiStr, 4, 2)

@@ -257,6 +257,7 @@ Public Class FInactivosNotas
                         R = GDataSet.Tables("xA").Rows(0)
                         If IsDBNull(R.Item("LegajoNro")) = False And IsDBNull(R.Item("ApyNom")) = False Then
                             aluDNI = TxFilDNI.Text
+                            LBDNI.Text = aluDNI
                             LegajoNro = R.Item("LegajoNro")
                             TxAlumnoActivo.Text = R.Item("ApyNom")
                             ' Blanks the name combo so it does not show a different student than
@@ -978,10 +979,10 @@ Public Class FInactivosNotas
 
                         .Range("D" & Renglon & ":D" & Renglon & "").Value = Elem.Item("NotaDefinitiva")
                     Next
-                    ' Splits the text in D74 at fixed positions. A leading "1" is read as a
-                    ' two-digit whole part. Example: "10.50" gives DiaS "10" and MesS "50", so E74
-                    ' becomes "DIEZ 50/100". "7.25" gives "SIETE 25/100".
-                    MiStr = .Range("D74:D74").Value
+                    ' Splits D74 (the average, as text with two decimals) at fixed positions. A leading "1" is read as a
+                    ' two-digit whole part. Example: "10,50" gives DiaS "10" and MesS "50", so E74
+                    ' becomes "DIEZ 50/100". "7,25" gives "SIETE 25/100".
+                    MiStr = Format(.Range("D74:D74").Value, "0.00")
                     If Strings.Left(MiStr, 1) = "1" Then
                         DiaS = Strings.Left(MiStr, 2)
                         MesS = Mid(MiStr, 4, 2)
