@@ -86,12 +86,13 @@ Partial Public Class FInactivosDatos
         Try
             ' KeyDown runs before the grid moves its current row, so the index is shifted by one
             ' to load the row the arrow key is about to select.
+            ' Nothing to load past the first or the last row.
             If e.KeyCode = Keys.Up Then
-                ' On the first row this gives -1 and on the last row it gives one past the end;
-                ' Rows() then throws, and Menbox shows the message.
+                If DGAlumnos.CurrentRow.Index = 0 Then Exit Sub
                 IRowSelec = DGAlumnos.CurrentRow.Index - 1
                 TomaDatosAlumnos()
             ElseIf e.KeyCode = Keys.Down Then
+                If DGAlumnos.CurrentRow.Index = DGAlumnos.Rows.Count - 1 Then Exit Sub
                 IRowSelec = DGAlumnos.CurrentRow.Index + 1
                 TomaDatosAlumnos()
             End If
