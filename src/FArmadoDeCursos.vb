@@ -125,7 +125,7 @@ Partial Public Class FArmadoDeCursos
                 TxGrupos.Text = SelectValorMy("xg", "SELECT Grupos FROM evnevia.materias WHERE IdM = " & IdM & "")
                 ' This count drives how many timetables and student lists are built, through
                 ' TxDivisiones and the Divisiones variable.
-                Divisiones = CInt(SelectValorMy("xDiv", "SELECT Divisiones FROM evnevia.divisiones WHERE IdC = " & IdC & " AND AnioAca = " & AnioAca & ""))
+                Divisiones = CInt(SelectValorMy("xDiv", "SELECT Divisiones FROM evnevia.divisiones WHERE IdC = " & IdC & " AND AnioAca = " & AnioAca & " AND AnioLec = " & AnioLec & ""))
                 TxDivisiones.Text = Divisiones
 
                 BtnVerListas.Enabled = True

@@ -128,7 +128,7 @@ Partial Public Class FInscFinales
                 TxGrupos.Text = SelectValorMy("xg", "SELECT Grupos FROM evnevia.materias WHERE IdM = " & IdM & "")
                 ' Divisiones drives how many timetable and student grids PresentaHorarios and
                 ' MuestraCursos fill; TxDivisiones only shows it.
-                Divisiones = SelectValorMy("xDiv", "SELECT Divisiones FROM evnevia.divisiones WHERE IdC = " & IdC & " AND AnioAca = " & AnioAca & "")
+                Divisiones = SelectValorMy("xDiv", "SELECT Divisiones FROM evnevia.divisiones WHERE IdC = " & IdC & " AND AnioAca = " & AnioAca & " AND AnioLec = " & AnioLec & "")
                 TxDivisiones.Text = Divisiones
                 BtnImprimirActaVolante.Enabled = True
             End With
