@@ -41,9 +41,10 @@ Partial Public Class FArmadoDeCursos
             End Select
 
 
-            ' Only the Division column changes; the student's group and standing stay as they
-            ' were.
+            ' The division changes here and in notas, as Ctrl+A/B/C does; the student's group and
+            ' standing stay as they were.
             MGral.MiBool = MUpD.UpWGral("evnevia.reinscripcionanual", "Division='A'", "WHERE IdR = " & MEvnevia.IdR & "")
+            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "Division='A'", "WHERE IdM = " & MEvnevia.IdM & " AND LegajoNro = (SELECT LegajoNro FROM evnevia.reinscripcionanual WHERE IdR = " & MEvnevia.IdR & ")")
 
             ' The reload moves the student into the grid for the new division.
             MuestraCursos()
@@ -67,6 +68,7 @@ Partial Public Class FArmadoDeCursos
 
 
             MGral.MiBool = MUpD.UpWGral("evnevia.reinscripcionanual", "Division='B'", "WHERE IdR = " & MEvnevia.IdR & "")
+            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "Division='B'", "WHERE IdM = " & MEvnevia.IdM & " AND LegajoNro = (SELECT LegajoNro FROM evnevia.reinscripcionanual WHERE IdR = " & MEvnevia.IdR & ")")
 
             MuestraCursos()
         Catch ex As Exception
@@ -88,6 +90,7 @@ Partial Public Class FArmadoDeCursos
 
 
             MGral.MiBool = MUpD.UpWGral("evnevia.reinscripcionanual", "Division='C'", "WHERE IdR = " & MEvnevia.IdR & "")
+            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "Division='C'", "WHERE IdM = " & MEvnevia.IdM & " AND LegajoNro = (SELECT LegajoNro FROM evnevia.reinscripcionanual WHERE IdR = " & MEvnevia.IdR & ")")
 
             MuestraCursos()
         Catch ex As Exception
