@@ -107,9 +107,9 @@ Partial Public Class FArmadoDeCursos
             Col33 = 5
             For F33 = 1 To 33
 
-                If Dias33(F33) > UnidoLec Then Exit For
+                If Dias33(F33 - 1) > UnidoLec Then Exit For
 
-                If Dias33(F33) < LunesAyuda Or Dias33(F33) > Dia33 Then
+                If Dias33(F33 - 1) < LunesAyuda Or Dias33(F33 - 1) > Dia33 Then
                     Col33 = Col33 + 1
                     xxls.Cells(6, Col33) = DateAndTime.Day(Dias33(F33 - 1))
                     xxls.Cells(7, Col33) = Month(Dias33(F33 - 1))

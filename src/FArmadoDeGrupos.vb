@@ -521,8 +521,8 @@ Public Class FArmadoDeGrupos
                 ' The first date column written is 6 (F); row 6 gets the day and row 7 the month.
                 Dim xChau As Integer = 5
                 For nD As Integer = 1 To 33
-                    If Dias33(nD) > xFechaFeriadoIni Then Exit For
-                    If Dias33(nD) < xFechaVacaJulio Or Dias33(nD) > xFechaVacaAgost Then
+                    If Dias33(nD - 1) > xFechaFeriadoIni Then Exit For
+                    If Dias33(nD - 1) < xFechaVacaJulio Or Dias33(nD - 1) > xFechaVacaAgost Then
                         xChau += 1
                         xXL.Cells(6, xChau) = DateAndTime.Day(Dias33(nD - 1))
                         xXL.Cells(7, xChau) = Month(Dias33(nD - 1))
