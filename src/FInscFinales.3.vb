@@ -136,7 +136,7 @@ Partial Public Class FInscFinales
             ' Profesor is reset before each division, so an empty teacher cell prints blank rather
             ' than the previous division's teacher. Division A is always printed, while B and C
             ' print only when their schedule grid is visible and has rows.
-            If Not IsDBNull(DGHorA.Rows(0).Cells("CProfeA").Value) Then MEvnevia.Profesor = DGHorA.Rows(0).Cells("CProfeA").Value
+            If DGHorA.Rows.Count > 0 AndAlso Not IsDBNull(DGHorA.Rows(0).Cells("CProfeA").Value) Then MEvnevia.Profesor = DGHorA.Rows(0).Cells("CProfeA").Value
             MGral.Menbox("Se le preguntará por la división A")
             ImprimeActaVolante("A", MEvnevia.Profesor, DGDiviA)
 
@@ -228,7 +228,7 @@ Partial Public Class FInscFinales
             End If
 
             MEvnevia.Profesor = ""
-            If Not IsDBNull(DGHorA.Rows(0).Cells("CProfeA").Value) Then MEvnevia.Profesor = DGHorA.Rows(0).Cells("CProfeA").Value
+            If DGHorA.Rows.Count > 0 AndAlso Not IsDBNull(DGHorA.Rows(0).Cells("CProfeA").Value) Then MEvnevia.Profesor = DGHorA.Rows(0).Cells("CProfeA").Value
             MGral.Menbox("Se le preguntará por la división A")
             ImprimeInscruipcionManual("A", MEvnevia.Profesor, DGDiviA)
 

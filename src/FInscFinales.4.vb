@@ -299,9 +299,9 @@ Partial Public Class FInscFinales
         Generar = False
         Try
 
-            ' This copies each notas row with Situacion = 5, stamped with the current AnioLec and
+            ' This copies each notas row of the career with Situacion = 5, stamped with the current AnioLec and
             ' MesaFinal.
-            MGral.MiBool = MUpD.MandaCommand("xxx", "INSERT INTO evnevia.inscripcionfinal (IdC, IdM, LegajoNro, AnioLec, Mesa) SELECT IdC, IdM, LegajoNro, " & MEvnevia.AnioLec & " AS AnioLec, " & MEvnevia.MesaFinal & " AS Mesa FROM evnevia.notas WHERE Situacion=5")
+            MGral.MiBool = MUpD.MandaCommand("xxx", "INSERT INTO evnevia.inscripcionfinal (IdC, IdM, LegajoNro, AnioLec, Mesa) SELECT IdC, IdM, LegajoNro, " & MEvnevia.AnioLec & " AS AnioLec, " & MEvnevia.MesaFinal & " AS Mesa FROM evnevia.notas WHERE Situacion=5 AND IdC = " & MEvnevia.IdC & "")
             Generar = True
 
         Catch ex As Exception
