@@ -373,12 +373,12 @@ Public Class FHorarioMateXGrupos
             Dim DG As DataGridView = DGHorarios
             Select Case DG.Columns(e.ColumnIndex).Name
                 Case "Selec IdPaC"
-                    ' For the teacher combos, Value is the IdP and FormattedValue the displayed
-                    ' name. Both are stored so the name can be read without a join.
-                    MiBool = UpWGral("evnevia.horariomategrupos", "IdPaC=" & DG.CurrentCell.Value & ", ProfeAC='" & TextoSql(DG.CurrentCell.FormattedValue) & "'", "WHERE Idhor=" & DG.CurrentRow.Cells("Idhor").Value & "")
+                    ' For the teacher combos, Value is the IdP. The name is stored too, so it can be read
+                    ' without a join; it is taken from profesores (Mono formats a combo cell as its IdP).
+                    MiBool = UpWGral("evnevia.horariomategrupos", "IdPaC=" & DG.CurrentCell.Value & ", ProfeAC=(SELECT Profesor FROM evnevia.profesores WHERE IdP=" & DG.CurrentCell.Value & ")", "WHERE Idhor=" & DG.CurrentRow.Cells("Idhor").Value & "")
 
                 Case "Selec IdPR"
-                    MiBool = UpWGral("evnevia.horariomategrupos", "IdPR=" & DG.CurrentCell.Value & ", ProfeR='" & TextoSql(DG.CurrentCell.FormattedValue) & "'", "WHERE Idhor=" & DG.CurrentRow.Cells("Idhor").Value & "")
+                    MiBool = UpWGral("evnevia.horariomategrupos", "IdPR=" & DG.CurrentCell.Value & ", ProfeR=(SELECT Profesor FROM evnevia.profesores WHERE IdP=" & DG.CurrentCell.Value & ")", "WHERE Idhor=" & DG.CurrentRow.Cells("Idhor").Value & "")
 
                 Case "Selec DiaTx"
                     MiBool = UpWGral("evnevia.horariomategrupos", "DiaTx='" & TextoSql(DG.CurrentCell.Value) & "'", "WHERE Idhor=" & DG.CurrentRow.Cells("Idhor").Value & "")
