@@ -246,6 +246,7 @@ Partial Public Class FAlumnosNotasLMatriz
                         If Not IsDBNull(xDR("LegajoNro")) AndAlso Not IsDBNull(xDR("ApyNom")) Then n = 1 Else n = 0
                         If n Then
                             MEvnevia.aluDNI = TxFilDNI.Text
+                            LBDNI.Text = TxFilDNI.Text
                             MEvnevia.LegajoNro = xDR("LegajoNro")
                             TxAlumnoActivo.Text = xDR("ApyNom")
                             CBAlumnos.Text = ""
