@@ -296,12 +296,12 @@ Partial Public Class FAlumnosNotasLMatriz
             For I = 0 To 99
                 Modificada(I) = 0 : CambiaA(I) = 0
             Next I
-            AnioCurs = CLng(TxAnioCursada.Text)
+            AnioCurs = Val(TxAnioCursada.Text)
 
             Anio2Cu = 0
             ' The course is marked expired when its year is more than five before AnioLec. Six
             ' years earlier gives 1, and exactly five earlier gives 0.
-            If AnioCurs < AnioLec - 5 Then Anio2Cu = 1
+            If AnioCurs > 0 And AnioCurs < AnioLec - 5 Then Anio2Cu = 1
             MiBool = UpWGral("evnevia.notas",
                     "Cuatri1=" & Cuatri1 & ",Cuatri1Aprob='" & MySqlHelper.EscapeString(If(CursAcu1, "")) & "',Cuatri2=" & Cuatri2 & _
                     ",Cuatri2Aprob='" & MySqlHelper.EscapeString(If(CursAcu2, "")) & "',CursadaAprobada=" & PorCantidad & ",CursadaVencida=" & Anio2Cu & "",
@@ -348,7 +348,7 @@ Partial Public Class FAlumnosNotasLMatriz
                     End Select
                     For I = 0 To wDG.Rows.Count - 1
                         If wDG.Rows(I).Cells("IdM").Value = Modificada(K) Then
-                            wDG.Rows(I).Cells("Situacion").Value = CambiaA(K)
+                            wDG.Rows(I).Cells("Cod").Value = CambiaA(K) : wDG.Rows(I).Cells("Situacion").Value = SituacionHabilitacion(CambiaA(K))
                             cellStyle = wDG.Rows(I).Cells("Habilitacion")
                             cellStyle.Value = SituacionHabilitacion(CambiaA(K))
                             ' Only slot 0, the subject being edited, updates the academic-status
