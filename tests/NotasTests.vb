@@ -1,0 +1,145 @@
+Imports System.Reflection
+Imports System.Drawing
+Imports ClosedXML.Excel
+
+' The grade jobs from the program's start: Libro Matriz (staff), the teacher's sheet by course, the student's own
+' grades and enrolments; on a small career the test inserts (9101 -> 9103 is a prerequisite chain).
+Public Class NotasTests
+    Private Const Ana As Long = 9100001, Bruno As Long = 9100002
+
+    Public Sub New()
+        Sesion.Inicia()
+        Bd.Vacia("usuarios", "profesores", "alumnos", "carreras", "materias", "correlativas", "correleg", "notas", "secuenciacarga",
+                 "reinscripcionanual", "hisobsalu", "horarioanual", "horariomategrupos")
+        Bd.Ejecuta("INSERT INTO evnevia.carreras (IdC, DenomInter, Denominacion, AniosAca, QMate, Vigente, DatosBasicos, EstructuraCurricular) VALUES (91, 'Prof. Prueba', 'Profesorado de Prueba', 2, 3, 1, 1, 1)")
+        Bd.Ejecuta("INSERT INTO evnevia.materias (IdM, IdC, AnioAca, Nombre, DenomInt, Ordenador) VALUES (9101, 91, 1, 'Didáctica I', 'Did I', 1), (9102, 91, 1, 'Pedagogía', 'Ped', 2), (9103, 91, 2, 'Didáctica II', 'Did II', 1)")
+        Bd.Ejecuta("INSERT INTO evnevia.correlativas (IdC, IdM, IdMReq) VALUES (91, 9103, 9101)")
+        Bd.Ejecuta("INSERT INTO evnevia.alumnos (IdC, LegajoNro, ApyNom, DNI, Cohorte, MatrizLF) VALUES (91, @p0, 'ÁLVAREZ, Ana', '40111222', @p2, '2-15'), (91, @p1, 'BENÍTEZ, Bruno', '40333444', @p2, '')", Ana, Bruno, Year(Today))
+        Bd.Ejecuta("DELETE FROM evnevia.causasad WHERE IdCausa = 2")
+        Bd.Ejecuta("INSERT INTO evnevia.causasad (IdCausa, Causas) VALUES (2, 'Equivalencia')")
+        MNotas.CreaNotasAlumno(91, Ana)
+        MNotas.CreaNotasAlumno(91, Bruno)
+    End Sub
+
+    ' Presses a key on a control: the control raises its KeyDown, as when the user types.
+    Private Shared Sub Tecla(c As Control, texto As String)
+        c.Text = texto
+        c.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(Keys.Enter)})
+        Application.DoEvents()
+    End Sub
+
+    ' Picks a combo item as the user does: the combo raises SelectedValueChanged (also when Mono kept the item selected
+    ' under a blanked text).
+    Private Shared Sub Elige(c As ComboBox, valor As Object)
+        Dim Antes = c.SelectedIndex
+        c.SelectedValue = valor
+        If c.SelectedIndex = Antes Then c.Text = c.GetItemText(c.SelectedItem) : c.GetType().GetMethod("OnSelectedValueChanged", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Nota(leg As Long, idM As Long, campo As String) As Object
+        Return Bd.Valor("SELECT " & campo & " FROM evnevia.notas WHERE LegajoNro = @p0 AND IdM = @p1", leg, idM)
+    End Function
+
+    ' The workbooks the Excel stand-in saved (salidas/) whose name starts with the template's name.
+    Private Shared Function Salidas(nombre As String) As String()
+        Dim Carpeta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "salidas")
+        If Not IO.Directory.Exists(Carpeta) Then Return {}
+        Return IO.Directory.GetFiles(Carpeta, nombre & "-*.xlsx").OrderBy(Function(f) IO.File.GetLastWriteTime(f)).ToArray()
+    End Function
+
+    Private Shared Function Abre(Of T As Form)(menu As String) As T
+        Dim Item = Principal.MenuPrincipal.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = menu)
+        Item.PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T).Single()
+    End Function
+
+    <Fact>
+    Public Sub LibroMatriz_EditaNotasConSusImpactosEImprimeLasConstancias()
+        Sesion.Entra("SEC", "27111333")
+        Using Ventanas As New Modales()
+            Dim F = Abre(Of FAlumnosNotasLMatriz)("Libro matriz")
+            Elige(F.CBCarreras, 91)
+            Elige(F.CBAlumnos, CInt(Bruno))
+            Tecla(F.TxFilDNI, "40111222")
+            Assert.Equal("ÁLVAREZ, Ana", F.TxAlumnoActivo.Text)
+            Assert.Equal("40111222", F.LBDNI.Text)
+            Assert.Equal(2, F.DG1.Rows.Count)
+            Assert.Equal(Color.Red, F.DG2.Rows(0).Cells("Habilitacion").Style.BackColor)
+
+            F.DG1.CurrentCell = F.DG1.Rows(0).Cells("Nombre")
+            Application.DoEvents()
+            Assert.Equal("Didáctica I", F.TxMateriaActiva.Text)
+            Tecla(F.TxAnioCursada, CStr(AnioLec - 1))
+            Tecla(F.TxNotaC1, "8")
+            Tecla(F.TxNotaC2, "A")
+            Assert.Equal(AnioLec - 1, CInt(Nota(Ana, 9101, "AnioCursada")))
+            Assert.Equal("8 A A True 5", String.Join(" ", Nota(Ana, 9101, "Cuatri1"), Nota(Ana, 9101, "Cuatri1Aprob"), Nota(Ana, 9101, "Cuatri2Aprob"), Nota(Ana, 9101, "CursadaAprobada"), Nota(Ana, 9101, "Situacion")))
+            Assert.Equal(5, CInt(F.DG1.Rows(0).Cells("Cod").Value))
+            Assert.Equal(2, CInt(Nota(Ana, 9103, "Situacion")))
+            Assert.Equal(Color.Yellow, F.DG2.Rows(0).Cells("Habilitacion").Style.BackColor)
+            Tecla(F.TxFinalLibro, "L3")
+            Tecla(F.TxFinalFolio, "F27")
+            Tecla(F.TxFinalFecha, "10/12/" & (AnioLec - 1))
+            Tecla(F.TxFinalNota, "9")
+            Assert.Equal("9 7 L3 F27", String.Join(" ", Nota(Ana, 9101, "NotaDefinitiva"), Nota(Ana, 9101, "Situacion"), Nota(Ana, 9101, "FinalLibro"), Nota(Ana, 9101, "FinalFolio")))
+            Assert.Equal(New Date(AnioLec - 1, 12, 10), CDate(Nota(Ana, 9101, "FinalFecha")))
+            Assert.True(CBool(Bd.Valor("SELECT Final FROM evnevia.correleg WHERE LegajoNro = @p0 AND IdM = 9103", Ana)))
+            ' Didáctica II with no year of its own (blank box): a D is saved, and passing without a year does not expire it.
+            F.DG2.CurrentCell = F.DG2.Rows(0).Cells("Nombre")
+            Application.DoEvents()
+            F.TxAnioCursada.Text = ""
+            Tecla(F.TxNotaC1, "3")
+            Assert.Equal("D", Nota(Ana, 9103, "Cuatri1Aprob"))
+            Tecla(F.TxNotaC2, "A")
+            Tecla(F.TxNotaC1, "5")
+            Assert.Equal("0 False 5", String.Join(" ", Nota(Ana, 9103, "AnioCursada"), Nota(Ana, 9103, "CursadaVencida"), Nota(Ana, 9103, "Situacion")))
+
+
+            F.DG1.CurrentCell = F.DG1.Rows(1).Cells("Nombre")
+            Application.DoEvents()
+            Tecla(F.TxFinalLibro, "L4")
+            Tecla(F.TxFinalFolio, "F2")
+            Tecla(F.TxFinalFecha, "11/12/" & (AnioLec - 1))
+            Tecla(F.TxOtrosNota, "8")
+            Elige(F.CBOtrosTipo, 2)
+            Assert.Equal("Equivalencia 8 7", String.Join(" ", Nota(Ana, 9102, "AprobadoPor"), Nota(Ana, 9102, "NotaDefinitiva"), Nota(Ana, 9102, "Situacion")))
+
+            F.DG1.CurrentCell = F.DG1.Rows(0).Cells("Nombre")
+            Application.DoEvents()
+            Assert.Equal("Aprobada", F.TxSitAcademica.Text)
+            Assert.Equal("El valor es aceptable. Cuando haya informado el motivo de la acreditación se guardará el cambio.", Ventanas.Todo)
+
+            Using Libro = Imprime(F.BtnConstancias, "RB1", "ConstMatApro2018")
+                Dim H = Libro.Worksheet(1)
+                Assert.Equal("ÁLVAREZ, Ana|40111222|2|66,66", String.Join("|", H.Cell("B2").Value, H.Cell("C3").Value, H.Cell("D7").Value, H.Cell("F9").Value))
+            End Using
+            Using Libro = Imprime(F.BtnConstancias, "RB2", "AnaParCUECorto")
+                Dim H = Libro.Worksheet(1)
+                Assert.Contains("Nº 40111222  ha aprobado 2 ", H.Cell("A13").GetString())
+                Assert.Equal("1ro.|Didáctica I|9|NUEVE", String.Join("|", H.Cell("A22").Value, H.Cell("B22").Value, H.Cell("D22").Value, H.Cell("E22").Value))
+                Assert.Equal("11/12/" & (AnioLec - 1) & "|- - - -|8,5|OCHO 50/100", String.Join("|", H.Cell("C23").Value, H.Cell("D24").Value, H.Cell("D25").Value, H.Cell("E25").Value))
+            End Using
+            F.Close()
+        End Using
+        Principal.Dispose()
+    End Sub
+
+    ' Clicks the form's certificate button, answers EMisOptions with the given choice and opens the workbook the
+    ' stand-in saved (Nothing when none was saved).
+    Private Shared Function Imprime(boton As Button, opcion As String, plantilla As String) As XLWorkbook
+        Dim Antes = Salidas(plantilla).Length
+        Using New Modales(Sub(d)
+                              Dim Op = TryCast(d, EMisOptions)
+                              If Op Is Nothing Then Exit Sub
+                              If opcion = "" Then Op.BtnCancelar.PerformClick() : Exit Sub
+                              CType(Op.Controls.Find(opcion, True)(0), RadioButton).Checked = True
+                              Op.BtnAceptar.PerformClick()
+                          End Sub)
+            boton.PerformClick()
+        End Using
+        Dim Hechas = Salidas(plantilla)
+        Return If(Hechas.Length > Antes, New XLWorkbook(Hechas.Last()), Nothing)
+    End Function
+End Class
