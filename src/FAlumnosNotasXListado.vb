@@ -42,6 +42,8 @@ Public Class FAlumnosNotasXListado
             Call ArmaParciales()
             CHSoloMisObs.Checked = False
             MGral.NoJodas = False
+            ' The row current on opening is the student that "Agregar Observación" records.
+            DGParciales_SelectionChanged(DGParciales, EventArgs.Empty)
         Catch ex As Exception
             MGral.Menbox(ex.Message)
             MGral.NoJodas = False
