@@ -22,8 +22,8 @@ Public Class NotasTests
     End Sub
 
     ' Presses a key on a control: the control raises its KeyDown, as when the user types.
-    Private Shared Sub Tecla(c As Control, texto As String)
-        c.Text = texto
+    Private Shared Sub Tecla(c As Control, Optional texto As String = Nothing)
+        If texto IsNot Nothing Then c.Text = texto
         c.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(Keys.Enter)})
         Application.DoEvents()
     End Sub
@@ -124,6 +124,80 @@ Public Class NotasTests
             F.Close()
         End Using
         Principal.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub CalificacionesPorCurso_ElProfesorCalificaObservaYExporta()
+        Bd.Ejecuta("INSERT INTO evnevia.profesores (Profesor, DNI) VALUES ('GÓMEZ, Ana', '20111222')")
+        Bd.Ejecuta("INSERT INTO evnevia.horarioanual (AnioLec, IdC, IdM, Division, ProfeACargo) VALUES (@p0, 91, 9103, 'A', 'GÓMEZ, Ana')", Year(Today))
+        Bd.Ejecuta("INSERT INTO evnevia.reinscripcionanual (AnioLec, IdC, LegajoNro, IdM, Condicion, Division) VALUES (@p0, 91, @p1, 9103, 'Regular', 'A'), (@p0, 91, @p2, 9103, 'Regular', 'A')", Year(Today), Ana, Bruno)
+        Bd.Ejecuta("INSERT INTO evnevia.horariomategrupos (AnioLec, IdC, IdM, AnioAca, Grupo, IdPaC) SELECT @p0, 91, 9102, 1, 1, IdP FROM evnevia.profesores", Year(Today))
+        Bd.Ejecuta("INSERT INTO evnevia.reinscripcionanual (AnioLec, IdC, LegajoNro, IdM, Condicion, Grupo) VALUES (@p0, 91, @p1, 9102, 'Regular', 1)", Year(Today), Bruno)
+        Sesion.Entra("PRO", "20111222")
+        Using Ventanas As New Modales(Sub(d)
+                                          Dim Obs = TryCast(d, FObservacionesAgregar)
+                                          If Obs Is Nothing Then Exit Sub
+                                          Obs.RTBObservacion.Text = "Entrega en término"
+                                          Obs.BtnAgregar.PerformClick()
+                                      End Sub)
+            Dim Cursos = CType(Principal.MenuPrincipal.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Calificaciones por curso"), ToolStripMenuItem)
+            ' The menu opening raises DropDownOpening (the main form is not shown here, so no drop-down is drawn).
+            GetType(ToolStripDropDownItem).GetMethod("OnDropDownShow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cursos, {EventArgs.Empty})
+            Assert.Equal("Prof. Prueba - Pedagogía - Grupo 1|Prof. Prueba - Didáctica II - División A", String.Join("|", Cursos.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text)))
+            Cursos.DropDownItems(1).PerformClick()
+            Application.DoEvents()
+            Dim F = Application.OpenForms.OfType(Of FAlumnosNotasXListado).Single()
+            Assert.Equal("Curso: A", F.LBCurso.Text)
+            Dim G = F.DGParciales
+            Assert.Equal("ÁLVAREZ, Ana|BENÍTEZ, Bruno", String.Join("|", G.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ApyNom").Value)))
+
+            ' The first student (the current row on opening) gets an observation.
+            F.BtnAgregarObservacion.PerformClick()
+            Application.DoEvents()
+            Assert.Equal(Ana, CLng(Bd.Valor("SELECT LegajoNro FROM evnevia.hisobsalu WHERE IdM = 9103 AND IdP = @p0 AND Observacion = 'Entrega en término'", IdP)))
+            Assert.Equal("GÓMEZ, Ana", F.DGObservaciones.Rows(0).Cells("Profesor").Value)
+            F.DGObservaciones.CurrentCell = F.DGObservaciones.Rows(0).Cells("Fecha")
+            Tecla(F.DGObservaciones)
+            Dim Ver = Application.OpenForms.OfType(Of FObservacionesVer).Single()
+            Assert.Equal("Entrega en término", Ver.RTBObservacion.Text)
+            Ver.Close()
+
+            ' Term marks: a number gives its letter; A and A pass the coursework, with the prerequisite's final still owed.
+            Califica(G, 0, "Cuatri1", "8")
+            Assert.Equal("8 A 3", String.Join(" ", Nota(Ana, 9103, "Cuatri1"), Nota(Ana, 9103, "Cuatri1Aprob"), Nota(Ana, 9103, "Situacion")))
+            Califica(G, 0, "Cuatri2Aprob", "a")
+            Assert.Equal("A True 6", String.Join(" ", Nota(Ana, 9103, "Cuatri2Aprob"), Nota(Ana, 9103, "CursadaAprobada"), Nota(Ana, 9103, "Situacion")))
+            Assert.Equal("Adeuda Previas", G.Rows(0).Cells("Situacion").Value)
+
+            Dim Antes = Salidas("Libro").Length
+            F.BtnAExcel.PerformClick()
+            Using Libro As New XLWorkbook(Salidas("Libro").Skip(Antes).Single())
+                Dim H = Libro.Worksheet(1)
+                ' (Mono's clipboard copy also carries the hidden columns, so the columns are not checked one by one.)
+                Assert.Equal("Profesor/a: GÓMEZ, Ana|Materia: Didáctica II", H.Cell("A1").Value & "|" & H.Cell("C1").Value)
+                Assert.Contains("ÁLVAREZ, Ana|40111222|" & Year(Today) & "|A|8|A|", String.Join("|", H.Row(3).CellsUsed().Select(Function(c) c.GetString())))
+                Assert.Contains("BENÍTEZ, Bruno|40333444|", String.Join("|", H.Row(4).CellsUsed().Select(Function(c) c.GetString())))
+            End Using
+
+            ' A group of the teacher's (horariomategrupos) opens the same sheet by group.
+            GetType(ToolStripDropDownItem).GetMethod("OnDropDownShow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cursos, {EventArgs.Empty})
+            Cursos.DropDownItems(0).PerformClick()
+            Application.DoEvents()
+            F = Application.OpenForms.OfType(Of FAlumnosNotasXListado).Single()
+            Assert.Equal("Grupo: 1|Materia: Pedagogía|BENÍTEZ, Bruno", F.LBGrupo.Text & "|" & F.LBMateria.Text & "|" & String.Join("|", F.DGParciales.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ApyNom").Value)))
+            Assert.Equal("", Ventanas.Todo)
+            F.Close()
+        End Using
+        Principal.Dispose()
+    End Sub
+
+    ' Types a value into a cell of the sheet and leaves it: the grid raises CellEndEdit.
+    Private Shared Sub Califica(g As DataGridView, fila As Integer, columna As String, valor As String)
+        g.CurrentCell = g.Rows(fila).Cells(columna)
+        g.BeginEdit(True)
+        g.EditingControl.Text = valor
+        g.EndEdit()
+        Application.DoEvents()
     End Sub
 
     ' Clicks the form's certificate button, answers EMisOptions with the given choice and opens the workbook the
