@@ -701,7 +701,7 @@ Public Class FAlumUserMisNotas
                     ' OCHO 25/100, and 10.00 gives DIEZ 00/100. A leading 1 is taken as 10, which
                     ' holds because only grades above 3 are listed. The Mid offsets assume exactly
                     ' one separator character.
-                    MiStr = .Range("D74:D74").Value
+                    MiStr = Format(.Range("D74:D74").Value, "0.00")
 
                     If Strings.Left(MiStr, 1) = "1" Then
                         MiDefiCuatri = Strings.Left(MiStr, 2)
