@@ -191,6 +191,53 @@ Public Class NotasTests
         Principal.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub MisCalificaciones_ElAlumnoVeSusNotasEImprimeSusConstancias()
+        Bd.Ejecuta("UPDATE evnevia.notas SET FinalNota = 9, NotaDefinitiva = 9, FinalFecha = @p1, CursadaAprobada = 1, Situacion = 7 WHERE LegajoNro = @p0 AND IdM = 9101", Ana, New Date(2025, 12, 10))
+        Bd.Ejecuta("UPDATE evnevia.notas SET AprobadoPor = 'Equivalencia', AprobadoPorNota = 8, NotaDefinitiva = 8, CursadaAprobada = 1, Situacion = 7 WHERE LegajoNro = @p0 AND IdM = 9102", Ana)
+        Sesion.Entra("ALU", "40111222")
+        Using Ventanas As New Modales()
+            Dim F = Abre(Of FAlumUserMisNotas)("Mis calificaciones")
+            Assert.Equal("40111222|Prof. Prueba|ÁLVAREZ, Ana|2-15", String.Join("|", F.LBDNI.Text, F.TxCarrera.Text, F.TxAlumnoActivo.Text, F.TxMatrizLibroFolio.Text))
+            Assert.Equal("Aprobada|Aprobada|No Habilitada", String.Join("|", F.DG1.Rows(0).Cells("Habilitacion").Value, F.DG1.Rows(1).Cells("Habilitacion").Value, F.DG2.Rows(0).Cells("Habilitacion").Value))
+            Assert.Equal(Color.Blue, F.DG1.Rows(0).Cells("Habilitacion").Style.BackColor)
+            F.DG2.CurrentCell = F.DG2.Rows(0).Cells("Nombre")
+            F.DG1.CurrentCell = F.DG1.Rows(0).Cells("Nombre")
+            Application.DoEvents()
+            Assert.Equal("Didáctica I|9|10/12/2025|Aprobada|Did II", String.Join("|", F.TxMateriaActiva.Text, F.TxFinalNota.Text, F.TxFinalFecha.Text, F.TxSitAcademica.Text, F.CBImpactaEn.Text))
+
+            Using Libro = Imprime(F.BtnConstancias, "RB1", "ConstMatApro2018")
+                Dim H = Libro.Worksheet(1)
+                Assert.Equal("ÁLVAREZ, Ana|40111222|Prof. Prueba|3|2|1|66,66", String.Join("|", H.Cell("B2").Value, H.Cell("C3").Value, H.Cell("D5").Value, H.Cell("D6").Value, H.Cell("D7").Value, H.Cell("D8").Value, H.Cell("F9").Value))
+            End Using
+            ' The template averages the grades in D74; the words beside it are made from that average.
+            Using Libro = Imprime(F.BtnConstancias, "RB2", "AnaliticoParcialCUE")
+                Dim H = Libro.Worksheet(1)
+                Assert.Contains("Nº 40111222 ", H.Cell("A13").GetString())
+                Assert.Equal("1ro.|Didáctica I|10/12/2025|9|Pedagogía|Equivalencia|8", String.Join("|", H.Cell("A22").Value, H.Cell("B22").Value, H.Cell("C22").Value, H.Cell("D22").Value, H.Cell("B23").Value, H.Cell("C23").Value, H.Cell("D23").Value))
+                Assert.Equal("8,5|OCHO 50/100", H.Cell("D74").Value & "|" & H.Cell("E74").Value)
+            End Using
+            Assert.Null(Imprime(F.BtnConstancias, "", "AnaliticoParcialCUE"))
+            Assert.Equal("", Ventanas.Todo)
+            F.Close()
+        End Using
+        Principal.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub MisInscripciones_ElAlumnoVeSusReinscripciones()
+        Bd.Ejecuta("INSERT INTO evnevia.reinscripcionanual (AnioLec, IdC, LegajoNro, IdM, Condicion, Fecha, Convalidada, Denegada, Usuario) VALUES (@p0, 91, @p1, 9103, 'Regular', @p3, 1, 0, 'Bedelía'), (@p0, 91, @p1, 9102, 'Libre', @p4, 0, 1, 'Bedelía'), (@p0, 91, @p2, 9101, 'Regular', @p3, 0, 0, '')", Year(Today), Ana, Bruno, Today.AddDays(-2), Today.AddDays(-1))
+        Sesion.Entra("ALU", "40111222")
+        Using Ventanas As New Modales()
+            Dim F = Abre(Of FAlumUserInscripcionesEstados)("Mis inscripciones")
+            Assert.Equal(Year(Today) & "|40111222|Prof. Prueba|ÁLVAREZ, Ana", String.Join("|", F.LBAnioLectivo.Text, F.LBDNI.Text, F.TxCarrera.Text, F.TxAlumnoActivo.Text))
+            Assert.Equal("Didáctica II Regular True False|Pedagogía Libre False True", String.Join("|", F.DGReInscripcionAnual.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells("Nombre").Value, r.Cells("Condicion").Value, r.Cells("Convalidada").Value, r.Cells("Denegada").Value))))
+            Assert.Equal("", Ventanas.Todo)
+            F.Close()
+        End Using
+        Principal.Dispose()
+    End Sub
+
     ' Types a value into a cell of the sheet and leaves it: the grid raises CellEndEdit.
     Private Shared Sub Califica(g As DataGridView, fila As Integer, columna As String, valor As String)
         g.CurrentCell = g.Rows(fila).Cells(columna)
