@@ -274,7 +274,7 @@ Partial Public Class FAlumnosNotasLMatriz
             End If
 
             ' The course counts as completed only when both terms are "A". A blank year is stored
-            ' as 0 so that the CLng below has a number to convert.
+            ' as 0 (no year).
             If CursAcu1 = "A" AndAlso CursAcu2 = "A" Then
                 PorCantidad = 1
                 If IsDBNull(TxAnioCursada.Text) Or TxAnioCursada.Text = "" Then
