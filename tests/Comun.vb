@@ -88,6 +88,11 @@ End Module
 Friend Module Sesion
     Friend Principal As FPrincipal
 
+    ' Every item of the main menu, in each of its groups.
+    Friend Function Opciones() As IEnumerable(Of ToolStripItem)
+        Return Principal.MenuPrincipal.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(g) g.DropDownItems.Cast(Of ToolStripItem))
+    End Function
+
     Friend Sub Inicia()
         Principal = New FPrincipal
         Principal.Inicio()

@@ -263,7 +263,7 @@ Public Class CursosTests
 
     ' Opens a form through the start's menu, as a user does.
     Private Function Abre(Of T As Form)() As T
-        Principal.MenuPrincipal.Items.Cast(Of ToolStripItem).First(Function(i) CStr(i.Tag) = GetType(T).Name).PerformClick()
+        Sesion.Opciones().First(Function(i) CStr(i.Tag) = GetType(T).Name).PerformClick()
         Application.DoEvents()
         Return Application.OpenForms.OfType(Of T).Single()
     End Function

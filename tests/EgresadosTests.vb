@@ -29,7 +29,7 @@ Public Class EgresadosTests
     End Sub
 
     Private Shared Function Abre(nombre As String) As Form
-        Sesion.Principal.MenuPrincipal.Items.Cast(Of ToolStripItem).First(Function(i) CStr(i.Tag) = nombre).PerformClick()
+        Sesion.Opciones().First(Function(i) CStr(i.Tag) = nombre).PerformClick()
         Application.DoEvents()
         Return Application.OpenForms.Cast(Of Form).First(Function(f) f.Name = nombre)
     End Function

@@ -49,7 +49,7 @@ Public Class NotasTests
     End Function
 
     Private Shared Function Abre(Of T As Form)(menu As String) As T
-        Dim Item = Principal.MenuPrincipal.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = menu)
+        Dim Item = Sesion.Opciones().First(Function(i) i.Text = menu)
         Item.PerformClick()
         Application.DoEvents()
         Return Application.OpenForms.OfType(Of T).Single()
@@ -140,7 +140,7 @@ Public Class NotasTests
                                           Obs.RTBObservacion.Text = "Entrega en término"
                                           Obs.BtnAgregar.PerformClick()
                                       End Sub)
-            Dim Cursos = CType(Principal.MenuPrincipal.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Calificaciones por curso"), ToolStripMenuItem)
+            Dim Cursos = CType(Sesion.Opciones().First(Function(i) i.Text = "Calificaciones por curso"), ToolStripMenuItem)
             ' The menu opening raises DropDownOpening (the main form is not shown here, so no drop-down is drawn).
             GetType(ToolStripDropDownItem).GetMethod("OnDropDownShow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cursos, {EventArgs.Empty})
             Assert.Equal("Prof. Prueba - Pedagogía - Grupo 1|Prof. Prueba - Didáctica II - División A", String.Join("|", Cursos.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text)))

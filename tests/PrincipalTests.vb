@@ -24,7 +24,7 @@ Public Class PrincipalTests
         Assert.Equal("Prof. Inglés", Carrera)
         Assert.Equal(30L, QMaterias)
         Assert.Equal(New String() {"FAlumUserMisDatos", "FAlumUserMisNotas", "FAlumUserInscripcionesEstados"},
-                     Opciones().Select(Function(i) CStr(i.Tag)).ToArray())
+                     Sesion.Opciones().Select(Function(i) CStr(i.Tag)).ToArray())
         Principal.Dispose()
 
         Sesion.Entra("DIR", "25333444")
@@ -37,7 +37,7 @@ Public Class PrincipalTests
     Public Sub Menu_AbreCadaFormularioSinError()
         Sesion.Entra("DES", "25333445")
         Using Ventanas As New Modales(Sub(f) f.Close())
-            For Each Item As ToolStripItem In Opciones().Where(Function(i) i.Tag IsNot Nothing)
+            For Each Item As ToolStripItem In Sesion.Opciones().Where(Function(i) i.Tag IsNot Nothing)
                 Item.PerformClick()
                 Application.DoEvents()
                 Dim Abierto = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = CStr(Item.Tag))
@@ -49,10 +49,6 @@ Public Class PrincipalTests
         End Using
         Principal.Dispose()
     End Sub
-
-    Private Function Opciones() As IEnumerable(Of ToolStripItem)
-        Return Principal.MenuPrincipal.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(g) g.DropDownItems.Cast(Of ToolStripItem))
-    End Function
 
     <Fact>
     Public Sub Recursos_CadaFormularioQueLosLeeSeConstruye()
