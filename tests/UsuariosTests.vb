@@ -40,7 +40,7 @@ Public Class UsuariosTests
     End Function
 
     Private Shared Function AbreDelMenu(nombre As String) As Form
-        Principal.MenuPrincipal.Items.Cast(Of ToolStripItem).First(Function(i) CStr(i.Tag) = nombre).PerformClick()
+        Sesion.Opciones().First(Function(i) CStr(i.Tag) = nombre).PerformClick()
         Application.DoEvents()
         Return Application.OpenForms.Cast(Of Form).First(Function(f) f.GetType().Name = nombre)
     End Function
