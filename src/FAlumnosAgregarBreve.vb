@@ -54,7 +54,7 @@ Public Class FAlumnosAgregarBreve
                     .DisplayMember = "DenomInter"
                     ' The text is cleared so that no program looks selected until the user picks
                     ' one.
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -242,7 +242,7 @@ Public Class FAlumnosAgregarBreve
             ' The fields are cleared under NoJodas so that emptying the program list does not
             ' start a new check.
             NoJodas = True
-            CBCarreras.Text = ""
+            CBCarreras.SelectedIndex = -1
             MEvnevia.IdC = 0
             MEvnevia.LegajoNro = 0
             TxDNI.Text = ""

@@ -61,7 +61,7 @@ Public Class FAlumnosNuevaCohorte
                     .DataSource = TXCarreras
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If

@@ -47,7 +47,7 @@ Public Class FAlumnosReinscripAnual
                     .DisplayMember = "Carrera"
                     ' Text is blanked after binding so the first career is not shown as chosen.
                     ' The drop-down is twice the box width so long names fit.
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -106,7 +106,7 @@ Public Class FAlumnosReinscripAnual
                         .DataSource = TdA
                         .ValueMember = "LegajoNro"
                         .DisplayMember = "ApyNom"
-                        .Text = ""
+                        .SelectedIndex = -1
                         .DropDownWidth = .Width * 2
                         .SelectedText = ""
                     End If

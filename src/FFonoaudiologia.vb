@@ -100,7 +100,7 @@ Partial Public Class FFonoaudiologia
                     .DisplayMember = "DenomInter"
                     ' Binding selects the first row, so the text is cleared to show no programme
                     ' as chosen.
-                    .Text = ""
+                    .SelectedIndex = -1
                     ' The drop-down is twice the box width so long programme names fit, e.g. a 150
                     ' px box opens a 300 px list.
                     .DropDownWidth = .Width * 2
@@ -115,7 +115,7 @@ Partial Public Class FFonoaudiologia
                     .DataSource = tablacarrera
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -144,7 +144,7 @@ Partial Public Class FFonoaudiologia
                         .DataSource = tablacarrera
                         .ValueMember = "Cohorte"
                         .DisplayMember = "Cohorte"
-                        .Text = ""
+                        .SelectedIndex = -1
                         .SelectedText = ""
                     End If
 
@@ -170,8 +170,8 @@ Partial Public Class FFonoaudiologia
             NoJodas = True
             ' All five filters are blanked before the list is rebuilt, so ArmaAlumnos sees no
             ' filter at all.
-            CBCarreras.Text = ""
-            CBCohortes.Text = ""
+            CBCarreras.SelectedIndex = -1
+            CBCohortes.SelectedIndex = -1
             TxFilApYNom.Text = ""
             TxFilDocumento.Text = ""
             TxFilLegajo.Text = ""
