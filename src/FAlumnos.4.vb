@@ -363,21 +363,10 @@ Partial Public Class FAlumnos
             PicFoto.ImageLocation = OFD.FileName
             PicFoto.SizeMode = PictureBoxSizeMode.StretchImage
             RutaFotoOrigen = OFD.FileName
-            ' The target name is the legajo label plus the chosen file's extension. For example,
-            ' "foto.jpg" with legajo 123 gives "123.jpg". Nothing is written until BtnGuardaFoto
+            ' The target name is LegajoCarrera plus ".png", the name TomaDatosAlumnos downloads; the
+            ' picture box reads a jpg under that name too. Nothing is written until BtnGuardaFoto
             ' is clicked.
-            FotoDestino = LBLegajo.Text
-            MiStr = RutaFotoOrigen
-            ' InStr only tests whether the path has any dot. Without one, FotoDestino is the
-            ' legajo text with no extension.
-            If Not InStr(MiStr, ".") = 0 Then
-                K = InStr(MiStr, ".")
-                ' This takes Len - (last dot - 1) characters from the right, which is the
-                ' extension including its dot. For "a.b.png" that is 7 - 3 = 4 characters, giving
-                ' ".png".
-                MiBox = Strings.Right(MiStr, Len((MiStr)) - (InStrRev(MiStr, ".") - 1))
-                FotoDestino = "" & FotoDestino & "" & MiBox & ""
-            End If
+            FotoDestino = LegajoCarrera & ".png"
         End If
     End Sub
 

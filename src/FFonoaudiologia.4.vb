@@ -344,18 +344,10 @@ Partial Public Class FFonoaudiologia
             PicFoto.ImageLocation = OPF.FileName
             PicFoto.SizeMode = PictureBoxSizeMode.StretchImage
             RutaFotoOrigen = OPF.FileName
-            ' The target name is rebuilt from LBLegajo on every pick, so the saved photo is named
-            ' after the student's file number.
-            FotoDestino = LBLegajo.Text
-            MiStr = RutaFotoOrigen
-            ' This keeps the extension with its dot. For "C:\f\a.jpg" (length 10, dot at 7), Right
-            ' takes 4 characters, ".jpg", and the target becomes the LBLegajo text plus ".jpg". A
-            ' name without a dot leaves the target as the bare LBLegajo text.
-            If InStrRev(MiStr, ".") <> 0 Then
-                K = InStrRev(MiStr, ".")
-                MiBox = Strings.Right(MiStr, Len(MiStr) - (InStrRev(MiStr, ".") - 1))
-                FotoDestino = "" + FotoDestino + "" + MiBox + ""
-            End If
+            ' The target name is LegajoCarrera plus ".png", the name TomaDatosAlumnos downloads; the
+            ' picture box reads a jpg under that name too. Nothing is written until BtnGuardaFoto
+            ' is clicked.
+            FotoDestino = LegajoCarrera & ".png"
         End If
     End Sub
     Private Sub BtnGuardaFoto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGuardaFoto.Click

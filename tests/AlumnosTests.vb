@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 Imports System.Reflection
 
@@ -103,6 +104,29 @@ Public Class AlumnosTests
             Assert.Equal("Belgrano 12", F.TxDomicilio.Text)
             Assert.Equal("04/05/2000", F.TxFechaNacimiento.Text)
             Assert.Equal("30222222", F.TxNroDocumento.Text)
+            Assert.Equal("", Ventanas.Todo)
+        End Using
+    End Sub
+
+    ' Issue 5: a jpg chosen for a student goes up to the FTP server and comes back down when the file is shown.
+    <Fact>
+    Public Sub FAlumnos_FotoSubeYBajaPorFtp()
+        Carrera(1, "ENF")
+        Alumno(1, 7, "30111111", "PEREZ, Ana")
+        Dim Jpg = Path.Combine(Path.GetTempPath(), "foto-alumno.jpg")
+        Using B As New Bitmap(8, 8)
+            B.Save(Jpg, Imaging.ImageFormat.Jpeg)
+        End Using
+        Using Ventanas As New Modales(Sub(f) EligeArchivo(f, Jpg))
+            Dim F = Menu(Of FAlumnos)("Alumnos")
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            F.BtnAgregarFoto.PerformClick()
+            F.BtnGuardaFoto.PerformClick()
+            Assert.Equal(True, Bd.Valor("SELECT Foto FROM evnevia.alumnos WHERE DNI = '30111111'"))
+            F.PicFoto.ImageLocation = Nothing
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            Assert.Equal(File.ReadAllBytes(Jpg), File.ReadAllBytes(F.PicFoto.ImageLocation))
+            Assert.EndsWith("ENF00007.png", F.PicFoto.ImageLocation)
             Assert.Equal("", Ventanas.Todo)
         End Using
     End Sub
