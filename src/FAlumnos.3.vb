@@ -347,9 +347,9 @@ Partial Public Class FAlumnos
                 TxNroDocumento.Text = MGral.MiBox
                 MGral.NoJodas = False
             End If
-            ' An empty result from ChequeaDNI skips the identity check, and the number is saved as
-            ' it stands.
-            If MGral.MiStr <> "" Then
+            ' A non-empty number goes through the identity check (a DNI already in this career is
+            ' refused); an empty one is saved as it stands.
+            If TxNroDocumento.Text <> "" Then
                 ' On a failed identity check the text goes back to the value held at focus time,
                 ' and nothing is written.
                 If Not MEvnevia.ChequeaIdentidad(False, TxApellidoyNombres.Text, MEvnevia.IdC, TxCodCarrera.Text, TxNroDocumento.Text) Then

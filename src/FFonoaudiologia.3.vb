@@ -376,9 +376,9 @@ Partial Public Class FFonoaudiologia
                 TxNroDocumento.Text = MGral.MiBox
                 MGral.NoJodas = False
             End If
-            ' When ChequeaDNI returns an empty string, the identity check is skipped and the
-            ' number is saved as typed.
-            If MGral.MiStr <> "" Then
+            ' A non-empty number goes through the identity check (a DNI already in this career is
+            ' refused); an empty one is saved as it stands.
+            If TxNroDocumento.Text <> "" Then
                 ' A rejected identity puts back the number held on focus and saves nothing.
                 If Not MEvnevia.ChequeaIdentidad(False, TxApellidoyNombres.Text, MEvnevia.IdC, TxCodCarrera.Text, TxNroDocumento.Text) Then
                     MGral.NoJodas = True

@@ -72,6 +72,35 @@ Public Class AlumnosTests
         CType(Campo("openSaveButton"), Button).PerformClick()
     End Sub
 
+    ' Like Modales, but answers Yes to the message boxes ("¿Desea continuar?") and keeps their texts.
+    Private NotInheritable Class ConSi
+        Implements IDisposable
+        Friend ReadOnly Textos As New List(Of String)
+        Private ReadOnly Atiende As Action(Of Form)
+        Private ReadOnly Reloj As New Timer With {.Interval = 150}
+
+        Friend Sub New(Optional atiende As Action(Of Form) = Nothing)
+            Me.Atiende = atiende
+            AddHandler Reloj.Tick, AddressOf Revisa
+            Reloj.Start()
+        End Sub
+
+        Private Sub Revisa(sender As Object, e As EventArgs)
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If f.GetType().Name = "MessageBoxForm" Then
+                    Textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                    f.DialogResult = DialogResult.Yes
+                ElseIf f.Modal AndAlso f.Visible AndAlso Atiende IsNot Nothing Then
+                    Atiende(f)
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Reloj.Dispose()
+        End Sub
+    End Class
+
     Private Shared Function Celdas(grilla As DataGridView, columna As String) As List(Of String)
         Return grilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(columna).Value & "")).ToList()
     End Function
@@ -128,6 +157,107 @@ Public Class AlumnosTests
             Assert.Equal(File.ReadAllBytes(Jpg), File.ReadAllBytes(F.PicFoto.ImageLocation))
             Assert.EndsWith("ENF00007.png", F.PicFoto.ImageLocation)
             Assert.Equal("", Ventanas.Todo)
+        End Using
+    End Sub
+
+    ' Edit in place: each field is saved on leaving it; the cohort and birth-year ranges and a DNI already in
+    ' the career are refused; below PerfilNro 30 nothing can be edited.
+    <Fact>
+    Public Sub FAlumnos_EditaAlSalirDelCampo()
+        Carrera(1, "ENF")
+        Alumno(1, 1, "30111111", "PEREZ, Ana")
+        Alumno(1, 2, "30222222", "GOMEZ, Luis")
+        Dim Fila = Function() Bd.Filas("SELECT Domicilio, Cohorte, DATE_FORMAT(NacFecha, '%d/%m/%Y') AS NacFecha, Edad, DNI FROM evnevia.alumnos WHERE LegajoNro = 10100002").Rows(0)
+        Using Ventanas As New Modales()
+            Dim F = Menu(Of FAlumnos)("Alumnos")
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            F.BtnModificar.PerformClick()
+            Escribe(F.TxDomicilio, "Mitre 300")
+            Assert.Equal("Mitre 300", Fila()("Domicilio"))
+            For Each Malo In {"1993", CStr(Anio + 1)}
+                Escribe(F.TxCohorte, Malo)
+                Assert.Equal("2020", F.TxCohorte.Text)
+            Next
+            Escribe(F.TxCohorte, "2021")
+            Assert.Equal(2021, Fila()("Cohorte"))
+            Assert.Equal("2021", CStr(F.DGAlumnos.Rows(0).Cells("Cohorte").Value))
+            For Each Malo In {"01/01/" & (Anio - 14), "31/12/" & (Anio - 71)}
+                Escribe(F.TxFechaNacimiento, Malo)
+                Assert.Equal("", F.TxFechaNacimiento.Text)
+            Next
+            Escribe(F.TxFechaNacimiento, "15/03/" & (Anio - 20))
+            Assert.Equal("15/03/" & (Anio - 20), Fila()("NacFecha"))
+            Assert.InRange(CInt(Fila()("Edad")), 19, 20)
+            Escribe(F.TxNroDocumento, "30111111")
+            Assert.Equal("30222222", Fila()("DNI"))
+            Assert.Contains("Año fuera de rango (1994-" & Anio & ").", Ventanas.Todo)
+            Assert.Contains("Año fuera de rango (" & (Anio - 15) & "-" & (Anio - 70) & ").", Ventanas.Todo)
+            Assert.Contains("Ya está registrado el Nro. de Documento 30111111", Ventanas.Todo)
+            F.Close()
+        End Using
+        Bd.Ejecuta("DELETE FROM evnevia.profesores WHERE DNI = '20300500'")
+        Bd.Ejecuta("INSERT INTO evnevia.profesores (Profesor, DNI) VALUES ('PRUEBA, Profe', '20300500')")
+        Sesion.Entra("PRO", "20300500")
+        Using New Modales()
+            Dim F = Menu(Of FAlumnos)("Alumnos")
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            Assert.False(F.BtnModificar.Visible)
+            Escribe(F.TxDomicilio, "Otra 1")
+            Assert.Equal("Mitre 300", Fila()("Domicilio"))
+        End Using
+    End Sub
+
+    ' Change of career (new LegajoCarrera) and the graduation date, refused while a subject is not passed.
+    <Fact>
+    Public Sub FAlumnos_CambiaCarreraYFechaDeEgreso()
+        Carrera(1, "ENF") : Carrera(2, "PMA")
+        Dim Legajo = Alumno(1, 4, "30111111", "PEREZ, Ana")
+        Dim Fila = Function() Bd.Filas("SELECT IdC, LegajoCarrera, DATE_FORMAT(FechaEgreso, '%d/%m/%Y') AS FechaEgreso, Egresado FROM evnevia.alumnos WHERE LegajoNro = @p0", Legajo).Rows(0)
+        Using Ventanas As New Modales()
+            Dim F = Menu(Of FAlumnos)("Alumnos")
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            F.BtnModificar.PerformClick()
+            Evento(F.CBModifCarrera, "OnGotFocus", EventArgs.Empty)
+            F.CBModifCarrera.SelectedValue = 2
+            Application.DoEvents()
+            Assert.Equal(2, Fila()("IdC"))
+            Assert.Equal("PMA00004", Fila()("LegajoCarrera"))
+            Assert.Equal("PMA00004", F.DGAlumnos.Rows(0).Cells("LegajoCarrera").Value)
+            Dim Fecha = "10/12/" & Anio
+            Escribe(F.TxFechaEgreso, Fecha)
+            Assert.IsType(Of DBNull)(Fila()("FechaEgreso"))
+            Assert.Contains("Al menos una materia NO está aprobada.", Ventanas.Todo)
+            Bd.Ejecuta("UPDATE evnevia.notas SET NotaDefinitiva = 8 WHERE LegajoNro = @p0", Legajo)
+            Escribe(F.TxFechaEgreso, Fecha)
+            Assert.Equal(Fecha, Fila()("FechaEgreso"))
+            Assert.Equal(True, Fila()("Egresado"))
+            Assert.True(F.CHEgreso.Checked)
+        End Using
+    End Sub
+
+    ' The three buttons at the foot of the file: delete everywhere, send to graduates, mark inactive.
+    <Fact>
+    Public Sub FAlumnos_EliminaEgresaYDesactiva()
+        Carrera(1, "ENF")
+        Dim Borrado = Alumno(1, 1, "30111111", "ALVAREZ, Ana")
+        Dim Egresado = Alumno(1, 2, "30222222", "BENITEZ, Luis")
+        Dim Inactivo = Alumno(1, 3, "30333333", "CASTRO, Eva")
+        Bd.Ejecuta("UPDATE evnevia.alumnos SET FechaEgreso = '2024-12-10', Egresado = 1 WHERE LegajoNro = @p0", Egresado)
+        Dim Cuenta = Function(tabla As String, legajo As Long) CInt(Bd.Valor("SELECT COUNT(*) FROM evnevia." & tabla & " WHERE LegajoNro = @p0", legajo))
+        Using Ventanas As New ConSi()
+            Dim F = Menu(Of FAlumnos)("Alumnos")
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            F.BtnEliminarAlumno.PerformClick()
+            Assert.Equal({"BENITEZ, Luis", "CASTRO, Eva"}, Celdas(F.DGAlumnos, "ApyNom"))
+            Assert.Equal(0, Cuenta("alumnos", Borrado) + Cuenta("notas", Borrado))
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            F.BtnEnviarAEgresados.PerformClick()
+            Assert.Equal((0, 0, 1, 3), (Cuenta("alumnos", Egresado), Cuenta("notas", Egresado), Cuenta("egresados_datos", Egresado), Cuenta("egresados_notas", Egresado)))
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            F.BtnDesactivarAlumno.PerformClick()
+            Assert.Equal((0, 0, 1, 3), (Cuenta("alumnos", Inactivo), Cuenta("notas", Inactivo), Cuenta("inactivos_datos", Inactivo), Cuenta("inactivos_notas", Inactivo)))
+            Assert.Equal(0, F.DGAlumnos.Rows.Count)
+            Assert.Contains("Se completó la migración. Para acceder a la información entrar por egresados.", Ventanas.Textos)
         End Using
     End Sub
 End Class
