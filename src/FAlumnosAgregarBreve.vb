@@ -207,8 +207,9 @@ Public Class FAlumnosAgregarBreve
             MEvnevia.IdC = CBCarreras.SelectedValue
             MiSeIdt = SelectValorMy("sqeq", "SELECT CodCarrera FROM evnevia.carreras WHERE IdC = " & MEvnevia.IdC & "")
             ' The next number is the highest one already used in this program plus one. It is
-            ' counted per program, not across all students.
+            ' counted per program, not across all students; a program's first one starts its base.
             MEvnevia.LegajoNro = MiMax("evnevia.alumnos WHERE IdC = " & MEvnevia.IdC & "", "LegajoNro") + 1
+            If MEvnevia.LegajoNro = 1 Then MEvnevia.LegajoNro = (MEvnevia.IdC + 100) * 100000 + 1
             ' The file number is taken to carry the program as (IdC + 100) * 100000 plus a serial.
             ' For example, IdC 3 and LegajoNro 10300012 give 10300012 - 10300000 = 12.
             MiLegajoSinCarrera = MEvnevia.LegajoNro - (MEvnevia.IdC + 100) * 100000

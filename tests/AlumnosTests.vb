@@ -101,6 +101,12 @@ Public Class AlumnosTests
         End Sub
     End Class
 
+    ' Runs a dialog's steps from its own message loop, not inside the watcher's timer tick (Mono does not
+    ' tick a busy timer again, so a message box the steps open would never be closed).
+    Private Shared Sub Despues(f As Form, pasos As Action)
+        f.BeginInvoke(New MethodInvoker(Sub() pasos()))
+    End Sub
+
     Private Shared Function Celdas(grilla As DataGridView, columna As String) As List(Of String)
         Return grilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(columna).Value & "")).ToList()
     End Function
@@ -259,5 +265,41 @@ Public Class AlumnosTests
             Assert.Equal(0, F.DGAlumnos.Rows.Count)
             Assert.Contains("Se completó la migración. Para acceder a la información entrar por egresados.", Ventanas.Textos)
         End Using
+    End Sub
+
+    ' Quick add from the students' list: the DNI check, the legajo numbered from the career's base
+    ' ((IdC+100)*100000 + serial), the notas and correleg rows, and a DNI already in the career refused.
+    <Fact>
+    Public Sub AgregarBreve_NumeraLegajoYCreaLaCurricula()
+        Carrera(1, "ENF") : Carrera(2, "PMA")
+        Dim Hecho = False
+        Dim Agrega = Sub(A As FAlumnosAgregarBreve, idc As Integer, dni As String, ape As String, nom As String)
+                         A.CBCarreras.SelectedValue = idc
+                         A.TxDNI.Text = dni : Enter(A.TxDNI)
+                         If ape <> "" Then A.TxApellido.Text = ape : Enter(A.TxApellido) : A.TxNombres.Text = nom : Enter(A.TxNombres)
+                         A.BtnIntegrar.PerformClick()
+                     End Sub
+        Using Ventanas As New Modales(Sub(f)
+                                          Dim A = TryCast(f, FAlumnosAgregarBreve)
+                                          If A Is Nothing OrElse Hecho Then Exit Sub
+                                          Hecho = True
+                                          Despues(A, Sub()
+                                                         Agrega(A, 1, "35000001", "lopez", "ana maria")
+                                                         Agrega(A, 1, "35000002", "ruiz", "juan")
+                                                         Agrega(A, 1, "35000001", "otro", "nombre")
+                                                         Agrega(A, 2, "35000001", "", "")
+                                                         A.BtnCerrar.PerformClick()
+                                                     End Sub)
+                                      End Sub)
+            Dim F = Menu(Of FAlumnos)("Alumnos")
+            F.BtnAgregarAlumno.PerformClick()
+            Assert.Equal(3, F.DGAlumnos.Rows.Count)
+            Assert.Contains("No se admiten duplicados", Ventanas.Todo)
+        End Using
+        Dim Filas = Bd.Filas("SELECT CONCAT_WS(' ', DNI, IdC, LegajoNro, IdLegajo, LegajoCarrera, ApyNom) FROM evnevia.alumnos ORDER BY IdC, LegajoNro").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToList()
+        Assert.Equal({"35000001 1 10100001 1 ENF00001 LOPEZ, Ana Maria", "35000002 1 10100002 2 ENF00002 RUIZ, Juan", "35000001 2 10200001 1 PMA00001 LOPEZ, Ana Maria"}, Filas)
+        Dim Notas = Bd.Filas("SELECT CONCAT(IdM, ':', Situacion) FROM evnevia.notas WHERE LegajoNro = 10100001 ORDER BY IdM").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToList()
+        Assert.Equal({"11:2", "12:2", "13:1"}, Notas)
+        Assert.Equal("13-11", Bd.Valor("SELECT GROUP_CONCAT(CONCAT(IdM, '-', IdMReq)) FROM evnevia.correleg WHERE LegajoNro = 10100001"))
     End Sub
 End Class
