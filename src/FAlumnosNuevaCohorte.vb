@@ -18,6 +18,8 @@ Public Class FAlumnosNuevaCohorte
     Friend QNoDNI As Integer = 0
     Friend ReviseOtraCarrera As String = ""
     Friend QReviseOtraCarrera As Integer = 0
+    ' The IdIng of the last right-clicked applicant, the one ToolEliminar names.
+    Private IdIngEliminar As Long
     Private Sub BtnCerrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCerrar.Click
         Me.Close()
     End Sub
@@ -306,10 +308,10 @@ Public Class FAlumnosNuevaCohorte
         Try
             With DGAspirantes
                 If (e.Button = Windows.Forms.MouseButtons.Right) Then
-                    ' K keeps the IdIng of the right-clicked row, and ToolEliminar_Click deletes
-                    ' by it. A right-click on the header row gives RowIndex -1 and ends in the
+                    ' IdIngEliminar keeps the IdIng of the right-clicked row, and ToolEliminar_Click
+                    ' deletes by it. A right-click on the header row gives RowIndex -1 and ends in the
                     ' Catch.
-                    K = .Rows(e.RowIndex).Cells(0).Value
+                    IdIngEliminar = .Rows(e.RowIndex).Cells(0).Value
                     ToolEliminar.Text = "Eliminar " & .Rows(e.RowIndex).Cells("DNI").Value & "-" & .Rows(e.RowIndex).Cells("Apellido").Value & ", " & .Rows(e.RowIndex).Cells("Nombres").Value & ""
                 End If
             End With
@@ -319,7 +321,7 @@ Public Class FAlumnosNuevaCohorte
     End Sub
     Private Sub ToolEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolEliminar.Click
         Try
-            MiBool = EliW("evnevia.ingresantes", "WHERE IdIng = " & K & "")
+            MiBool = EliW("evnevia.ingresantes", "WHERE IdIng = " & IdIngEliminar & "")
             ArmaAspirantes()
 
         Catch ex As Exception
@@ -557,7 +559,7 @@ Public Class FAlumnosNuevaCohorte
     End Sub
     Private Sub backgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles backgroundWorker1.DoWork
         Dim xDivision As String
-        ' This local K hides the shared K that holds the row chosen for ToolEliminar.
+        ' This local K hides the shared K (MAritmetico).
         Dim K As Long
         Dim RegsAsignados As Long
         Dim xCodCarrera As String

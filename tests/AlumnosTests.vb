@@ -1,6 +1,7 @@
 Imports System.Drawing
 Imports System.IO
 Imports System.Reflection
+Imports ClosedXML.Excel
 
 ' Issue 9: the students' forms, opened from the menu after the program's start, on the real database.
 Public Class AlumnosTests
@@ -301,5 +302,88 @@ Public Class AlumnosTests
         Dim Notas = Bd.Filas("SELECT CONCAT(IdM, ':', Situacion) FROM evnevia.notas WHERE LegajoNro = 10100001 ORDER BY IdM").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToList()
         Assert.Equal({"11:2", "12:2", "13:1"}, Notas)
         Assert.Equal("13-11", Bd.Valor("SELECT GROUP_CONCAT(CONCAT(IdM, '-', IdMReq)) FROM evnevia.correleg WHERE LegajoNro = 10100001"))
+    End Sub
+
+    ' Issues 6 and 7: the applicants' spreadsheet (A-C from row 2 until a blank cell, D the division when the
+    ' career has more than one, else carried on by xDivLegajo) goes into ingresantes, and the report into FMensaje.
+    <Fact>
+    Public Sub NuevaCohorte_ImportaLaPlanillaConInforme()
+        Carrera(3, "TSE", 2)
+        Alumno(3, 1, "42000007", "GOMEZ, Luis")
+        Dim Xlsx = Path.Combine(Path.GetTempPath(), "aspirantes.xlsx")
+        Using Libro As New XLWorkbook()
+            Dim Hoja = Libro.AddWorksheet("Hoja1")
+            Dim Filas = {({"DNI", "Apellido", "Nombres", "División"}),
+                         ({"42000001", "lopez", "maría", "B"}), ({"42000002", "diaz", "juan carlos", ""}),
+                         ({"42000003", "sosa", "eva", "x"}), ({"123", "mal", "dni", ""}), ({"42000001", "lopez", "maría", ""}),
+                         ({"42000007", "gomez", "luis", ""}), ({"", "sin", "dni", ""}), ({"42000009", "tarde", "fila", ""})}
+            For r = 0 To Filas.Length - 1
+                For c = 0 To 3
+                    If r > 0 AndAlso c = 0 AndAlso IsNumeric(Filas(r)(0)) Then Hoja.Cell(r + 1, 1).Value = CLng(Filas(r)(0)) Else Hoja.Cell(r + 1, c + 1).Value = Filas(r)(c)
+                Next
+            Next
+            Libro.SaveAs(Xlsx)
+        End Using
+        Dim Informe = ""
+        Using Ventanas As New ConSi(Sub(f)
+                                        If TypeOf f Is FMensaje Then Informe = CType(f, FMensaje).RichTextBox1.Text : f.Close() Else EligeArchivo(f, Xlsx)
+                                    End Sub)
+            Dim F = Menu(Of FAlumnosNuevaCohorte)("Ingreso nueva cohorte")
+            F.CBCarreras.SelectedValue = 3
+            F.BtnTomarMiListado.PerformClick()
+            Assert.Equal({"DIAZ Juan Carlos A", "LOPEZ María B", "SOSA Eva B"}, Celdas(F.DGAspirantes, "Apellido").Zip(Celdas(F.DGAspirantes, "Nombres"), Function(a, n) a & " " & n).Zip(Celdas(F.DGAspirantes, "Division"), Function(a, d) a & " " & d))
+        End Using
+        Assert.Equal(3L, Bd.Valor("SELECT COUNT(*) FROM evnevia.ingresantes WHERE IdC = 3 AND Cohorte = @p0", Anio))
+        For Each Linea In {"Total en su listado: 6.", "Se han ingresado 3 aspirantes.", "En A: 1", "En B: 2", "DNI con formato inadecuado (no agregados): 1",
+                           "Repeticiones (no agregadas): 1", "Alumnos YA registrados en la carrera (no agregados): 1"}
+            Assert.Contains(Linea, Informe)
+        Next
+    End Sub
+
+    ' Applicants one by one, "Eliminar" from the right-click menu (after an export in between), the list exported to Excel (salidas/), then the
+    ' ticked applicant turned into a student by the background worker, with its notas and first-year enrolment.
+    <Fact>
+    Public Sub NuevaCohorte_UnoAUnoExportaEIngresaLosTildados()
+        Carrera(4, "TEC")
+        Dim Salidas = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "salidas")
+        Dim Antes = If(Directory.Exists(Salidas), Directory.GetFiles(Salidas), {})
+        Dim Clic = Function(fila As Integer) New DataGridViewCellMouseEventArgs(3, fila, 1, 1, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))
+        Using Ventanas As New ConSi()
+            Dim F = Menu(Of FAlumnosNuevaCohorte)("Ingreso nueva cohorte")
+            F.CBCarreras.SelectedValue = 4
+            For Each Asp As String() In {({"43000001", "ruiz", "ana"}), ({"43000002", "vera", "juan"}), ({"43000003", "mora", "eva"})}
+                F.TxDNI.Text = Asp(0) : Enter(F.TxDNI)
+                Enter(F.TxDivision)
+                F.TxApellido.Text = Asp(1) : Enter(F.TxApellido)
+                F.TxNombres.Text = Asp(2) : Enter(F.TxNombres)
+                F.BtnIntegrar.PerformClick()
+            Next
+            Dim G = F.DGAspirantes
+            Assert.Equal({"MORA", "RUIZ", "VERA"}, Celdas(G, "Apellido"))
+            Evento(G, "OnCellMouseDown", Clic(0))
+            Evento(F.PicAExcel, "OnClick", EventArgs.Empty)
+            ' A right-click on the grid's empty area raises no CellMouseDown; the menu still names MORA.
+            Assert.Equal("Eliminar 43000003-MORA, Eva", F.ToolEliminar.Text)
+            F.ToolEliminar.PerformClick()
+            Assert.Equal({"RUIZ", "VERA"}, Celdas(G, "Apellido"))
+            G.CurrentCell = G.Rows(0).Cells("Ingresalo")
+            G.CurrentCell.Value = True
+            Evento(G, "OnCellEndEdit", New DataGridViewCellEventArgs(G.CurrentCell.ColumnIndex, 0))
+            F.BtnIngresarACarrera.PerformClick()
+            Assert.Contains("Se han ingresado en la carrera de Carrera TEC 1 legajos.", Ventanas.Textos)
+        End Using
+        Dim Nuevo = Directory.GetFiles(Salidas).Except(Antes).Single()
+        Using Libro As New XLWorkbook(Nuevo)
+            Dim Fila = Libro.Worksheet(1).Row(3).CellsUsed().Select(Function(c) c.GetString()).ToList()
+            Assert.Equal({"43000003", "MORA", "Eva", "A"}, Fila.Skip(Fila.IndexOf("43000003")).Take(4))
+        End Using
+        Dim Alu = Bd.Filas("SELECT DNI, LegajoNro, LegajoCarrera, Cohorte, DivLegajo FROM evnevia.alumnos").Rows.Cast(Of DataRow).Single()
+        Assert.Equal("43000001", Alu("DNI"))
+        Assert.Equal(104, Alu("LegajoNro") \ 100000)
+        Assert.Equal("TEC" & Strings.Right(CStr(Alu("LegajoNro")), 5), Alu("LegajoCarrera"))
+        Assert.Equal((Anio, "A"), (CInt(Alu("Cohorte")), CStr(Alu("DivLegajo"))))
+        Assert.Equal("41:2:" & Anio & ",42:2:0,43:1:0", Bd.Valor("SELECT GROUP_CONCAT(CONCAT(IdM, ':', Situacion, ':', AnioCursada) ORDER BY IdM) FROM evnevia.notas WHERE LegajoNro = @p0", Alu("LegajoNro")))
+        Assert.Equal("41 Regular", Bd.Valor("SELECT GROUP_CONCAT(CONCAT(IdM, ' ', Condicion)) FROM evnevia.reinscripcionanual WHERE LegajoNro = @p0 AND AnioLec = @p1", Alu("LegajoNro"), Anio))
+        Assert.Equal(2L, Bd.Valor("SELECT COUNT(*) FROM evnevia.ingresantes WHERE IdC = 4"))
     End Sub
 End Class
