@@ -386,4 +386,34 @@ Public Class AlumnosTests
         Assert.Equal("41 Regular", Bd.Valor("SELECT GROUP_CONCAT(CONCAT(IdM, ' ', Condicion)) FROM evnevia.reinscripcionanual WHERE LegajoNro = @p0 AND AnioLec = @p1", Alu("LegajoNro"), Anio))
         Assert.Equal(2L, Bd.Valor("SELECT COUNT(*) FROM evnevia.ingresantes WHERE IdC = 4"))
     End Sub
+
+    ' Annual re-enrolment: subjects ticked Regular or Libre (a subject not enabled, or both ticks on one row,
+    ' refused) are saved in reinscripcionanual and mark notas.AnioCursada with the school year.
+    <Fact>
+    Public Sub ReinscripAnual_GuardaRegularYLibre()
+        Carrera(1, "ENF")
+        Dim Legajo = Alumno(1, 1, "30111111", "PEREZ, Ana")
+        Bd.Ejecuta("UPDATE evnevia.notas SET Situacion = 1 WHERE IdM = 13")
+        Sesion.Entra("SEC", "20300400")
+        Using Ventanas As New Modales()
+            Dim F = Menu(Of FAlumnosReinscripAnual)("Reinscripción anual")
+            F.CBCarreras.SelectedValue = 1
+            F.CBAlumnos.SelectedIndex = 0
+            Application.DoEvents()
+            Dim G = F.DGMaterias
+            Dim Tilda = Sub(fila As Integer, columna As String)
+                            G.CurrentCell = G.Rows(fila).Cells(columna)
+                            G.CurrentCell.Value = True
+                            Evento(G, "OnCellEndEdit", New DataGridViewCellEventArgs(G.CurrentCell.ColumnIndex, fila))
+                        End Sub
+            Tilda(0, "IncripReg") : Tilda(1, "IncripLib") : Tilda(2, "IncripReg") : Tilda(1, "IncripReg")
+            Assert.Equal({"Regular", "Libre"}, Celdas(F.DGAInscribir, "cCondicion"))
+            F.BtnGuardarInscripcion.PerformClick()
+            Assert.Contains("ENF materia 3 no está habilitada para cursar.", Ventanas.Textos)
+            Assert.Contains("Quite la condición de Libre y vuelva a intentarlo.", Ventanas.Textos)
+            Assert.Contains("Se guardaron 2 materias.", Ventanas.Textos)
+        End Using
+        Assert.Equal("11 Regular,12 Libre", Bd.Valor("SELECT GROUP_CONCAT(CONCAT(IdM, ' ', Condicion) ORDER BY IdM) FROM evnevia.reinscripcionanual WHERE LegajoNro = @p0 AND AnioLec = @p1", Legajo, Anio))
+        Assert.Equal("11:" & Anio & ",12:" & Anio & ",13:0", Bd.Valor("SELECT GROUP_CONCAT(CONCAT(IdM, ':', AnioCursada) ORDER BY IdM) FROM evnevia.notas WHERE LegajoNro = @p0", Legajo))
+    End Sub
 End Class
