@@ -108,6 +108,17 @@ Public Class AlumnosTests
         f.BeginInvoke(New MethodInvoker(Sub() pasos()))
     End Sub
 
+    ' Removes a student's photo from the FTP server, so that a photo left by an earlier run cannot answer.
+    Private Shared Sub BorraFoto(nombre As String)
+        Dim Pedido = CType(Net.WebRequest.Create(RutaFotoDestino & nombre), Net.FtpWebRequest)
+        Pedido.Method = Net.WebRequestMethods.Ftp.DeleteFile
+        Pedido.Credentials = New Net.NetworkCredential("usuario.example", "<FTP_PASSWORD>")
+        Try
+            Pedido.GetResponse().Close()
+        Catch ex As Net.WebException
+        End Try
+    End Sub
+
     Private Shared Function Celdas(grilla As DataGridView, columna As String) As List(Of String)
         Return grilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(columna).Value & "")).ToList()
     End Function
@@ -149,6 +160,7 @@ Public Class AlumnosTests
     Public Sub FAlumnos_FotoSubeYBajaPorFtp()
         Carrera(1, "ENF")
         Alumno(1, 7, "30111111", "PEREZ, Ana")
+        BorraFoto("ENF00007.png")
         Dim Jpg = Path.Combine(Path.GetTempPath(), "foto-alumno.jpg")
         Using B As New Bitmap(8, 8)
             B.Save(Jpg, Imaging.ImageFormat.Jpeg)
@@ -415,5 +427,40 @@ Public Class AlumnosTests
         End Using
         Assert.Equal("11 Regular,12 Libre", Bd.Valor("SELECT GROUP_CONCAT(CONCAT(IdM, ' ', Condicion) ORDER BY IdM) FROM evnevia.reinscripcionanual WHERE LegajoNro = @p0 AND AnioLec = @p1", Legajo, Anio))
         Assert.Equal("11:" & Anio & ",12:" & Anio & ",13:0", Bd.Valor("SELECT GROUP_CONCAT(CONCAT(IdM, ':', AnioCursada) ORDER BY IdM) FROM evnevia.notas WHERE LegajoNro = @p0", Legajo))
+    End Sub
+
+    ' FFonoaudiologia, its own copy of the students' file: filter, show, edit in place, photo through its own FTP
+    ' routines, delete.
+    <Fact>
+    Public Sub Fonoaudiologia_FichaFotoEdicionYBaja()
+        Carrera(1, "ENF") : Carrera(2, "PMA")
+        Alumno(1, 8, "30111111", "PEREZ, Ana")
+        Dim Legajo = Alumno(2, 9, "30222222", "GOMEZ, Luis")
+        BorraFoto("PMA00009.png")
+        Dim Jpg = Path.Combine(Path.GetTempPath(), "foto-fono.jpg")
+        Using B As New Bitmap(6, 6)
+            B.Save(Jpg, Imaging.ImageFormat.Jpeg)
+        End Using
+        Using Ventanas As New ConSi(Sub(f) EligeArchivo(f, Jpg))
+            Dim F = Menu(Of FFonoaudiologia)("Fonoaudiología")
+            Assert.Equal(2, F.DGAlumnos.Rows.Count)
+            F.CBCarreras.SelectedValue = 2
+            Assert.Equal({"GOMEZ, Luis"}, Celdas(F.DGAlumnos, "ApyNom"))
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            Assert.Equal("PMA00009", F.LBLegajo.Text)
+            F.BtnModificar.PerformClick()
+            Escribe(F.TxLocalidad, "Viedma")
+            Assert.Equal("Viedma", Bd.Valor("SELECT Localidad FROM evnevia.alumnos WHERE LegajoNro = @p0", Legajo))
+            F.BtnAgregarFoto.PerformClick()
+            F.BtnGuardaFoto.PerformClick()
+            F.PicFoto.ImageLocation = Nothing
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            Assert.Equal(File.ReadAllBytes(Jpg), File.ReadAllBytes(F.PicFoto.ImageLocation))
+            Assert.Empty(Ventanas.Textos)
+            F.BtnEliminarAlumno.PerformClick()
+            Assert.Equal(0L, Bd.Valor("SELECT COUNT(*) FROM evnevia.alumnos WHERE LegajoNro = @p0", Legajo))
+            Assert.Equal(0L, Bd.Valor("SELECT COUNT(*) FROM evnevia.notas WHERE LegajoNro = @p0", Legajo))
+            Assert.Equal({"PEREZ, Ana"}, Celdas(F.DGAlumnos, "ApyNom"))
+        End Using
     End Sub
 End Class
