@@ -463,4 +463,29 @@ Public Class AlumnosTests
             Assert.Equal({"PEREZ, Ana"}, Celdas(F.DGAlumnos, "ApyNom"))
         End Using
     End Sub
+
+    ' FFonoaudiologia's own change of career, graduation date, send to graduates and mark inactive.
+    <Fact>
+    Public Sub Fonoaudiologia_CambiaCarreraEgresaYDesactiva()
+        Carrera(1, "ENF") : Carrera(2, "PMA")
+        Dim Egresado = Alumno(1, 1, "30111111", "ALVAREZ, Ana")
+        Dim Inactivo = Alumno(1, 2, "30222222", "BENITEZ, Luis")
+        Bd.Ejecuta("UPDATE evnevia.notas SET NotaDefinitiva = 7")
+        Dim Cuenta = Function(tabla As String, legajo As Long) CInt(Bd.Valor("SELECT COUNT(*) FROM evnevia." & tabla & " WHERE LegajoNro = @p0", legajo))
+        Using Ventanas As New ConSi()
+            Dim F = Menu(Of FFonoaudiologia)("Fonoaudiología")
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            F.BtnModificar.PerformClick()
+            Evento(F.CBModifCarrera, "OnGotFocus", EventArgs.Empty)
+            F.CBModifCarrera.SelectedValue = 2
+            Escribe(F.TxFechaEgreso, "01/12/" & Anio)
+            Assert.Equal("2 PMA00001 " & Anio & "-12-01 1", Bd.Valor("SELECT CONCAT_WS(' ', IdC, LegajoCarrera, FechaEgreso, Egresado) FROM evnevia.alumnos WHERE LegajoNro = @p0", Egresado))
+            F.BtnEnviarAEgresados.PerformClick()
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
+            F.BtnDesactivarAlumno.PerformClick()
+            Assert.Equal(0, F.DGAlumnos.Rows.Count)
+        End Using
+        Assert.Equal((0, 0, 1, 3), (Cuenta("alumnos", Egresado), Cuenta("notas", Egresado), Cuenta("egresados_datos", Egresado), Cuenta("egresados_notas", Egresado)))
+        Assert.Equal((0, 0, 1, 3), (Cuenta("alumnos", Inactivo), Cuenta("notas", Inactivo), Cuenta("inactivos_datos", Inactivo), Cuenta("inactivos_notas", Inactivo)))
+    End Sub
 End Class
