@@ -151,6 +151,7 @@ Public Class AlumnosTests
             Assert.Equal("Belgrano 12", F.TxDomicilio.Text)
             Assert.Equal("04/05/2000", F.TxFechaNacimiento.Text)
             Assert.Equal("30222222", F.TxNroDocumento.Text)
+            Assert.Equal("Origen del carga: Excel", F.LBOrigen.Text)
             Assert.Equal("", Ventanas.Todo)
         End Using
     End Sub
