@@ -347,9 +347,9 @@ Partial Public Class FAlumnos
                 TxNroDocumento.Text = MGral.MiBox
                 MGral.NoJodas = False
             End If
-            ' An empty result from ChequeaDNI skips the identity check, and the number is saved as
-            ' it stands.
-            If MGral.MiStr <> "" Then
+            ' A non-empty number goes through the identity check (a DNI already in this career is
+            ' refused); an empty one is saved as it stands.
+            If TxNroDocumento.Text <> "" Then
                 ' On a failed identity check the text goes back to the value held at focus time,
                 ' and nothing is written.
                 If Not MEvnevia.ChequeaIdentidad(False, TxApellidoyNombres.Text, MEvnevia.IdC, TxCodCarrera.Text, TxNroDocumento.Text) Then
@@ -383,7 +383,7 @@ Partial Public Class FAlumnos
             ' cleared and the record is left unchanged.
             If Not MEvnevia.ChequeaIdentidad(False, TxApellidoyNombres.Text, CBModifCarrera.SelectedValue, CodCarrera, TxNroDocumento.Text) Then
                 MGral.NoJodas = True
-                CBModifCarrera.Text = ""
+                CBModifCarrera.SelectedIndex = -1
                 CBModifCarrera.SelectedText = ""
                 TxApellidoyNombres.Focus()
                 ' The cursor is reset on this path too, even though the wait cursor is set only
@@ -431,7 +431,7 @@ Partial Public Class FAlumnos
             ' The combo is cleared while NoJodas is set, so the SelectedValueChanged this raises
             ' exits at the first check.
             MGral.NoJodas = True
-            CBModifCarrera.Text = ""
+            CBModifCarrera.SelectedIndex = -1
             CBModifCarrera.SelectedText = ""
             TxApellidoyNombres.Focus()
             Me.Cursor = Cursors.Default
