@@ -102,7 +102,7 @@ Partial Public Class FAlumnosNotasLMatriz
                     .DisplayMember = "DenomInter"
                     ' Blanking the text after binding means no career appears chosen when the
                     ' screen opens.
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -128,7 +128,7 @@ Partial Public Class FAlumnosNotasLMatriz
                         .DataSource = xTa
                         .ValueMember = "LegajoNro"
                         .DisplayMember = "ApyNom"
-                        .Text = ""
+                        .SelectedIndex = -1
                         .DropDownWidth = .Width * 2
                         .SelectedText = ""
                     End If
@@ -151,7 +151,7 @@ Partial Public Class FAlumnosNotasLMatriz
                     .DataSource = xTa
                     .ValueMember = "IdCausa"
                     .DisplayMember = "Causas"
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If

@@ -55,7 +55,7 @@ Partial Public Class FArmadoDeCursos
                     .DisplayMember = "DenomInter"
                     ' Blank the shown text so the user has to make a choice instead of taking the
                     ' first row.
-                    .Text = ""
+                    .SelectedIndex = -1
                     ' Double width so long names are not cut off in the open list.
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
@@ -81,7 +81,7 @@ Partial Public Class FArmadoDeCursos
                     .DataSource = DTCC
                     .ValueMember = "IdM"
                     .DisplayMember = "Nombre"
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If

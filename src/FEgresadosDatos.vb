@@ -80,7 +80,7 @@ Partial Public Class FEgresadosDatos
                     .DataSource = xDTCarreras
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .Text = ""
+                    .SelectedIndex = -1
                     ' The list opens at twice the box width, e.g. a 150-pixel combo gets a
                     ' 300-pixel dropdown, so long program names fit.
                     .DropDownWidth = .Width * 2
@@ -96,7 +96,7 @@ Partial Public Class FEgresadosDatos
                     .DataSource = xDTModifCarreras
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -120,7 +120,7 @@ Partial Public Class FEgresadosDatos
                         .DataSource = xDTCohortes
                         .ValueMember = "Cohorte"
                         .DisplayMember = "Cohorte"
-                        .Text = ""
+                        .SelectedIndex = -1
                         .SelectedText = ""
                     End If
                 End With

@@ -97,7 +97,7 @@ Public Class FEgresadosNotas
                     ' Text and SelectedText are blanked after binding so the box opens empty
                     ' rather than showing the first row. The dropdown is twice as wide so long
                     ' names fit.
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -123,7 +123,7 @@ Public Class FEgresadosNotas
                         .DataSource = miTabla
                         .ValueMember = "LegajoNro"
                         .DisplayMember = "ApyNom"
-                        .Text = ""
+                        .SelectedIndex = -1
                         .DropDownWidth = .Width * 2
                         .SelectedText = ""
                     End If
@@ -150,7 +150,7 @@ Public Class FEgresadosNotas
                     .DataSource = miTabla
                     .ValueMember = "IdCausa"
                     .DisplayMember = "Causas"
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If

@@ -93,7 +93,7 @@ Partial Public Class FHorarioLorveLor2
                 .DataSource = DTCC
                 .ValueMember = "IdC"
                 .DisplayMember = "DenomInter"
-                .Text = ""
+                .SelectedIndex = -1
             End If
         End With
     End Sub

@@ -95,7 +95,7 @@ Partial Public Class FInactivosDatos
                     .DisplayMember = "DenomInter"
                     ' This is cleared after binding so that no career appears chosen and no career
                     ' filter applies until the user picks one.
-                    .Text = ""
+                    .SelectedIndex = -1
                     ' The list is twice the box width so long names fit, e.g. a 150-pixel box
                     ' opens a 300-pixel list.
                     .DropDownWidth = .Width * 2
@@ -113,7 +113,7 @@ Partial Public Class FInactivosDatos
                     .DataSource = oDTab1
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End With
@@ -142,7 +142,7 @@ Partial Public Class FInactivosDatos
                         .DataSource = oDTab
                         .ValueMember = "Cohorte"
                         .DisplayMember = "Cohorte"
-                        .Text = ""
+                        .SelectedIndex = -1
                         .SelectedText = ""
                     End With
                 End If

@@ -104,7 +104,7 @@ Public Class FInactivosNotas
                     .DisplayMember = "DenomInter"
                     ' Text is blanked after binding so no career shows as chosen. IdC is set only
                     ' through the SelectedValueChanged handler.
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -128,7 +128,7 @@ Public Class FInactivosNotas
                         .DataSource = T
                         .ValueMember = "LegajoNro"
                         .DisplayMember = "ApyNom"
-                        .Text = ""
+                        .SelectedIndex = -1
                         .DropDownWidth = .Width * 2
                         .SelectedText = ""
                     End If
@@ -152,7 +152,7 @@ Public Class FInactivosNotas
                     .DataSource = T
                     .ValueMember = "IdCausa"
                     .DisplayMember = "Causas"
-                    .Text = ""
+                    .SelectedIndex = -1
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If

@@ -43,7 +43,7 @@ Public Class AlumnosTests
 
     ' Opens a form from the main menu, as the user does.
     Private Function Menu(Of T As Form)(texto As String) As T
-        Sesion.Principal.MenuPrincipal.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = texto).PerformClick()
+        Sesion.Opciones().First(Function(i) i.Text = texto).PerformClick()
         Application.DoEvents()
         Return Application.OpenForms.OfType(Of T).Single()
     End Function
