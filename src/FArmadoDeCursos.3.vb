@@ -28,6 +28,16 @@ Partial Public Class FArmadoDeCursos
         End Try
     End Sub
 
+    ' The student's notas row of the subject follows the new division, as with Ctrl+A/B/C.
+    Private Sub DivisionEnNotas(ByVal xDiv As String)
+        MConexiones.ConectarMy()
+        Dim Cmd As New MySql.Data.MySqlClient.MySqlCommand("UPDATE evnevia.notas SET Division = @Div WHERE IdM = @IdM AND LegajoNro = (SELECT LegajoNro FROM evnevia.reinscripcionanual WHERE IdR = @IdR)", MConexiones.CxEvnevia)
+        Cmd.Parameters.AddWithValue("@Div", xDiv)
+        Cmd.Parameters.AddWithValue("@IdM", MEvnevia.IdM)
+        Cmd.Parameters.AddWithValue("@IdR", MEvnevia.IdR)
+        Cmd.ExecuteNonQuery()
+    End Sub
+
     Private Sub ToolADivA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolADivA.Click
         Try
 
@@ -44,7 +54,7 @@ Partial Public Class FArmadoDeCursos
             ' The division changes here and in notas, as Ctrl+A/B/C does; the student's group and
             ' standing stay as they were.
             MGral.MiBool = MUpD.UpWGral("evnevia.reinscripcionanual", "Division='A'", "WHERE IdR = " & MEvnevia.IdR & "")
-            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "Division='A'", "WHERE IdM = " & MEvnevia.IdM & " AND LegajoNro = (SELECT LegajoNro FROM evnevia.reinscripcionanual WHERE IdR = " & MEvnevia.IdR & ")")
+            DivisionEnNotas("A")
 
             ' The reload moves the student into the grid for the new division.
             MuestraCursos()
@@ -68,7 +78,7 @@ Partial Public Class FArmadoDeCursos
 
 
             MGral.MiBool = MUpD.UpWGral("evnevia.reinscripcionanual", "Division='B'", "WHERE IdR = " & MEvnevia.IdR & "")
-            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "Division='B'", "WHERE IdM = " & MEvnevia.IdM & " AND LegajoNro = (SELECT LegajoNro FROM evnevia.reinscripcionanual WHERE IdR = " & MEvnevia.IdR & ")")
+            DivisionEnNotas("B")
 
             MuestraCursos()
         Catch ex As Exception
@@ -90,7 +100,7 @@ Partial Public Class FArmadoDeCursos
 
 
             MGral.MiBool = MUpD.UpWGral("evnevia.reinscripcionanual", "Division='C'", "WHERE IdR = " & MEvnevia.IdR & "")
-            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "Division='C'", "WHERE IdM = " & MEvnevia.IdM & " AND LegajoNro = (SELECT LegajoNro FROM evnevia.reinscripcionanual WHERE IdR = " & MEvnevia.IdR & ")")
+            DivisionEnNotas("C")
 
             MuestraCursos()
         Catch ex As Exception
