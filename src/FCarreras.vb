@@ -34,8 +34,6 @@ Public Class FCarreras
             ' The fields are cleared while NoJodas is already True, so unchecking
             ' CHConFonoaudiologia does not write FonoSI back.
             LimpiaDatos()
-            ' Modificable(False) also disables BtnModificar, which is why the profile check below
-            ' has to turn it on again.
             Modificable(False)
             BtnModificar.Visible = False
             If PerfilNro >= 39 Then
@@ -228,7 +226,6 @@ Public Class FCarreras
             TxAnioAcadeINI.ReadOnly = xReadOnly
             TxAnioUltCohorte.ReadOnly = xReadOnly
             CHConFonoaudiologia.Enabled = xEnable
-            BtnModificar.Enabled = xEnable
             BtnAgregarCarrera.Enabled = xEnable
             BtnCarreraNoVigente.Enabled = xEnable
             BtnReVigente.Enabled = xEnable
@@ -550,7 +547,7 @@ Public Class FCarreras
     End Sub
     ''' <summary>
     ''' For each student in xIdC, copies their notas rows and then their alumnos row using INSERT
-    ''' ... SELECT. This method leaves the source rows in alumnos and notas as they are.
+    ''' ... SELECT, then deletes both from notas and alumnos.
     ''' </summary>
     Private Sub AInactivos(ByVal xIdC As Long)
         Try
@@ -568,6 +565,8 @@ Public Class FCarreras
                         MiBool = MandaCommand("InsInactivos", "INSERT INTO evnevia.inactivos_datos (IdC,LegajoNro,IdLegajo,LegajoCarrera,Cohorte,ApyNom,DNI,Email,Foto,Nacimiento,NacFecha,Edad,Nacionalidad,LugarNac,Domicilio, CodPostal, Localidad, Celular, Telefono, TituloMedia, TituloMediaEsc, TituloMediaJur, TituloMediaAnio, OtrosEstudios,Ocupacion, LugarOcupacion, HsSemanales, Hijos, Egresado, FechaEgreso, Libro, Folio, TelUrgencias, ApyNomAnterior, ObraSocial,MatrizLF, MigradoDe) " & _
                         " SELECT IdC,LegajoNro,IdLegajo,LegajoCarrera,Cohorte,ApyNom,DNI,Email,Foto,Nacimiento,NacFecha,Edad,Nacionalidad,LugarNac,Domicilio, CodPostal, Localidad, Celular, Telefono, TituloMedia, TituloMediaEsc, TituloMediaJur, TituloMediaAnio, OtrosEstudios,Ocupacion, LugarOcupacion, HsSemanales, Hijos, Egresado, FechaEgreso, Libro, Folio, TelUrgencias, ApyNomAnterior, ObraSocial,MatrizLF, MigradoDe FROM evnevia.alumnos WHERE LegajoNro = " & uRow("LegajoNro") & "")
                         If MiBool Then
+                            MiBool = EliW("evnevia.notas", "WHERE LegajoNro = " & uRow("LegajoNro") & "")
+                            MiBool = EliW("evnevia.alumnos", "WHERE LegajoNro = " & uRow("LegajoNro") & "")
                             K += 1
                         Else
                             Exit For
@@ -655,7 +654,7 @@ Public Class FCarreras
 
             End If
             ' Stores who validated the programme and when, along with DatosBasicos=1.
-            MiBool = UpWGral("evnevia.carreras", "DatosBasicos=1,Usuario='" & UserCompleto & "',Fecha='" & QuitaHora(Today) & "'", "WHERE IdC=" & IdC & "")
+            MiBool = UpWGral("evnevia.carreras", "DatosBasicos=1,Usuario='" & MySqlHelper.EscapeString(UserCompleto) & "',Fecha='" & QuitaHora(Today) & "'", "WHERE IdC=" & IdC & "")
             If MiBool Then
                 Menbox("Carrera convalidada. Para ver las consecuencias de esta decisión y cómo proseguir abra 'Secuencia de Configuración'")
             End If
