@@ -55,6 +55,7 @@ Public Class FMaterias
                     .DisplayMember = "DenomInter"
                     ' Clearing the text leaves no career shown as chosen after binding. If no
                     ' career qualifies, DataSource stays Nothing.
+                    .SelectedIndex = -1 ' Mono keeps item 0 selected when only the text is cleared
                     .Text = ""
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
@@ -72,6 +73,7 @@ Public Class FMaterias
             BtnAgregarMateria.Enabled = False
             BtnEliminarMateria.Enabled = False
             BtnConfirmarAgregado.Enabled = False
+            BtnTodasAnioAnt.Enabled = False
             BtnEliminarMatRequisito.Enabled = False
             BtnReprocesarLegajosActivos.Enabled = False
             BtnSubir.Enabled = False
@@ -84,6 +86,7 @@ Public Class FMaterias
             BtnAgregarMateria.Enabled = True
             BtnEliminarMateria.Enabled = True
             BtnConfirmarAgregado.Enabled = True
+            BtnTodasAnioAnt.Enabled = True
             BtnEliminarMatRequisito.Enabled = True
             BtnReprocesarLegajosActivos.Enabled = True
             BtnSubir.Enabled = True
@@ -199,6 +202,7 @@ Public Class FMaterias
                     If .Rows.Count > 0 Then
                         IdC = .Rows(IRowSelec).Cells("IdC").Value
                         IdM = .Rows(IRowSelec).Cells("IdM").Value
+                        OrdMatriz = .Rows(IRowSelec).Cells("Ordenador").Value
                         TomaOtrosDatos(IRowSelec)
                         .Visible = True
                     End If
@@ -681,6 +685,7 @@ Public Class FMaterias
                 .DataSource = Populate("SELECT IdM, concat_ws(' - ',AnioAca,Nombre) AS AnioNombre FROM evnevia.materias WHERE IdC = " & IdC & " AND AnioAca < " & AniosAca & " ORDER BY Ordenador")
                 .ValueMember = "IdM"
                 .DisplayMember = "AnioNombre"
+                .SelectedIndex = -1 ' no subject shown as picked while NewReq is 0; the first one can then be picked too
                 .DropDownWidth = .Width * 1.5
                 NoJodas = False
             End With
