@@ -30,6 +30,7 @@ Public Class FDivisionesAnual
                     .DisplayMember = "DenomInter"
                     ' Leaves the combo blank so that no course looks selected until the user picks
                     ' one.
+                    .SelectedIndex = -1 ' Mono keeps item 0 selected when only the text is cleared
                     .Text = ""
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
@@ -216,8 +217,9 @@ Public Class FDivisionesAnual
     End Sub
     Private Sub TxGrupos_Validated(sender As Object, e As EventArgs) Handles TxGrupos.Validated
         Try
-            ' This runs on every focus loss, even when the text did not change. Text that is not
-            ' numeric makes CInt throw, and nothing is saved.
+            ' This runs on every focus loss, even when the text did not change. An empty box (no
+            ' subject picked yet) saves nothing; other text that is not numeric makes CInt throw.
+            If TxGrupos.Text = "" Then Exit Sub
             MiBool = UpWGral("evnevia.materias", "Grupos= " & CInt(TxGrupos.Text) & "", "WHERE IdC = " & IdC & " AND IdM = " & IdM & "")
             With DGInscritosXMateria
                 For n As Integer = 0 To .Rows.Count - 1
