@@ -48,6 +48,7 @@ Public Class FInformes
                     .DisplayMember = "DenomInter"
                     ' Clears the shown text so no career appears chosen after binding. The
                     ' drop-down is doubled in width for long names.
+                    .SelectedIndex = -1 ' Mono keeps item 0 selected when only the text is cleared
                     .Text = ""
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
@@ -74,6 +75,7 @@ Public Class FInformes
             With DGGral
                 .Visible = False
                 .DataSource = Nothing
+                .Columns.Clear()
             End With
         Catch ex As Exception
             MGral.Menbox(ex.Message)
@@ -189,15 +191,9 @@ Public Class FInformes
     Private Sub BtnAlumnosDosCarreras_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAlumnosDosCarreras.Click
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            ' LimpiaGrids also removes the columns this report adds to DGGral, so a later report
+            ' or a repeat click starts from an empty grid.
             LimpiaGrids()
-            ' This report adds its own columns to DGGral, and LimpiaGrids does not remove them.
-            ' Clearing them first keeps a repeat click from adding a second set of DNI, Alumno and
-            ' other columns.
-            With DGGral
-                Do While .Columns.Count > 0
-                    .Columns.RemoveAt(0)
-                Loop
-            End With
             LBRegistros.Text = "..."
             ' HAVING keeps only DNIs with more than one alumnos record, ordered by DNI so the rows
             ' below come out grouped.
@@ -543,12 +539,12 @@ Public Class FInformes
                 .DataSource = MUpD.Populate("SELECT 0 AS Orden, alumnos.ApYNom, alumnos.DNI, alumnos.Cohorte, carreras.DenomInter FROM evnevia.alumnos LEFT JOIN evnevia.carreras ON carreras.IdC = alumnos.IdC ORDER BY carreras.DenomInter, alumnos.ApYNom")
                 ' With no rows the grid stays hidden, so there is nothing to export.
                 If .Rows.Count > 0 Then
-                    ' Column lookup by name ignores case, so "ApyNom" finds the "ApYNom" column
-                    ' from the query.
-                    .Columns("ApyNom").HeaderText = "Apellido Nombres"
+                    ' The column is named as the query spells it (ApYNom): Mono's lookup by name is
+                    ' case-sensitive.
+                    .Columns("ApYNom").HeaderText = "Apellido Nombres"
                     .Columns("DenomInter").HeaderText = "Carrera"
                     .Columns("Orden").Width = 70
-                    .Columns("ApyNom").Width = 200
+                    .Columns("ApYNom").Width = 200
                     .Columns("DNI").Width = 100
                     .Columns("Cohorte").Width = 100
                     .Columns("DenomInter").Width = 150
