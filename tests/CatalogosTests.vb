@@ -334,7 +334,7 @@ Public Class CatalogosTests
         Sesion.Entra("DIR", "30222333")
         Semilla()
         Bd.Ejecuta("INSERT INTO evnevia.carreras (IdC, CodCarrera, DenomInter, Vigente) VALUES (2, 'HIS', 'Historia', 0)")
-        Bd.Ejecuta("INSERT INTO evnevia.alumnos (IdC, LegajoNro, ApyNom, DNI, Cohorte) VALUES (1, 10100002, 'MORA, Juan', '40333444', @p0), (2, 10200001, 'SOSA, Ana', '40555666', @p0)", Anio - 9)
+        Bd.Ejecuta("INSERT INTO evnevia.alumnos (IdC, LegajoNro, ApyNom, DNI, Cohorte) VALUES (1, 10100002, 'MORA, Juan', '40333444', @p0), (2, 10200001, 'SOSA, Ana', '40111222', @p0)", Anio - 9)
         Bd.Ejecuta("UPDATE evnevia.notas SET NotaDefinitiva = 7, AnioCursada = @p0 WHERE LegajoNro = 10100001", Anio - 1)
         Bd.Ejecuta("INSERT INTO evnevia.notas (LegajoNro, IdC, IdM, NotaDefinitiva, AnioCursada) VALUES (10100002, 1, 11, 6, @p0)", Anio - 8)
         Bd.Ejecuta("INSERT INTO evnevia.egresados_datos (IdC, ApyNom) VALUES (1, 'VERA, Rosa')")
@@ -359,12 +359,12 @@ Public Class CatalogosTests
         Assert.Equal("MORA, Juan Registros: 1", Columna(F.DGGral, "ApyNom") & " " & F.LBRegistros.Text)
         Informe(F.BtnPosiblesEgresados)
         Assert.Equal("LÓPEZ, Eva 3", Columna(F.DGGral, "ApyNom") & " " & Columna(F.DGGral, "QAprob"))
-        ' The register, also after the report that builds its own columns.
+        ' The register, also after the report that builds its own columns (LÓPEZ and SOSA share a DNI).
         Informe(F.BtnAlumnosDosCarreras)
         Informe(F.BtnPadron)
         Assert.Equal("Orden,ApYNom,DNI,Cohorte,DenomInter", String.Join(",", F.DGGral.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name)))
         Assert.Equal("1,2,3 SOSA, Ana,LÓPEZ, Eva,MORA, Juan Registros: 3", Columna(F.DGGral, "Orden") & " " & Columna(F.DGGral, "ApYNom") & " " & F.LBRegistros.Text)
-        Assert.Equal("|Orden Apellido Nombres DNI Cohorte Carrera|1 SOSA, Ana 40555666 " & Anio - 9 & " Historia|2 LÓPEZ, Eva 40111222 " & Anio - 1 &
+        Assert.Equal("|Orden Apellido Nombres DNI Cohorte Carrera|1 SOSA, Ana 40111222 " & Anio - 9 & " Historia|2 LÓPEZ, Eva 40111222 " & Anio - 1 &
                      " Matemática|3 MORA, Juan 40333444 " & Anio - 9 & " Matemática|", Exporta(Sub() Dispara(F.PicAExcel, "Click")))
         F.Close()
     End Sub
