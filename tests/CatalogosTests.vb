@@ -70,7 +70,7 @@ Public Class CatalogosTests
     End Function
 
     ' The text of the workbook that an export leaves in salidas/ (A1:H6 by rows), read back through the Excel
-    ' stand-in. Mono's grid copies hidden columns and the row header too, so the values are not at fixed cells.
+    ' stand-in. Mono's grid can copy hidden columns and the row header too, so values are not at fixed cells.
     Private Function Exporta(accion As Action) As String
         Dim Carpeta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "salidas")
         IO.Directory.CreateDirectory(Carpeta)
