@@ -13,7 +13,7 @@ Public Class CatalogosTests
 
     ' Opens an item of the main form's menu.
     Private Sub Abre(texto As String)
-        Sesion.Principal.MenuPrincipal.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = texto).PerformClick()
+        Sesion.Opciones().First(Function(i) i.Text = texto).PerformClick()
         Application.DoEvents()
     End Sub
 
