@@ -73,35 +73,6 @@ Public Class AlumnosTests
         CType(Campo("openSaveButton"), Button).PerformClick()
     End Sub
 
-    ' Like Modales, but answers Yes to the message boxes ("¿Desea continuar?") and keeps their texts.
-    Private NotInheritable Class ConSi
-        Implements IDisposable
-        Friend ReadOnly Textos As New List(Of String)
-        Private ReadOnly Atiende As Action(Of Form)
-        Private ReadOnly Reloj As New Timer With {.Interval = 150}
-
-        Friend Sub New(Optional atiende As Action(Of Form) = Nothing)
-            Me.Atiende = atiende
-            AddHandler Reloj.Tick, AddressOf Revisa
-            Reloj.Start()
-        End Sub
-
-        Private Sub Revisa(sender As Object, e As EventArgs)
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If f.GetType().Name = "MessageBoxForm" Then
-                    Textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                    f.DialogResult = DialogResult.Yes
-                ElseIf f.Modal AndAlso f.Visible AndAlso Atiende IsNot Nothing Then
-                    Atiende(f)
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Reloj.Dispose()
-        End Sub
-    End Class
-
     ' Runs a dialog's steps from its own message loop, not inside the watcher's timer tick (Mono does not
     ' tick a busy timer again, so a message box the steps open would never be closed).
     Private Shared Sub Despues(f As Form, pasos As Action)
@@ -264,7 +235,7 @@ Public Class AlumnosTests
         Dim Inactivo = Alumno(1, 3, "30333333", "CASTRO, Eva")
         Bd.Ejecuta("UPDATE evnevia.alumnos SET FechaEgreso = '2024-12-10', Egresado = 1 WHERE LegajoNro = @p0", Egresado)
         Dim Cuenta = Function(tabla As String, legajo As Long) CInt(Bd.Valor("SELECT COUNT(*) FROM evnevia." & tabla & " WHERE LegajoNro = @p0", legajo))
-        Using Ventanas As New ConSi()
+        Using Ventanas As New Modales(siPorDefecto:=True)
             Dim F = Menu(Of FAlumnos)("Alumnos")
             Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
             F.BtnEliminarAlumno.PerformClick()
@@ -338,9 +309,9 @@ Public Class AlumnosTests
             Libro.SaveAs(Xlsx)
         End Using
         Dim Informe = ""
-        Using Ventanas As New ConSi(Sub(f)
-                                        If TypeOf f Is FMensaje Then Informe = CType(f, FMensaje).RichTextBox1.Text : f.Close() Else EligeArchivo(f, Xlsx)
-                                    End Sub)
+        Using Ventanas As New Modales(Sub(f)
+                                          If TypeOf f Is FMensaje Then Informe = CType(f, FMensaje).RichTextBox1.Text : f.Close() Else EligeArchivo(f, Xlsx)
+                                      End Sub, siPorDefecto:=True)
             Dim F = Menu(Of FAlumnosNuevaCohorte)("Ingreso nueva cohorte")
             F.CBCarreras.SelectedValue = 3
             F.BtnTomarMiListado.PerformClick()
@@ -361,7 +332,7 @@ Public Class AlumnosTests
         Dim Salidas = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "salidas")
         Dim Antes = If(Directory.Exists(Salidas), Directory.GetFiles(Salidas), {})
         Dim Clic = Function(fila As Integer) New DataGridViewCellMouseEventArgs(3, fila, 1, 1, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))
-        Using Ventanas As New ConSi()
+        Using Ventanas As New Modales(siPorDefecto:=True)
             Dim F = Menu(Of FAlumnosNuevaCohorte)("Ingreso nueva cohorte")
             F.CBCarreras.SelectedValue = 4
             For Each Asp As String() In {({"43000001", "ruiz", "ana"}), ({"43000002", "vera", "juan"}), ({"43000003", "mora", "eva"})}
@@ -442,7 +413,7 @@ Public Class AlumnosTests
         Using B As New Bitmap(6, 6)
             B.Save(Jpg, Imaging.ImageFormat.Jpeg)
         End Using
-        Using Ventanas As New ConSi(Sub(f) EligeArchivo(f, Jpg))
+        Using Ventanas As New Modales(Sub(f) EligeArchivo(f, Jpg), siPorDefecto:=True)
             Dim F = Menu(Of FFonoaudiologia)("Fonoaudiología")
             Assert.Equal(2, F.DGAlumnos.Rows.Count)
             F.CBCarreras.SelectedValue = 2
@@ -473,7 +444,7 @@ Public Class AlumnosTests
         Dim Inactivo = Alumno(1, 2, "30222222", "BENITEZ, Luis")
         Bd.Ejecuta("UPDATE evnevia.notas SET NotaDefinitiva = 7")
         Dim Cuenta = Function(tabla As String, legajo As Long) CInt(Bd.Valor("SELECT COUNT(*) FROM evnevia." & tabla & " WHERE LegajoNro = @p0", legajo))
-        Using Ventanas As New ConSi()
+        Using Ventanas As New Modales(siPorDefecto:=True)
             Dim F = Menu(Of FFonoaudiologia)("Fonoaudiología")
             Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
             F.BtnModificar.PerformClick()

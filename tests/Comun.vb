@@ -4,27 +4,40 @@ Imports MySql.Data.MySqlClient
 ' One job at a time: the program keeps its session in module globals.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' Closes the modal windows a job opens (message boxes, dialogs) from a timer on the UI thread and keeps the
-' message boxes' texts. A dialog other than a message box goes to Atiende, which answers it.
+' Answers the modal windows a job opens (message boxes, dialogs) from a timer on the UI thread and keeps the message
+' boxes' texts. A Yes/No box takes the next answer ("S" or "N"), or Yes when SiPorDefecto, else it is closed (No);
+' other boxes are closed. A dialog goes to Atiende, which answers it; without Atiende an input box takes the next answer.
 Friend Class Modales
     Implements IDisposable
     Friend ReadOnly Textos As New List(Of String)
     Private ReadOnly Atiende As Action(Of Form)
+    Private ReadOnly Cola As Queue(Of String)
+    Private ReadOnly SiPorDefecto As Boolean
     Private ReadOnly Reloj As New Timer With {.Interval = 150}
 
-    Friend Sub New(Optional atiende As Action(Of Form) = Nothing)
+    Friend Sub New(Optional atiende As Action(Of Form) = Nothing, Optional respuestas As String() = Nothing, Optional siPorDefecto As Boolean = False)
         Me.Atiende = atiende
+        Me.SiPorDefecto = siPorDefecto
+        Cola = New Queue(Of String)(If(respuestas, {}))
         AddHandler Reloj.Tick, AddressOf Revisa
         Reloj.Start()
     End Sub
 
     Private Sub Revisa(sender As Object, e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+            Dim Botones = f.Controls.OfType(Of Button)().ToList()
             If f.GetType().Name = "MessageBoxForm" Then
                 Textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                f.Close()
-            ElseIf f.Modal AndAlso f.Visible AndAlso Atiende IsNot Nothing Then
+                If Botones.Any(Function(b) b.Text = "Yes") AndAlso (Cola.Count > 0 OrElse SiPorDefecto) Then
+                    Botones.First(Function(b) b.Text = If(Cola.Count = 0 OrElse Cola.Dequeue() = "S", "Yes", "No")).PerformClick()
+                Else
+                    f.Close()
+                End If
+            ElseIf Atiende IsNot Nothing Then
                 Atiende(f)
+            ElseIf Cola.Count > 0 Then
+                f.Controls.OfType(Of TextBox)().First().Text = Cola.Dequeue()
+                f.AcceptButton.PerformClick()
             End If
         Next
     End Sub

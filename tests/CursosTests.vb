@@ -40,7 +40,7 @@ Public Class CursosTests
         Sesion.Entra("DIR", "25000001")
         Dim f = Abre(Of FArmadoDeCursos)()
         Dim Antes = Salidas()
-        Using R As New Respuestas("S", "S", "S", "A", "A", "A")
+        Using R As New Modales(respuestas:={"S", "S", "S", "A", "A", "A"})
             f.CBCarreras.SelectedValue = 3
             f.CBMaterias.SelectedValue = 301
             Assert.Equal("3", f.TxDivisiones.Text)
@@ -98,7 +98,7 @@ Public Class CursosTests
         Sesion.Entra("DIR", "25000002")
         Dim f = Abre(Of FArmadoDeGrupos)()
         Dim Antes = Salidas()
-        Using R As New Respuestas("S", "S")
+        Using R As New Modales(respuestas:={"S", "S"})
             f.CBCarreras.SelectedValue = 3
             f.CBMaterias.SelectedValue = 301
             Assert.Equal(3, f.DGHorarios.Rows.Count)
@@ -143,7 +143,7 @@ Public Class CursosTests
         Dim f = Abre(Of FHorarioMateXGrupos)()
         Dim IdSosa = CInt(Bd.Valor("SELECT IdP FROM evnevia.profesores WHERE Profesor = 'SOSA, Luis'"))
         Dim IdGomez = CInt(Bd.Valor("SELECT IdP FROM evnevia.profesores WHERE Profesor = 'GÓMEZ, Ana'"))
-        Using R As New Respuestas()
+        Using R As New Modales()
             f.CBCarreras.SelectedValue = 3
             f.CBMaterias.SelectedValue = 301
             ' Career 3, year 1: Generalista 3 h and Orientación 2 h for each group.
@@ -194,7 +194,7 @@ Public Class CursosTests
         Dim f = Abre(Of FInscFinales)()
         Dim Antes = Salidas()
         Dim Fecha1 = "10/12/" & Anio, Fecha2 = "17/12/" & Anio
-        Using R As New Respuestas("S", "S", "S", Fecha1, "S", Fecha1, Fecha1, Fecha2, Fecha1, Fecha2)
+        Using R As New Modales(respuestas:={"S", "S", "S", Fecha1, "S", Fecha1, Fecha1, Fecha2, Fecha1, Fecha2})
             f.CBCarreras.SelectedValue = 3
             f.CBMaterias.SelectedValue = 301
             Assert.Equal("3", f.TxDivisiones.Text)
@@ -251,7 +251,7 @@ Public Class CursosTests
         Bd.Ejecuta("INSERT INTO evnevia.inscripcionfinal (IdC, IdM, LegajoNro, AnioLec, Mesa, LL1) VALUES (3, 301, 10300001, @p0, @p1, 0), (3, 301, 10300002, @p0, @p1, 1)", Anio, MesaFinal)
         Dim f = Abre(Of FInscFinales)()
         Assert.Equal(MesaFinalTx, f.LBMesa.Text)
-        Using R As New Respuestas("S")
+        Using R As New Modales(respuestas:={"S"})
             f.CBCarreras.SelectedValue = 3
             f.BtnGenerarActualizar.PerformClick()
             Assert.True(R.Textos.Count = 2 AndAlso R.Textos(1) = "Los listados se han actualizado.", R.Todo)
@@ -318,47 +318,4 @@ Public Class CursosTests
     Private Function Textos(hoja As IXLWorksheet) As String()
         Return hoja.CellsUsed().Select(Function(c) c.GetString()).ToArray()
     End Function
-
-    ' Answers the modal windows in turn from a timer on the UI thread: a Yes/No message box takes "S" or "N", an input
-    ' box takes the text; other message boxes are closed. Keeps every message box's text.
-    Private Class Respuestas
-        Implements IDisposable
-        Friend ReadOnly Textos As New List(Of String)
-        Private ReadOnly Cola As Queue(Of String)
-        Private ReadOnly Reloj As New Timer With {.Interval = 100}
-
-        Friend Sub New(ParamArray respuestas As String())
-            Cola = New Queue(Of String)(respuestas)
-            AddHandler Reloj.Tick, AddressOf Revisa
-            Reloj.Start()
-        End Sub
-
-        Private Sub Revisa(sender As Object, e As EventArgs)
-            For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible).ToList()
-                Dim Botones = f.Controls.OfType(Of Button)().ToList()
-                If f.GetType().Name = "MessageBoxForm" Then
-                    Textos.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                    If Botones.Any(Function(b) b.Text = "Yes") Then
-                        Botones.First(Function(b) b.Text = If(Cola.Dequeue() = "S", "Yes", "No")).PerformClick()
-                    Else
-                        f.Close()
-                    End If
-                Else
-                    f.Controls.OfType(Of TextBox)().First().Text = Cola.Dequeue()
-                    f.AcceptButton.PerformClick()
-                End If
-            Next
-        End Sub
-
-        Friend ReadOnly Property Todo As String
-            Get
-                Return String.Join(" | ", Textos)
-            End Get
-        End Property
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Reloj.Stop()
-            Reloj.Dispose()
-        End Sub
-    End Class
 End Class
