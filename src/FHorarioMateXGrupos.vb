@@ -305,8 +305,11 @@ Public Class FHorarioMateXGrupos
                 End While
                 .DataSource = Populate("SELECT Idhor, Grupo, Par, IdPaC, ProfeAC, IdPR, ProfeR, DiaTx, HoraTx, Horas, SedeTeoricos FROM evnevia.horariomategrupos WHERE AnioLec = " & MEvnevia.AnioLec & " AND IdC = " & MEvnevia.IdC & " AND IdM = " & MEvnevia.IdM & " ORDER BY Grupo, Par")
                 'Columnas con ComboBox
-                AddComboBoxColumns(DGHorarios, "IdPaC", "IdP", "Profesor", "evnevia.profesores", "Profesor")
-                AddComboBoxColumns(DGHorarios, "IdPR", "IdP", "Profesor", "evnevia.profesores", "Profesor")
+                ' The teacher combos hold the name, as the day and hour combos hold theirs: Mono's combo cell
+                ' shows its value as it is and keeps the picked text as the value (an IdP value would show as
+                ' a number and refuse a name). CellEndEdit stores the IdP beside it.
+                AddComboBoxColumns(DGHorarios, "ProfeAC", "Profesor", "Profesor", "evnevia.profesores", "Profesor")
+                AddComboBoxColumns(DGHorarios, "ProfeR", "Profesor", "Profesor", "evnevia.profesores", "Profesor")
                 AddComboBoxColumns(DGHorarios, "DiaTx", "Dias", "Dias", "evnevia.dias", "Iddia")
                 AddComboBoxColumns(DGHorarios, "HoraTx", "Horas", "Horas", "evnevia.horas", "Idhor")
                 .AllowUserToAddRows = False
@@ -324,11 +327,11 @@ Public Class FHorarioMateXGrupos
                 .Columns("Grupo").Width = 50
                 .Columns("Par").Width = 70
                 .Columns("ProfeAC").Visible = False
-                .Columns("Selec IdPaC").Width = 150
-                .Columns("Selec IdPaC").HeaderText = "Profesor a Cargo"
+                .Columns("Selec ProfeAC").Width = 150
+                .Columns("Selec ProfeAC").HeaderText = "Profesor a Cargo"
                 .Columns("ProfeR").Visible = False
-                .Columns("Selec IdPR").Width = 120
-                .Columns("Selec IdPR").HeaderText = "Profesor Reemplazado"
+                .Columns("Selec ProfeR").Width = 120
+                .Columns("Selec ProfeR").HeaderText = "Profesor Reemplazado"
                 .Columns("DiaTx").Visible = False
                 .Columns("Selec DiaTx").Width = 70
                 .Columns("Selec DiaTx").HeaderText = "Seleccione Día"
@@ -372,13 +375,14 @@ Public Class FHorarioMateXGrupos
         Try
             Dim DG As DataGridView = DGHorarios
             Select Case DG.Columns(e.ColumnIndex).Name
-                Case "Selec IdPaC"
-                    ' For the teacher combos, Value is the IdP. The name is stored too, so it can be read
-                    ' without a join; it is taken from profesores (Mono formats a combo cell as its IdP).
-                    MiBool = UpWGral("evnevia.horariomategrupos", "IdPaC=" & DG.CurrentCell.Value & ", ProfeAC=(SELECT Profesor FROM evnevia.profesores WHERE IdP=" & DG.CurrentCell.Value & ")", "WHERE Idhor=" & DG.CurrentRow.Cells("Idhor").Value & "")
-
-                Case "Selec IdPR"
-                    MiBool = UpWGral("evnevia.horariomategrupos", "IdPR=" & DG.CurrentCell.Value & ", ProfeR=(SELECT Profesor FROM evnevia.profesores WHERE IdP=" & DG.CurrentCell.Value & ")", "WHERE Idhor=" & DG.CurrentRow.Cells("Idhor").Value & "")
+                Case "Selec ProfeAC", "Selec ProfeR"
+                    ' For the teacher combos, Value is the name. The teacher's IdP is stored too (IdPaC or
+                    ' IdPR), taken from profesores by that name.
+                    ConectarMy()
+                    Dim Cmd As New MySql.Data.MySqlClient.MySqlCommand("UPDATE evnevia.horariomategrupos SET " & If(DG.Columns(e.ColumnIndex).Name = "Selec ProfeAC", "IdPaC", "IdPR") & "=(SELECT IdP FROM evnevia.profesores WHERE Profesor=@Profe LIMIT 1), " & DG.Columns(e.ColumnIndex).DataPropertyName & "=@Profe WHERE Idhor=@Idhor", CxEvnevia)
+                    Cmd.Parameters.AddWithValue("@Profe", DG.CurrentCell.Value)
+                    Cmd.Parameters.AddWithValue("@Idhor", DG.CurrentRow.Cells("Idhor").Value)
+                    Cmd.ExecuteNonQuery()
 
                 Case "Selec DiaTx"
                     MiBool = UpWGral("evnevia.horariomategrupos", "DiaTx='" & TextoSql(DG.CurrentCell.Value) & "'", "WHERE Idhor=" & DG.CurrentRow.Cells("Idhor").Value & "")
