@@ -105,7 +105,12 @@ Public Class FArmadoDeGrupos
                 ' by the catch.
                 Grupos = CInt(TxGrupos.Text)
                 Grupo = 1
-                Divisiones = CInt(SelectValorMy("xDiv", "SELECT Divisiones FROM evnevia.divisiones WHERE IdC = " & IdC & " AND AnioAca = " & AnioAca & ""))
+                ' This year's count, as FDivisionesAnual keeps one row per school year; with no row
+                ' for this year ExecuteScalar gives Nothing and the count is 0.
+                ConectarMy()
+                Dim CmdDiv As New MySql.Data.MySqlClient.MySqlCommand("SELECT Divisiones FROM evnevia.divisiones WHERE IdC = " & IdC & " AND AnioAca = " & AnioAca & " AND AnioLec = @AnioLec", CxEvnevia)
+                CmdDiv.Parameters.AddWithValue("@AnioLec", AnioLec)
+                Divisiones = CInt(CmdDiv.ExecuteScalar())
                 TxDivisiones.Text = CStr(Divisiones)
                 ActualizaMenuGrupos()
                 PoneCursoCompleto()

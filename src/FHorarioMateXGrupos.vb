@@ -109,11 +109,16 @@ Public Class FHorarioMateXGrupos
                 MEvnevia.IdM = .SelectedValue
                 MEvnevia.Materia = .Text
                 Dim dr As DataRow
-                MiBool = SelectSinGridMy("xMate", "SELECT materias.AnioAca, materias.Grupos, divisiones.Divisiones " & _
+                ' Only this school year's divisiones row is joined; with none, Divisiones is NULL and
+                ' the count shown is 0.
+                Dim DaMate As New MySql.Data.MySqlClient.MySqlDataAdapter("SELECT materias.AnioAca, materias.Grupos, IFNULL(divisiones.Divisiones, 0) AS Divisiones " & _
                                          "FROM evnevia.materias Left JOIN evnevia.divisiones " & _
-                                         "ON divisiones.IdC= materias.IdC AND divisiones.AnioAca= materias.AnioAca " & _
-                                         "WHERE materias.IdM = " & MEvnevia.IdM & "")
-                dr = GDataSet.Tables("xMate").Rows(0)
+                                         "ON divisiones.IdC= materias.IdC AND divisiones.AnioAca= materias.AnioAca AND divisiones.AnioLec = @AnioLec " & _
+                                         "WHERE materias.IdM = " & MEvnevia.IdM & "", CxEvnevia)
+                DaMate.SelectCommand.Parameters.AddWithValue("@AnioLec", MEvnevia.AnioLec)
+                Dim xMate As New DataTable
+                DaMate.Fill(xMate)
+                dr = xMate.Rows(0)
                 MEvnevia.AnioAca = dr.Item("AnioAca")
                 TxAnioAca.Text = MEvnevia.AnioAca
                 MEvnevia.Grupos = dr.Item("Grupos")
