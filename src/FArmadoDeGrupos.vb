@@ -444,14 +444,18 @@ Public Class FArmadoDeGrupos
             Dim xParProfe(1) As String
             Dim xDiaA(1) As String
             Dim xHoraA(1) As String
-            Dim xHs(1) As Integer
+            Dim xHs(1) As Decimal
             Dim nProfes As Integer = 0
             For nFila As Long = 0 To xDGHor.Rows.Count - 1
                 ' Only schedule rows of the group now shown are taken, in the order set by
                 ' PresentaHorarios.
                 If xDGHor.Rows(nFila).Cells("cGrupoA").Value = Grupo Then
                     nProfes += 1
-                    xProfe(nProfes - 1) = xDGHor.Rows(nFila).Cells("cProfeA").Value
+                    If Not IsDBNull(xDGHor.Rows(nFila).Cells("cProfeA").Value) Then
+                        xProfe(nProfes - 1) = xDGHor.Rows(nFila).Cells("cProfeA").Value
+                    Else
+                        xProfe(nProfes - 1) = ""
+                    End If
                     If Not IsDBNull(xDGHor.Rows(nFila).Cells("cParA").Value) Then
                         If xDGHor.Rows(nFila).Cells("cParA").Value = "G" Then
                             xParProfe(nProfes - 1) = "Generalista"
