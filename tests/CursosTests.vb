@@ -94,13 +94,14 @@ Public Class CursosTests
     <Fact>
     Public Sub ArmadoDeGrupos_RepartoCambiosYPlanillaPorProfesor()
         Datos()
-        Bd.Ejecuta("INSERT INTO evnevia.horariomategrupos (AnioLec, IdC, IdM, AnioAca, Grupo, Par, Horas, ProfeAC, DiaTx, HoraTx) VALUES (@p0, 3, 301, 1, 1, 'Generalista', 3, 'GÓMEZ, Ana', 'Martes', '18:30'), (@p0, 3, 301, 1, 1, 'Orientación', 2, 'SOSA, Luis', 'Viernes', '20:30'), (@p0, 3, 301, 1, 2, 'Generalista', 3, 'RUIZ, Pablo', 'Jueves', '19:00')", Anio)
+        Bd.Ejecuta("INSERT INTO evnevia.horariomategrupos (AnioLec, IdC, IdM, AnioAca, Grupo, Par, Horas, ProfeAC, DiaTx, HoraTx) VALUES (@p0, 3, 301, 1, 1, 'Generalista', 3, 'GÓMEZ, Ana', 'Martes', '18:30'), (@p0, 3, 301, 1, 1, 'Orientación', 2.5, NULL, 'Viernes', '20:30'), (@p0, 3, 301, 1, 2, 'Generalista', 3, 'RUIZ, Pablo', 'Jueves', '19:00')", Anio)
         Sesion.Entra("DIR", "25000002")
         Dim f = Abre(Of FArmadoDeGrupos)()
         Dim Antes = Salidas()
         Using R As New Modales(respuestas:={"S", "S"})
             f.CBCarreras.SelectedValue = 3
             f.CBMaterias.SelectedValue = 301
+            Assert.Equal("3", f.TxDivisiones.Text)
             Assert.Equal(3, f.DGHorarios.Rows.Count)
             Assert.Equal({"ALVAREZ, Ana", "BENÍTEZ, Bruno", "CASTRO, Carla", "DÍAZ, Diego"}, Columna(f.DGCursoCompleto, "ApyNom"))
 
@@ -120,16 +121,22 @@ Public Class CursosTests
             f.BtnGrupoAnterior.PerformClick()
             Assert.Equal({"CASTRO, Carla", "DÍAZ, Diego"}, Columna(f.DGGrupos, "ApyNom"))
             f.BtnPlanillaAsistencia.PerformClick()
+
+            ' Career 5 has no divisions row this year: none counted, and its course shows.
+            f.CBCarreras.SelectedValue = 5
+            f.CBMaterias.SelectedValue = 501
+            Assert.Equal("0", f.TxDivisiones.Text)
+            Assert.Equal(1, f.ContextMenuStrip1.Items.Count)
             Assert.True(R.Textos.Count = 2, R.Todo)
         End Using
 
-        ' One sheet for each teacher of group 1.
+        ' One sheet for each timetable row of group 1, the one with no teacher yet first.
         Dim Hojas = Libros(Antes, "LAulaPracticas")
         Assert.Equal(2, Hojas.Count)
-        Assert.Equal({"GÓMEZ, Ana", "Generalista", "1", "Martes", "SOSA, Luis", "Orientación", "1", "Viernes"}, Hojas.SelectMany(Function(h) {"C3", "C4", "X3", "X4"}.Select(Function(c) h.Cell(c).GetString())))
+        Assert.Equal({"", "Orientación", "1", "Viernes", "2,5", "GÓMEZ, Ana", "Generalista", "1", "Martes", "3"}, Hojas.SelectMany(Function(h) {"C3", "C4", "X3", "X4", "AI4"}.Select(Function(c) h.Cell(c).GetString())))
         Assert.Equal({"CASTRO, Carla", (Anio - 1) & "-30000003(B)", "DÍAZ, Diego", ""}, {"B9", "C9", "B10", "B11"}.Select(Function(c) Hojas(0).Cell(c).GetString()))
-        FechasDeClase(Hojas(0), DayOfWeek.Tuesday)
-        FechasDeClase(Hojas(1), DayOfWeek.Friday)
+        FechasDeClase(Hojas(0), DayOfWeek.Friday)
+        FechasDeClase(Hojas(1), DayOfWeek.Tuesday)
         f.Close()
         Principal.Dispose()
     End Sub
@@ -146,18 +153,29 @@ Public Class CursosTests
         Using R As New Modales()
             f.CBCarreras.SelectedValue = 3
             f.CBMaterias.SelectedValue = 301
+            Assert.Equal("3", f.TxDivisiones.Text)
             ' Career 3, year 1: Generalista 3 h and Orientación 2 h for each group.
             Assert.Equal("1 Generalista 3,0 GÓMEZ, Ana|1 Orientación 2,0 |2 Generalista 3,0 |2 Orientación 2,0 ",
                          String.Join("|", Bd.Filas("SELECT CONCAT(Grupo, ' ', Par, ' ', REPLACE(Horas, '.', ','), ' ', IFNULL(ProfeAC, '')) FROM evnevia.horariomategrupos WHERE AnioLec = @p0 ORDER BY Grupo, Par", Anio).Rows.Cast(Of DataRow).Select(Function(x) x(0))))
             Assert.Equal(4, f.DGHorarios.Rows.Count)
             Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM evnevia.horariomategrupos WHERE AnioLec = @p0", Anio - 1)))
 
-            For Each Cambio In New Object()() {New Object() {"Selec IdPaC", IdSosa}, New Object() {"Selec IdPR", IdGomez}, New Object() {"Selec DiaTx", "Miércoles"}, New Object() {"Selec HoraTx", "19:30"}, New Object() {"Horas", 2.5D}, New Object() {"SedeTeoricos", "Sede Centro"}}
-                Dim Celda = f.DGHorarios.Rows(2).Cells(CStr(Cambio(0)))
-                f.DGHorarios.CurrentCell = Celda
-                Celda.Value = Cambio(1)
-                Llama(f, "DGHorarios_CellEndEdit", f.DGHorarios, New DataGridViewCellEventArgs(Celda.ColumnIndex, Celda.RowIndex))
+            Assert.Equal("GÓMEZ, Ana", f.DGHorarios.Rows(0).Cells("Selec ProfeAC").FormattedValue)
+
+            For Each Cambio In {"Selec ProfeAC|SOSA, Luis", "Selec ProfeR|GÓMEZ, Ana", "Selec DiaTx|Miércoles", "Selec HoraTx|19:30", "Horas|2,5", "SedeTeoricos|Sede Centro"}
+                Edita(f.DGHorarios.Rows(2).Cells(Cambio.Split("|"c)(0)), Cambio.Split("|"c)(1))
             Next
+            ' Picked again, the subject shows the teachers by name.
+            f.CBMaterias.SelectedValue = 300
+            f.CBMaterias.SelectedValue = 301
+            Assert.Equal({"SOSA, Luis", "GÓMEZ, Ana"}, {"Selec ProfeAC", "Selec ProfeR"}.Select(Function(c) f.DGHorarios.Rows(2).Cells(c).FormattedValue))
+
+            ' Career 5 has no divisions row this year: none counted, and its timetable shows.
+            f.CBCarreras.SelectedValue = 5
+            f.CBMaterias.SelectedValue = 501
+            Assert.Equal("0", f.TxDivisiones.Text)
+            Assert.Equal(1, f.DGHorarios.Rows.Count)
+            Assert.Equal(Cursors.Default, f.Cursor)
             Assert.True(R.Textos.Count = 0, R.Todo)
         End Using
         Dim Fila2 = Bd.Filas("SELECT * FROM evnevia.horariomategrupos WHERE AnioLec = @p0 AND Grupo = 2 AND Par = 'Generalista'", Anio).Rows(0)
@@ -271,6 +289,16 @@ Public Class CursosTests
     ' Runs the form's handler of a control event that a test cannot raise (keys, mouse, cell edits).
     Private Sub Llama(f As Form, handler As String, ParamArray args As Object())
         f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
+    End Sub
+
+    ' Edits a grid cell as a user does: picks the shown item of a combo, or types the text; then leaves the cell.
+    Private Sub Edita(celda As DataGridViewCell, texto As String)
+        Dim Dg = celda.DataGridView
+        Dg.CurrentCell = celda
+        Dg.BeginEdit(True)
+        Dim Cb = TryCast(Dg.EditingControl, ComboBox)
+        If Cb IsNot Nothing Then Cb.SelectedIndex = Cb.FindStringExact(texto) Else Dg.EditingControl.Text = texto
+        Dg.EndEdit()
     End Sub
 
     Private Sub ClicDerecho(f As Form, Dg As DataGridView, alumno As String)
