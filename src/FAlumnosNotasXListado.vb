@@ -500,7 +500,7 @@ Public Class FAlumnosNotasXListado
             ' titles on row 2. Row 1 is left for the title cells below.
             DgX.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
             DgX.SelectAll()
-            Clipboard.SetDataObject(DgX.GetClipboardContent())
+            Clipboard.SetDataObject(TextoDeGrilla(DgX))
             DgX = Nothing
 
             xlApp = New Microsoft.Office.Interop.Excel.Application

@@ -682,7 +682,7 @@ Public Class FAlumnosNuevaCohorte
                 ' The header is copied with the rows, so the sheet gets column titles.
                 .ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
                 .SelectAll()
-                Clipboard.SetDataObject(.GetClipboardContent())
+                Clipboard.SetDataObject(TextoDeGrilla(DGAspirantes))
             End With
 
             Dim appExcel As New Excel.Application

@@ -176,7 +176,7 @@ Partial Public Class FArmadoDeCursos
                 .ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
                 .SelectAll()
                 ' Replaces whatever the user had on the clipboard.
-                System.Windows.Forms.Clipboard.SetDataObject(.GetClipboardContent())
+                System.Windows.Forms.Clipboard.SetDataObject(MGral.TextoDeGrilla(DG))
             End With
 
             Dim MiExcel As Microsoft.Office.Interop.Excel.Application
@@ -223,7 +223,7 @@ Partial Public Class FArmadoDeCursos
                 MAritmetico.L = .Rows.Count + 1
                 .ClipboardCopyMode = System.Windows.Forms.DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
                 .SelectAll()
-                System.Windows.Forms.Clipboard.SetDataObject(.GetClipboardContent())
+                System.Windows.Forms.Clipboard.SetDataObject(MGral.TextoDeGrilla(DAP))
             End With
             mihoja = MiExcel.Application
             mihoja.Range("A" & aExcel & ":A" & aExcel & "").Select()

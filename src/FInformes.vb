@@ -346,7 +346,7 @@ Public Class FInformes
                 ' clipboard. The selection is cleared again once Excel is filled.
                 .ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
                 .SelectAll()
-                Clipboard.SetDataObject(.GetClipboardContent)
+                Clipboard.SetDataObject(TextoDeGrilla(MiDGV))
             End With
             ' A new Excel instance opens on every click. It is made visible at the end and left
             ' open for the user.

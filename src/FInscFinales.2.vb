@@ -44,7 +44,7 @@ Partial Public Class FInscFinales
                 ' grid.
                 .ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
                 .SelectAll()
-                Clipboard.SetDataObject(.GetClipboardContent)
+                Clipboard.SetDataObject(TextoDeGrilla(MiDGUno))
             End With
             Dim cApp As New Microsoft.Office.Interop.Excel.Application
             Dim libro As Microsoft.Office.Interop.Excel.Application
@@ -101,7 +101,7 @@ Partial Public Class FInscFinales
                 L = .Rows.Count + 1
                 .ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
                 .SelectAll()
-                Clipboard.SetDataObject(.GetClipboardContent)
+                Clipboard.SetDataObject(TextoDeGrilla(DgDos))
             End With
 
             ' This is the same Excel application as libro, so this paste goes to the same active

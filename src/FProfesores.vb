@@ -195,7 +195,7 @@ Public Class FProfesores
                     ' Header text is included so the pasted block carries the column titles.
                     .ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
                     .SelectAll()
-                    Clipboard.SetDataObject(.GetClipboardContent())
+                    Clipboard.SetDataObject(TextoDeGrilla(DGEditado))
                 End With
                 Dim xlApp As Excel.Application
                 Dim xlAplicacion As Excel.Application

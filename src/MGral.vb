@@ -453,6 +453,16 @@ DE_Nuevo2:
 
         End Select
     End Function
+    ' The text GetClipboardContent gives on .NET for the grid's selected cells, pasted into Excel by the exports
+    ' (Mono's copies the hidden columns too and leaves check boxes empty): the visible columns in display order, their
+    ' header text first when ClipboardCopyMode says so, each cell as shown (a check box True or False).
+    Friend Function TextoDeGrilla(ByVal DG As DataGridView) As String
+        Dim Celdas = DG.SelectedCells.Cast(Of DataGridViewCell).Where(Function(c) c.OwningColumn.Visible).ToList()
+        Dim Columnas = Celdas.Select(Function(c) c.OwningColumn).Distinct().OrderBy(Function(c) c.DisplayIndex).ToList()
+        Dim Filas = Celdas.Select(Function(c) c.OwningRow).Distinct().OrderBy(Function(r) r.Index).Select(Function(r) String.Join(vbTab, Columnas.Select(Function(c) r.Cells(c.Index).FormattedValue & "")))
+        If DG.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText Then Filas = Filas.Prepend(String.Join(vbTab, Columnas.Select(Function(c) c.HeaderText)))
+        Return String.Join(vbCrLf, Filas) & vbCrLf
+    End Function
     Public Sub MisLetras()
 
         K = 0

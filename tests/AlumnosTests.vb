@@ -358,8 +358,9 @@ Public Class AlumnosTests
         End Using
         Dim Nuevo = Directory.GetFiles(Salidas).Except(Antes).Single()
         Using Libro As New XLWorkbook(Nuevo)
-            Dim Fila = Libro.Worksheet(1).Row(3).CellsUsed().Select(Function(c) c.GetString()).ToList()
-            Assert.Equal({"43000003", "MORA", "Eva", "A"}, Fila.Skip(Fila.IndexOf("43000003")).Take(4))
+            Dim Fila = Function(f As Integer) Enumerable.Range(1, 6).Select(Function(c) Libro.Worksheet(1).Cell(f, c).GetString())
+            Assert.Equal({"DNI", "Apellido", "Nombres", "Division", "Ingresálo/a", ""}, Fila(2))
+            Assert.Equal({"43000003", "MORA", "Eva", "A", "False", ""}, Fila(3))
         End Using
         Dim Alu = Bd.Filas("SELECT DNI, LegajoNro, LegajoCarrera, Cohorte, DivLegajo FROM evnevia.alumnos").Rows.Cast(Of DataRow).Single()
         Assert.Equal("43000001", Alu("DNI"))

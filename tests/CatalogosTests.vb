@@ -69,8 +69,8 @@ Public Class CatalogosTests
         Return String.Join(" ", Bd.Filas(sql, valores).Rows(0).ItemArray.Select(Function(v) CStr(v)))
     End Function
 
-    ' The text of the workbook that an export leaves in salidas/ (A1:H6 by rows), read back through the Excel
-    ' stand-in. Mono's grid can copy hidden columns and the row header too, so values are not at fixed cells.
+    ' The text of the workbook that an export leaves in salidas/ (A1:H6, a row's cells joined by ";"), read back
+    ' through the Excel stand-in.
     Private Function Exporta(accion As Action) As String
         Dim Carpeta = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "salidas")
         IO.Directory.CreateDirectory(Carpeta)
@@ -78,7 +78,7 @@ Public Class CatalogosTests
         accion()
         Dim Xl As New Microsoft.Office.Interop.Excel.Application
         Xl.Workbooks.Open(IO.Directory.GetFiles(Carpeta).Except(Antes).Single())
-        Return String.Join("|", Enumerable.Range(1, 6).Select(Function(f) String.Join(" ", "ABCDEFGH".Select(Function(c) CStr(Xl.Range(c & f).Value)).Where(Function(v) v <> ""))))
+        Return String.Join("|", Enumerable.Range(1, 6).Select(Function(f) String.Join(";", "ABCDEFGH".Select(Function(c) CStr(Xl.Range(c & f).Value))).TrimEnd(";"c)))
     End Function
 
     ' Career 1 (Matemática, 2 years, basic data validated): Álgebra and Geometría in 1st year, Análisis in 2nd,
@@ -257,10 +257,7 @@ Public Class CatalogosTests
         Assert.Equal("GÓMEZ, Luis,PÉREZ, Juan", Columna(F.DGProfesores, "Profesor"))
         Edita(F.DGProfesores, 1, "DNI", "23444555")
         Assert.Equal("23444555", Bd.Valor("SELECT DNI FROM evnevia.profesores WHERE Profesor = 'PÉREZ, Juan'"))
-        Dim Libro = Exporta(Sub() Dispara(F.PicAExcel, "Click"))
-        Assert.Contains("Profesor/a DNI|", Libro)
-        Assert.Contains(" GÓMEZ, Luis 20111222|", Libro)
-        Assert.Contains(" PÉREZ, Juan 23444555|", Libro)
+        Assert.Equal("|Profesor/a;DNI|GÓMEZ, Luis;20111222|PÉREZ, Juan;23444555||", Exporta(Sub() Dispara(F.PicAExcel, "Click")))
         F.DGProfesores.CurrentCell = F.DGProfesores.Rows(0).Cells("Profesor")
         Corre(Sub() Dispara(F.DGProfesores, "KeyDown", New KeyEventArgs(Keys.Delete)))
         Assert.Equal("PÉREZ, Juan", Columna(F.DGProfesores, "Profesor"))
@@ -345,6 +342,7 @@ Public Class CatalogosTests
         Dim Conceptos = Function() Columna(F.DGConceptosYValores, "cConceptos") & "=" & Columna(F.DGConceptosYValores, "cValores") & "=" & Columna(F.DGConceptosYValores, "cTilde") & " " & F.LBRegistros.Text
         Informe(F.BtnCarrerasTodas)
         Assert.Equal("Matemática,Historia=,=True,False Carreras: 2 - Vigentes: 1", Conceptos())
+        Assert.Equal("|Carreras;Vigente|Matemática;SÍ|Historia||", Exporta(Sub() Dispara(F.PicAExcel, "Click")))
         Informe(F.BtnMateriasXCarrera)
         Assert.Equal("Matemática=3= Total Materias: 3", Conceptos())
         Informe(F.BtnAlumnosXCarrera)
@@ -364,8 +362,8 @@ Public Class CatalogosTests
         Informe(F.BtnPadron)
         Assert.Equal("Orden,ApYNom,DNI,Cohorte,DenomInter", String.Join(",", F.DGGral.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name)))
         Assert.Equal("1,2,3 SOSA, Ana,LÓPEZ, Eva,MORA, Juan Registros: 3", Columna(F.DGGral, "Orden") & " " & Columna(F.DGGral, "ApYNom") & " " & F.LBRegistros.Text)
-        Assert.Equal("|Orden Apellido Nombres DNI Cohorte Carrera|1 SOSA, Ana 40111222 " & Anio - 9 & " Historia|2 LÓPEZ, Eva 40111222 " & Anio - 1 &
-                     " Matemática|3 MORA, Juan 40333444 " & Anio - 9 & " Matemática|", Exporta(Sub() Dispara(F.PicAExcel, "Click")))
+        Assert.Equal("|Orden;Apellido Nombres;DNI;Cohorte;Carrera|1;SOSA, Ana;40111222;" & Anio - 9 & ";Historia|2;LÓPEZ, Eva;40111222;" & Anio - 1 &
+                     ";Matemática|3;MORA, Juan;40333444;" & Anio - 9 & ";Matemática|", Exporta(Sub() Dispara(F.PicAExcel, "Click")))
         F.Close()
     End Sub
 End Class

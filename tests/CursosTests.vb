@@ -71,10 +71,11 @@ Public Class CursosTests
             Assert.True(R.Textos.Count = 3, R.Todo)
         End Using
 
-        Dim Listado = Textos(Libros(Antes, "Libro").Single())
-        Assert.Contains("GÓMEZ, Ana", Listado)
-        Assert.Contains("ESPINOSA, Eva", Listado)
-        Assert.DoesNotContain("BENÍTEZ, Bruno", Listado)
+        ' The listing: the timetable's visible columns from A2, list A's two rows below it.
+        Dim Listado = Libros(Antes, "Libro").Single()
+        Assert.Equal({"Prof. AC|G|Día|Hora|Hs||", "GÓMEZ, Ana|1|Lunes|18:30:00|3||", "RUIZ, Pablo|2|Lunes|18:30:00|3||", "Alumno/a|Div|G|Reg/Lib|Cohorte|DNI|",
+                      "ALVAREZ, Ana|A||Regular|" & Anio - 1 & "|30000001|", "ESPINOSA, Eva|A||Libre|" & Anio - 1 & "|30000005|", "||||||"},
+                     Enumerable.Range(2, 7).Select(Function(n) String.Join("|", Enumerable.Range(1, 7).Select(Function(c) Listado.Cell(n, c).GetString()))))
 
         Dim Aula = Libros(Antes, "LAula").Single()
         Assert.Equal({"Prof. Historia", "Historia Antigua", "GÓMEZ, Ana", "RUIZ, Pablo"}, {"C1", "C2", "C3", "C4"}.Select(Function(c) Aula.Cell(c).GetString()))
@@ -313,9 +314,5 @@ Public Class CursosTests
     ' The first sheet of each workbook saved since, from a template (or "Libro" for a new one), in order.
     Private Function Libros(antes As String(), nombre As String) As List(Of IXLWorksheet)
         Return Salidas().Except(antes).Where(Function(p) Path.GetFileName(p).StartsWith(nombre & "-")).OrderBy(Function(p) p).Select(Function(p) New XLWorkbook(p).Worksheet(1)).ToList()
-    End Function
-
-    Private Function Textos(hoja As IXLWorksheet) As String()
-        Return hoja.CellsUsed().Select(Function(c) c.GetString()).ToArray()
     End Function
 End Class

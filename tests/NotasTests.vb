@@ -173,10 +173,12 @@ Public Class NotasTests
             F.BtnAExcel.PerformClick()
             Using Libro As New XLWorkbook(Salidas("Libro").Skip(Antes).Single())
                 Dim H = Libro.Worksheet(1)
-                ' (Mono's clipboard copy also carries the hidden columns, so the columns are not checked one by one.)
                 Assert.Equal("Profesor/a: GÓMEZ, Ana|Materia: Didáctica II", H.Cell("A1").Value & "|" & H.Cell("C1").Value)
-                Assert.Contains("ÁLVAREZ, Ana|40111222|" & Year(Today) & "|A|8|A|", String.Join("|", H.Row(3).CellsUsed().Select(Function(c) c.GetString())))
-                Assert.Contains("BENÍTEZ, Bruno|40333444|", String.Join("|", H.Row(4).CellsUsed().Select(Function(c) c.GetString())))
+                ' The grid's visible columns from A on, under the headers the export writes over D to G.
+                Dim Fila = Function(n As Integer) String.Join("|", Enumerable.Range(1, 10).Select(Function(c) H.Cell(n, c).GetString()))
+                Assert.Equal("Apellido y Nombres|DNI|Cohorte|1er Cuatrim.|1ro Nota|2do Cuatrim.|2do Nota|Cursada Aprobada|Situación|", Fila(2))
+                Assert.Equal("ÁLVAREZ, Ana|40111222|" & Year(Today) & "|A|8|A|0|True|Adeuda Previas|", Fila(3))
+                Assert.StartsWith("BENÍTEZ, Bruno|40333444|", Fila(4))
             End Using
 
             ' A group of the teacher's (horariomategrupos) opens the same sheet by group.
