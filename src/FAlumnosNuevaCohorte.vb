@@ -463,7 +463,7 @@ Public Class FAlumnosNuevaCohorte
             ArmaAspirantes()
             ' The report is stored in FMensaje before it is shown, so BtnInformeMigracion can
             ' reopen the last import's report.
-            FMensaje.RichTextBox1.Text = ResultadoExcel
+            FMensaje.RichTextBox1.Text = Replace(ResultadoExcel, vbCr, vbLf)
             Me.Cursor = Cursors.Default
             AbreResultados()
         Catch ex As Exception

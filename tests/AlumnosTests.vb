@@ -308,9 +308,9 @@ Public Class AlumnosTests
             Next
             Libro.SaveAs(Xlsx)
         End Using
-        Dim Informe = ""
+        Dim Informe As String() = {}
         Using Ventanas As New Modales(Sub(f)
-                                          If TypeOf f Is FMensaje Then Informe = CType(f, FMensaje).RichTextBox1.Text : f.Close() Else EligeArchivo(f, Xlsx)
+                                          If TypeOf f Is FMensaje Then Informe = CType(f, FMensaje).RichTextBox1.Lines : f.Close() Else EligeArchivo(f, Xlsx)
                                       End Sub, siPorDefecto:=True)
             Dim F = Menu(Of FAlumnosNuevaCohorte)("Ingreso nueva cohorte")
             F.CBCarreras.SelectedValue = 3
