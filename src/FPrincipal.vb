@@ -24,6 +24,7 @@ Public Class FPrincipal
         mSimbolos()
         MisParametros()
         SuRuta()
+        ComponentModel.TypeDescriptor.AddAttributes(GetType(MySql.Data.Types.MySqlDateTime), New ComponentModel.TypeConverterAttribute(GetType(FechaMyTexto)))
     End Sub
 
     Friend Sub Ingreso()

@@ -452,4 +452,13 @@ Module MFechas
         Return MiRetorno
     End Function
 
+    ' Grids show a MySqlDateTime (AllowZeroDateTime) day-first, as FechaMyAFecha writes it: MySql.Data's own text is
+    ' month-first whatever the culture. FPrincipal.Inicio registers it for the type; the cell's value stays a
+    ' MySqlDateTime.
+    Friend Class FechaMyTexto
+        Inherits ComponentModel.TypeConverter
+        Public Overrides Function ConvertTo(context As ComponentModel.ITypeDescriptorContext, culture As Globalization.CultureInfo, value As Object, destinationType As Type) As Object
+            Return Format(value.Day, "00") & "/" & Format(value.Month, "00") & "/" & Format(value.Year, "0000")
+        End Function
+    End Class
 End Module

@@ -139,6 +139,7 @@ Public Class NotasTests
                                           If Obs Is Nothing Then Exit Sub
                                           Obs.RTBObservacion.Text = "Entrega en término"
                                           Obs.BtnAgregar.PerformClick()
+                                          Bd.Ejecuta("UPDATE evnevia.hisobsalu SET Fecha = '2025-03-10'")
                                       End Sub)
             Dim Cursos = CType(Sesion.Opciones().First(Function(i) i.Text = "Calificaciones por curso"), ToolStripMenuItem)
             ' The menu opening raises DropDownOpening (the main form is not shown here, so no drop-down is drawn).
@@ -155,7 +156,7 @@ Public Class NotasTests
             F.BtnAgregarObservacion.PerformClick()
             Application.DoEvents()
             Assert.Equal(Ana, CLng(Bd.Valor("SELECT LegajoNro FROM evnevia.hisobsalu WHERE IdM = 9103 AND IdP = @p0 AND Observacion = 'Entrega en término'", IdP)))
-            Assert.Equal("GÓMEZ, Ana", F.DGObservaciones.Rows(0).Cells("Profesor").Value)
+            Assert.Equal("GÓMEZ, Ana 10/03/2025", F.DGObservaciones.Rows(0).Cells("Profesor").Value & " " & F.DGObservaciones.Rows(0).Cells("Fecha").FormattedValue)
             F.DGObservaciones.CurrentCell = F.DGObservaciones.Rows(0).Cells("Fecha")
             Tecla(F.DGObservaciones)
             Dim Ver = Application.OpenForms.OfType(Of FObservacionesVer).Single()
@@ -228,12 +229,12 @@ Public Class NotasTests
 
     <Fact>
     Public Sub MisInscripciones_ElAlumnoVeSusReinscripciones()
-        Bd.Ejecuta("INSERT INTO evnevia.reinscripcionanual (AnioLec, IdC, LegajoNro, IdM, Condicion, Fecha, Convalidada, Denegada, Usuario) VALUES (@p0, 91, @p1, 9103, 'Regular', @p3, 1, 0, 'Bedelía'), (@p0, 91, @p1, 9102, 'Libre', @p4, 0, 1, 'Bedelía'), (@p0, 91, @p2, 9101, 'Regular', @p3, 0, 0, '')", Year(Today), Ana, Bruno, Today.AddDays(-2), Today.AddDays(-1))
+        Bd.Ejecuta("INSERT INTO evnevia.reinscripcionanual (AnioLec, IdC, LegajoNro, IdM, Condicion, Fecha, Convalidada, Denegada, Usuario) VALUES (@p0, 91, @p1, 9103, 'Regular', @p3, 1, 0, 'Bedelía'), (@p0, 91, @p1, 9102, 'Libre', @p4, 0, 1, 'Bedelía'), (@p0, 91, @p2, 9101, 'Regular', @p3, 0, 0, '')", Year(Today), Ana, Bruno, New Date(2025, 3, 10), New Date(2025, 3, 11))
         Sesion.Entra("ALU", "40111222")
         Using Ventanas As New Modales()
             Dim F = Abre(Of FAlumUserInscripcionesEstados)("Mis inscripciones")
             Assert.Equal(Year(Today) & "|40111222|Prof. Prueba|ÁLVAREZ, Ana", String.Join("|", F.LBAnioLectivo.Text, F.LBDNI.Text, F.TxCarrera.Text, F.TxAlumnoActivo.Text))
-            Assert.Equal("Didáctica II Regular True False|Pedagogía Libre False True", String.Join("|", F.DGReInscripcionAnual.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells("Nombre").Value, r.Cells("Condicion").Value, r.Cells("Convalidada").Value, r.Cells("Denegada").Value))))
+            Assert.Equal("Didáctica II Regular True False 10/03/2025|Pedagogía Libre False True 11/03/2025", String.Join("|", F.DGReInscripcionAnual.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells("Nombre").Value, r.Cells("Condicion").Value, r.Cells("Convalidada").Value, r.Cells("Denegada").Value, r.Cells("Fecha").FormattedValue))))
             Assert.Equal("", Ventanas.Todo)
             F.Close()
         End Using
