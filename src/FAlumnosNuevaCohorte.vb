@@ -463,7 +463,7 @@ Public Class FAlumnosNuevaCohorte
             ArmaAspirantes()
             ' The report is stored in FMensaje before it is shown, so BtnInformeMigracion can
             ' reopen the last import's report.
-            FMensaje.RichTextBox1.Text = ResultadoExcel
+            FMensaje.RichTextBox1.Text = Replace(ResultadoExcel, vbCr, vbLf)
             Me.Cursor = Cursors.Default
             AbreResultados()
         Catch ex As Exception
@@ -682,7 +682,7 @@ Public Class FAlumnosNuevaCohorte
                 ' The header is copied with the rows, so the sheet gets column titles.
                 .ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableAlwaysIncludeHeaderText
                 .SelectAll()
-                Clipboard.SetDataObject(.GetClipboardContent())
+                Clipboard.SetDataObject(TextoDeGrilla(DGAspirantes))
             End With
 
             Dim appExcel As New Excel.Application

@@ -139,6 +139,7 @@ Public Class NotasTests
                                           If Obs Is Nothing Then Exit Sub
                                           Obs.RTBObservacion.Text = "Entrega en término"
                                           Obs.BtnAgregar.PerformClick()
+                                          Bd.Ejecuta("UPDATE evnevia.hisobsalu SET Fecha = '2025-03-10'")
                                       End Sub)
             Dim Cursos = CType(Sesion.Opciones().First(Function(i) i.Text = "Calificaciones por curso"), ToolStripMenuItem)
             ' The menu opening raises DropDownOpening (the main form is not shown here, so no drop-down is drawn).
@@ -155,7 +156,7 @@ Public Class NotasTests
             F.BtnAgregarObservacion.PerformClick()
             Application.DoEvents()
             Assert.Equal(Ana, CLng(Bd.Valor("SELECT LegajoNro FROM evnevia.hisobsalu WHERE IdM = 9103 AND IdP = @p0 AND Observacion = 'Entrega en término'", IdP)))
-            Assert.Equal("GÓMEZ, Ana", F.DGObservaciones.Rows(0).Cells("Profesor").Value)
+            Assert.Equal("GÓMEZ, Ana 10/03/2025", F.DGObservaciones.Rows(0).Cells("Profesor").Value & " " & F.DGObservaciones.Rows(0).Cells("Fecha").FormattedValue)
             F.DGObservaciones.CurrentCell = F.DGObservaciones.Rows(0).Cells("Fecha")
             Tecla(F.DGObservaciones)
             Dim Ver = Application.OpenForms.OfType(Of FObservacionesVer).Single()
@@ -173,10 +174,12 @@ Public Class NotasTests
             F.BtnAExcel.PerformClick()
             Using Libro As New XLWorkbook(Salidas("Libro").Skip(Antes).Single())
                 Dim H = Libro.Worksheet(1)
-                ' (Mono's clipboard copy also carries the hidden columns, so the columns are not checked one by one.)
                 Assert.Equal("Profesor/a: GÓMEZ, Ana|Materia: Didáctica II", H.Cell("A1").Value & "|" & H.Cell("C1").Value)
-                Assert.Contains("ÁLVAREZ, Ana|40111222|" & Year(Today) & "|A|8|A|", String.Join("|", H.Row(3).CellsUsed().Select(Function(c) c.GetString())))
-                Assert.Contains("BENÍTEZ, Bruno|40333444|", String.Join("|", H.Row(4).CellsUsed().Select(Function(c) c.GetString())))
+                ' The grid's visible columns from A on, under the headers the export writes over D to G.
+                Dim Fila = Function(n As Integer) String.Join("|", Enumerable.Range(1, 10).Select(Function(c) H.Cell(n, c).GetString()))
+                Assert.Equal("Apellido y Nombres|DNI|Cohorte|1er Cuatrim.|1ro Nota|2do Cuatrim.|2do Nota|Cursada Aprobada|Situación|", Fila(2))
+                Assert.Equal("ÁLVAREZ, Ana|40111222|" & Year(Today) & "|A|8|A|0|True|Adeuda Previas|", Fila(3))
+                Assert.StartsWith("BENÍTEZ, Bruno|40333444|", Fila(4))
             End Using
 
             ' A group of the teacher's (horariomategrupos) opens the same sheet by group.
@@ -226,12 +229,12 @@ Public Class NotasTests
 
     <Fact>
     Public Sub MisInscripciones_ElAlumnoVeSusReinscripciones()
-        Bd.Ejecuta("INSERT INTO evnevia.reinscripcionanual (AnioLec, IdC, LegajoNro, IdM, Condicion, Fecha, Convalidada, Denegada, Usuario) VALUES (@p0, 91, @p1, 9103, 'Regular', @p3, 1, 0, 'Bedelía'), (@p0, 91, @p1, 9102, 'Libre', @p4, 0, 1, 'Bedelía'), (@p0, 91, @p2, 9101, 'Regular', @p3, 0, 0, '')", Year(Today), Ana, Bruno, Today.AddDays(-2), Today.AddDays(-1))
+        Bd.Ejecuta("INSERT INTO evnevia.reinscripcionanual (AnioLec, IdC, LegajoNro, IdM, Condicion, Fecha, Convalidada, Denegada, Usuario) VALUES (@p0, 91, @p1, 9103, 'Regular', @p3, 1, 0, 'Bedelía'), (@p0, 91, @p1, 9102, 'Libre', @p4, 0, 1, 'Bedelía'), (@p0, 91, @p2, 9101, 'Regular', @p3, 0, 0, '')", Year(Today), Ana, Bruno, New Date(2025, 3, 10), New Date(2025, 3, 11))
         Sesion.Entra("ALU", "40111222")
         Using Ventanas As New Modales()
             Dim F = Abre(Of FAlumUserInscripcionesEstados)("Mis inscripciones")
             Assert.Equal(Year(Today) & "|40111222|Prof. Prueba|ÁLVAREZ, Ana", String.Join("|", F.LBAnioLectivo.Text, F.LBDNI.Text, F.TxCarrera.Text, F.TxAlumnoActivo.Text))
-            Assert.Equal("Didáctica II Regular True False|Pedagogía Libre False True", String.Join("|", F.DGReInscripcionAnual.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells("Nombre").Value, r.Cells("Condicion").Value, r.Cells("Convalidada").Value, r.Cells("Denegada").Value))))
+            Assert.Equal("Didáctica II Regular True False 10/03/2025|Pedagogía Libre False True 11/03/2025", String.Join("|", F.DGReInscripcionAnual.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", r.Cells("Nombre").Value, r.Cells("Condicion").Value, r.Cells("Convalidada").Value, r.Cells("Denegada").Value, r.Cells("Fecha").FormattedValue))))
             Assert.Equal("", Ventanas.Todo)
             F.Close()
         End Using
