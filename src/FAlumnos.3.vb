@@ -383,7 +383,7 @@ Partial Public Class FAlumnos
             ' cleared and the record is left unchanged.
             If Not MEvnevia.ChequeaIdentidad(False, TxApellidoyNombres.Text, CBModifCarrera.SelectedValue, CodCarrera, TxNroDocumento.Text) Then
                 MGral.NoJodas = True
-                CBModifCarrera.SelectedIndex = -1
+                LimpiaCombo(CBModifCarrera)
                 CBModifCarrera.SelectedText = ""
                 TxApellidoyNombres.Focus()
                 ' The cursor is reset on this path too, even though the wait cursor is set only
@@ -431,7 +431,7 @@ Partial Public Class FAlumnos
             ' The combo is cleared while NoJodas is set, so the SelectedValueChanged this raises
             ' exits at the first check.
             MGral.NoJodas = True
-            CBModifCarrera.SelectedIndex = -1
+            LimpiaCombo(CBModifCarrera)
             CBModifCarrera.SelectedText = ""
             TxApellidoyNombres.Focus()
             Me.Cursor = Cursors.Default

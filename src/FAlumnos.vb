@@ -98,7 +98,7 @@ Partial Public Class FAlumnos
                     .DisplayMember = "DenomInter"
                     ' Binding selects the first row automatically; blanking the text leaves no
                     ' programme chosen as a filter.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     ' The list opens at twice the box width, for example 150 px wide gives a 300
                     ' px list.
                     .DropDownWidth = .Width * 2
@@ -113,7 +113,7 @@ Partial Public Class FAlumnos
                     .DataSource = xTabla1
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBModifCarrera)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -138,7 +138,7 @@ Partial Public Class FAlumnos
                         .DataSource = xTabla
                         .ValueMember = "Cohorte"
                         .DisplayMember = "Cohorte"
-                        .SelectedIndex = -1
+                        LimpiaCombo(CBCohortes)
                         .SelectedText = ""
                     End If
                 End With
@@ -161,8 +161,8 @@ Partial Public Class FAlumnos
             ' The five filters are cleared with NoJodas True, and ArmaAlumnos runs only after
             ' NoJodas is set back to False.
             NoJodas = True
-            CBCarreras.SelectedIndex = -1
-            CBCohortes.SelectedIndex = -1
+            LimpiaCombo(CBCarreras)
+            LimpiaCombo(CBCohortes)
             TxFilApYNom.Text = ""
             TxFilDocumento.Text = ""
             TxFilLegajo.Text = ""

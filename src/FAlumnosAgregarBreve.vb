@@ -54,7 +54,7 @@ Public Class FAlumnosAgregarBreve
                     .DisplayMember = "DenomInter"
                     ' The text is cleared so that no program looks selected until the user picks
                     ' one.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -243,7 +243,7 @@ Public Class FAlumnosAgregarBreve
             ' The fields are cleared under NoJodas so that emptying the program list does not
             ' start a new check.
             NoJodas = True
-            CBCarreras.SelectedIndex = -1
+            LimpiaCombo(CBCarreras)
             MEvnevia.IdC = 0
             MEvnevia.LegajoNro = 0
             TxDNI.Text = ""

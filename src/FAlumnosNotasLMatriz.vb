@@ -102,7 +102,7 @@ Partial Public Class FAlumnosNotasLMatriz
                     .DisplayMember = "DenomInter"
                     ' Blanking the text after binding means no career appears chosen when the
                     ' screen opens.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -128,7 +128,7 @@ Partial Public Class FAlumnosNotasLMatriz
                         .DataSource = xTa
                         .ValueMember = "LegajoNro"
                         .DisplayMember = "ApyNom"
-                        .SelectedIndex = -1
+                        LimpiaCombo(CBAlumnos)
                         .DropDownWidth = .Width * 2
                         .SelectedText = ""
                     End If
@@ -151,7 +151,7 @@ Partial Public Class FAlumnosNotasLMatriz
                     .DataSource = xTa
                     .ValueMember = "IdCausa"
                     .DisplayMember = "Causas"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBOtrosTipo)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -249,7 +249,7 @@ Partial Public Class FAlumnosNotasLMatriz
                             LBDNI.Text = TxFilDNI.Text
                             MEvnevia.LegajoNro = xDR("LegajoNro")
                             TxAlumnoActivo.Text = xDR("ApyNom")
-                            CBAlumnos.Text = ""
+                            LimpiaCombo(CBAlumnos)
                             If Not IsDBNull(xDR("MigradoDe")) Then LBOrigen.Text = xDR("MigradoDe") Else LBOrigen.Text = "..."
                             PoneSitAca()
                         Else

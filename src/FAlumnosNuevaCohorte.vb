@@ -63,7 +63,7 @@ Public Class FAlumnosNuevaCohorte
                     .DataSource = TXCarreras
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If

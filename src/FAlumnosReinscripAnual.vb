@@ -47,7 +47,7 @@ Public Class FAlumnosReinscripAnual
                     .DisplayMember = "Carrera"
                     ' Text is blanked after binding so the first career is not shown as chosen.
                     ' The drop-down is twice the box width so long names fit.
-                    .SelectedIndex = -1
+                    LimpiaCombo(Me.CBCarreras)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -106,7 +106,7 @@ Public Class FAlumnosReinscripAnual
                         .DataSource = TdA
                         .ValueMember = "LegajoNro"
                         .DisplayMember = "ApyNom"
-                        .SelectedIndex = -1
+                        LimpiaCombo(Me.CBAlumnos)
                         .DropDownWidth = .Width * 2
                         .SelectedText = ""
                     End If

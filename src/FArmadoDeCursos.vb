@@ -55,7 +55,7 @@ Partial Public Class FArmadoDeCursos
                     .DisplayMember = "DenomInter"
                     ' Blank the shown text so the user has to make a choice instead of taking the
                     ' first row.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     ' Double width so long names are not cut off in the open list.
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
@@ -81,7 +81,7 @@ Partial Public Class FArmadoDeCursos
                     .DataSource = DTCC
                     .ValueMember = "IdM"
                     .DisplayMember = "Nombre"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBMaterias)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If

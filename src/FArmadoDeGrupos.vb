@@ -40,7 +40,7 @@ Public Class FArmadoDeGrupos
                     .DisplayMember = "DenomInter"
                     ' Clearing the text leaves the combo blank instead of showing the first bound
                     ' item as if it were chosen.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -63,7 +63,7 @@ Public Class FArmadoDeGrupos
                     .DataSource = DtDuoXL
                     .ValueMember = "IdM"
                     .DisplayMember = "Nombre"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBMaterias)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If

@@ -35,7 +35,7 @@ Public Class FCargos
                     .DisplayMember = "DenomInter"
                     ' Clears the shown text so the box starts blank rather than showing the first
                     ' programme.
-                    .SelectedIndex = -1 ' Mono keeps item 0 selected when only the text is cleared
+                    LimpiaCombo(Me.CBCarreras)
                     .Text = ""
                     .SelectedText = ""
                 End If

@@ -30,7 +30,7 @@ Public Class FDivisionesAnual
                     .DisplayMember = "DenomInter"
                     ' Leaves the combo blank so that no course looks selected until the user picks
                     ' one.
-                    .SelectedIndex = -1 ' Mono keeps item 0 selected when only the text is cleared
+                    LimpiaCombo(Me.CBCarreras)
                     .Text = ""
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""

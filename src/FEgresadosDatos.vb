@@ -80,7 +80,7 @@ Partial Public Class FEgresadosDatos
                     .DataSource = xDTCarreras
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     ' The list opens at twice the box width, e.g. a 150-pixel combo gets a
                     ' 300-pixel dropdown, so long program names fit.
                     .DropDownWidth = .Width * 2
@@ -96,7 +96,7 @@ Partial Public Class FEgresadosDatos
                     .DataSource = xDTModifCarreras
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBModifCarrera)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -120,7 +120,7 @@ Partial Public Class FEgresadosDatos
                         .DataSource = xDTCohortes
                         .ValueMember = "Cohorte"
                         .DisplayMember = "Cohorte"
-                        .SelectedIndex = -1
+                        LimpiaCombo(CBCohortes)
                         .SelectedText = ""
                     End If
                 End With
@@ -143,8 +143,8 @@ Partial Public Class FEgresadosDatos
     Private Sub QuitaFiltros()
         Try
             NoJodas = True
-            CBCarreras.Text = ""
-            CBCohortes.Text = ""
+            LimpiaCombo(CBCarreras)
+            LimpiaCombo(CBCohortes)
             TxFilApYNom.Text = ""
             TxFilDocumento.Text = ""
             TxFilLegajo.Text = ""

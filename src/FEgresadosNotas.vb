@@ -97,7 +97,7 @@ Public Class FEgresadosNotas
                     ' Text and SelectedText are blanked after binding so the box opens empty
                     ' rather than showing the first row. The dropdown is twice as wide so long
                     ' names fit.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -123,7 +123,7 @@ Public Class FEgresadosNotas
                         .DataSource = miTabla
                         .ValueMember = "LegajoNro"
                         .DisplayMember = "ApyNom"
-                        .SelectedIndex = -1
+                        LimpiaCombo(CBAlumnos)
                         .DropDownWidth = .Width * 2
                         .SelectedText = ""
                     End If
@@ -150,7 +150,7 @@ Public Class FEgresadosNotas
                     .DataSource = miTabla
                     .ValueMember = "IdCausa"
                     .DisplayMember = "Causas"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBOtrosTipo)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -249,7 +249,7 @@ Public Class FEgresadosNotas
                             TxAlumnoActivo.Text = miFila("ApyNom")
                             ' The combo is blanked so it does not show a different student from
                             ' the one found by DNI.
-                            CBAlumnos.Text = ""
+                            LimpiaCombo(CBAlumnos)
                             If Not IsDBNull(miFila("MigradoDe")) Then
                                 LBOrigen.Text = miFila("MigradoDe")
                             Else

@@ -413,7 +413,7 @@ Partial Public Class FFonoaudiologia
             xcCarrera = MUpD.SelectValorMy("evnevia.carreras", "SELECT CodCarrera FROM evnevia.carreras WHERE IdC = " & CBModifCarrera.SelectedValue & "")
             If Not MEvnevia.ChequeaIdentidad(False, TxApellidoyNombres.Text, CBModifCarrera.SelectedValue, xcCarrera, TxNroDocumento.Text) Then
                 MGral.NoJodas = True
-                CBModifCarrera.SelectedIndex = -1
+                LimpiaCombo(CBModifCarrera)
                 CBModifCarrera.SelectedText = ""
                 TxApellidoyNombres.Focus()
                 ' The failure path can be reached before the wait cursor is set. Resetting it
@@ -457,7 +457,7 @@ Partial Public Class FFonoaudiologia
                 Next IC
             End With
             MGral.NoJodas = True
-            CBModifCarrera.SelectedIndex = -1
+            LimpiaCombo(CBModifCarrera)
             CBModifCarrera.SelectedText = ""
             TxApellidoyNombres.Focus()
             Cursor = Cursors.Default

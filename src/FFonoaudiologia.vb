@@ -100,7 +100,7 @@ Partial Public Class FFonoaudiologia
                     .DisplayMember = "DenomInter"
                     ' Binding selects the first row, so the text is cleared to show no programme
                     ' as chosen.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     ' The drop-down is twice the box width so long programme names fit, e.g. a 150
                     ' px box opens a 300 px list.
                     .DropDownWidth = .Width * 2
@@ -115,7 +115,7 @@ Partial Public Class FFonoaudiologia
                     .DataSource = tablacarrera
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBModifCarrera)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -144,7 +144,7 @@ Partial Public Class FFonoaudiologia
                         .DataSource = tablacarrera
                         .ValueMember = "Cohorte"
                         .DisplayMember = "Cohorte"
-                        .SelectedIndex = -1
+                        LimpiaCombo(CBCohortes)
                         .SelectedText = ""
                     End If
 
@@ -170,8 +170,8 @@ Partial Public Class FFonoaudiologia
             NoJodas = True
             ' All five filters are blanked before the list is rebuilt, so ArmaAlumnos sees no
             ' filter at all.
-            CBCarreras.SelectedIndex = -1
-            CBCohortes.SelectedIndex = -1
+            LimpiaCombo(CBCarreras)
+            LimpiaCombo(CBCohortes)
             TxFilApYNom.Text = ""
             TxFilDocumento.Text = ""
             TxFilLegajo.Text = ""

@@ -93,7 +93,7 @@ Partial Public Class FHorarioLorveLor2
                 .DataSource = DTCC
                 .ValueMember = "IdC"
                 .DisplayMember = "DenomInter"
-                .SelectedIndex = -1
+                LimpiaCombo(CBCarreras)
             End If
         End With
     End Sub

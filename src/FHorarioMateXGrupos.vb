@@ -36,7 +36,7 @@ Public Class FHorarioMateXGrupos
                     .DataSource = DT
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     ' The drop-down is twice the box width so long names show in full.
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
@@ -61,7 +61,7 @@ Public Class FHorarioMateXGrupos
                     .DataSource = DT
                     .ValueMember = "IdM"
                     .DisplayMember = "Nombre"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBMaterias)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If

@@ -95,7 +95,7 @@ Partial Public Class FInactivosDatos
                     .DisplayMember = "DenomInter"
                     ' This is cleared after binding so that no career appears chosen and no career
                     ' filter applies until the user picks one.
-                    .SelectedIndex = -1
+                    LimpiaCombo(oCBox)
                     ' The list is twice the box width so long names fit, e.g. a 150-pixel box
                     ' opens a 300-pixel list.
                     .DropDownWidth = .Width * 2
@@ -113,7 +113,7 @@ Partial Public Class FInactivosDatos
                     .DataSource = oDTab1
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
-                    .SelectedIndex = -1
+                    LimpiaCombo(oCBox)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End With
@@ -142,7 +142,7 @@ Partial Public Class FInactivosDatos
                         .DataSource = oDTab
                         .ValueMember = "Cohorte"
                         .DisplayMember = "Cohorte"
-                        .SelectedIndex = -1
+                        LimpiaCombo(oCbox)
                         .SelectedText = ""
                     End With
                 End If
@@ -169,8 +169,8 @@ Partial Public Class FInactivosDatos
             ' handlers and run one query per cleared control. It is reset before the single
             ' ArmaInactivos call, which sets it again on its own.
             NoJodas = True
-            CBCarreras.Text = ""
-            CBCohortes.Text = ""
+            LimpiaCombo(CBCarreras)
+            LimpiaCombo(CBCohortes)
             TxFilApYNom.Text = ""
             TxFilDocumento.Text = ""
             TxFilLegajo.Text = ""

@@ -104,7 +104,7 @@ Public Class FInactivosNotas
                     .DisplayMember = "DenomInter"
                     ' Text is blanked after binding so no career shows as chosen. IdC is set only
                     ' through the SelectedValueChanged handler.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -128,7 +128,7 @@ Public Class FInactivosNotas
                         .DataSource = T
                         .ValueMember = "LegajoNro"
                         .DisplayMember = "ApyNom"
-                        .SelectedIndex = -1
+                        LimpiaCombo(CBAlumnos)
                         .DropDownWidth = .Width * 2
                         .SelectedText = ""
                     End If
@@ -152,7 +152,7 @@ Public Class FInactivosNotas
                     .DataSource = T
                     .ValueMember = "IdCausa"
                     .DisplayMember = "Causas"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBOtrosTipo)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -262,7 +262,7 @@ Public Class FInactivosNotas
                             TxAlumnoActivo.Text = R.Item("ApyNom")
                             ' Blanks the name combo so it does not show a different student than
                             ' the one found by document.
-                            CBAlumnos.Text = ""
+                            LimpiaCombo(CBAlumnos)
                             If IsDBNull(R.Item("MigradoDe")) = False Then
                                 LBOrigen.Text = R.Item("MigradoDe")
                             Else

@@ -48,7 +48,7 @@ Public Class FInformes
                     .DisplayMember = "DenomInter"
                     ' Clears the shown text so no career appears chosen after binding. The
                     ' drop-down is doubled in width for long names.
-                    .SelectedIndex = -1 ' Mono keeps item 0 selected when only the text is cleared
+                    LimpiaCombo(CBCarreras)
                     .Text = ""
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""

@@ -55,7 +55,7 @@ Partial Public Class FInscFinales
                     .ValueMember = "IdC"
                     .DisplayMember = "DenomInter"
                     ' Cleared so the combo shows no preselected entry after binding.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     ' For example, a combo 150 px wide gets a 300 px drop-down, so long names are
                     ' not cut off.
                     .DropDownWidth = .Width * 2
@@ -82,7 +82,7 @@ Partial Public Class FInscFinales
                     .DataSource = dt
                     .ValueMember = "IdM"
                     .DisplayMember = "Nombre"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBMaterias)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If

@@ -55,7 +55,7 @@ Public Class FMaterias
                     .DisplayMember = "DenomInter"
                     ' Clearing the text leaves no career shown as chosen after binding. If no
                     ' career qualifies, DataSource stays Nothing.
-                    .SelectedIndex = -1 ' Mono keeps item 0 selected when only the text is cleared
+                    LimpiaCombo(CBCarreras)
                     .Text = ""
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
@@ -685,7 +685,7 @@ Public Class FMaterias
                 .DataSource = Populate("SELECT IdM, concat_ws(' - ',AnioAca,Nombre) AS AnioNombre FROM evnevia.materias WHERE IdC = " & IdC & " AND AnioAca < " & AniosAca & " ORDER BY Ordenador")
                 .ValueMember = "IdM"
                 .DisplayMember = "AnioNombre"
-                .SelectedIndex = -1 ' no subject shown as picked while NewReq is 0; the first one can then be picked too
+                LimpiaCombo(CBNuevoRequisito) ' no subject shown as picked while NewReq is 0; the first one can then be picked too
                 .DropDownWidth = .Width * 1.5
                 NoJodas = False
             End With

@@ -86,7 +86,7 @@ Public Class FProfesores
                     .ValueMember = "CodCarrera"
                     .DisplayMember = "DenomInter"
                     ' The text is cleared so that no carrera appears chosen after binding.
-                    .Text = ""
+                    LimpiaCombo(CBCarreras)
                     ' The list is made twice as wide as the box so that long names fit.
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""

@@ -561,6 +561,16 @@ DE_Nuevo2:
     Friend Sub SinSeleccion()
         Menbox("No se encontró una SELECCIÓN. Por favor vuelva a indicar la línea del cuadro.")
     End Sub
+    ' Leaves a bound combo with nothing picked, so that any item, the last one picked included, can be picked
+    ' again, and runs none of its handlers that NoJodas stops. Under Mono the first -1 on a combo not at its first
+    ' row moves the binding to that row and picks it; the second -1 clears it (otherwise it does nothing).
+    Friend Sub LimpiaCombo(ByVal Combo As ComboBox)
+        Dim Antes As Boolean = NoJodas
+        NoJodas = True
+        Combo.SelectedIndex = -1
+        Combo.SelectedIndex = -1
+        NoJodas = Antes
+    End Sub
     Friend Sub NoNum()
         Menbox("Se esperaba un número")
     End Sub
