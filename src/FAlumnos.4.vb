@@ -372,7 +372,7 @@ Partial Public Class FAlumnos
 
     Private Sub BtnGuardaFoto_Click(sender As Object, e As System.EventArgs) Handles BtnGuardaFoto.Click
         Try
-            If Not PicFoto Is Nothing Then
+            If FotoDestino = LegajoCarrera & ".png" Then
                 Me.Cursor = Cursors.WaitCursor
                 GuardarArchivoYRef(RutaFotoOrigen, FotoDestino)
                 Me.Cursor = Cursors.Default

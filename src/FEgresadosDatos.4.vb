@@ -208,7 +208,7 @@ Partial Public Class FEgresadosDatos
         Try
             ' The wait cursor is restored both on success and in the catch, so a failed upload
             ' does not leave it stuck.
-            If PicFoto IsNot Nothing Then
+            If FotoDestino = LegajoCarrera & ".png" Then
                 Me.Cursor = Cursors.WaitCursor
                 GuardarArchivoYRef(RutaFotoOrigen, FotoDestino)
                 Me.Cursor = Cursors.Default

@@ -352,7 +352,7 @@ Partial Public Class FFonoaudiologia
     End Sub
     Private Sub BtnGuardaFoto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGuardaFoto.Click
         Try
-            If PicFoto Is Nothing Then Exit Sub
+            If FotoDestino <> LegajoCarrera & ".png" Then Exit Sub
             Cursor = Cursors.WaitCursor
             ' Uses the source and target paths left by the last pick in BtnAgregarFoto_Click.
             GuardarArchivoYRef(RutaFotoOrigen, FotoDestino)

@@ -40,7 +40,7 @@ Partial Public Class FInactivosDatos
 
     Private Sub BtnGuardaFoto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGuardaFoto.Click
         Try
-            If PicFoto Is Nothing Then Exit Sub
+            If FotoDestino <> LegajoCarrera & ".png" Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
             GuardarArchivoYRef(RutaFotoOrigen, FotoDestino)
             Me.Cursor = Cursors.Default
