@@ -246,6 +246,7 @@ Partial Public Class FAlumnos
             TxHijos.Text = ""
             LBEdad.Text = "..."
             LBLegajo.Text = "..."
+            LBOrigen.Text = "Origen de la Carga:"
             TxFechaEgreso.Text = ""
             CHEgreso.Checked = False
             PicFoto.Image = Nothing

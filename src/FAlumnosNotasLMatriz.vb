@@ -236,7 +236,7 @@ Partial Public Class FAlumnosNotasLMatriz
                 If CBCarreras.Text <> "" And MEvnevia.IdC <> 0 Then
                     ' The typed ID is escaped before it is placed inside the quoted SQL literal.
                     ' The search is limited to the chosen career.
-                    MGral.MiBool = MUpD.SelectSinGridMy("xA", "SELECT LegajoNro, ApyNom, MigradoDe FROM evnevia.alumnos WHERE IdC = " & MEvnevia.IdC & " AND DNI = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TxFilDNI.Text) & "'")
+                    MGral.MiBool = MUpD.SelectSinGridMy("xA", "SELECT LegajoNro, ApyNom, MigradoDe, MatrizLF FROM evnevia.alumnos WHERE IdC = " & MEvnevia.IdC & " AND DNI = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TxFilDNI.Text) & "'")
                     If Not MGral.MiBool Then
                         MGral.Menbox("No se encontró el Documento " & TxFilDNI.Text & " en la carrera " & CBCarreras.Text & "")
                     Else
@@ -251,6 +251,7 @@ Partial Public Class FAlumnosNotasLMatriz
                             TxAlumnoActivo.Text = xDR("ApyNom")
                             LimpiaCombo(CBAlumnos)
                             If Not IsDBNull(xDR("MigradoDe")) Then LBOrigen.Text = xDR("MigradoDe") Else LBOrigen.Text = "..."
+                            If Not IsDBNull(xDR("MatrizLF")) Then TxMatrizLibroFolio.Text = xDR("MatrizLF") Else TxMatrizLibroFolio.Text = ""
                             PoneSitAca()
                         Else
                             MGral.Menbox("Error de registro para el DNI solicitado")

@@ -168,7 +168,7 @@ Public Class FAlumnosReinscripAnual
                 ' The typed DNI goes into the SQL text, so it is escaped. The search is limited to
                 ' the selected career, so a DNI registered only in another career is reported as
                 ' not registered.
-                MiBool = SelectSinGridMy("machea", "SELECT LegajoNro, ApyNom, MatrizLF FROM evnevia.alumnos WHERE DNI = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.TxFilDNI.Text) & "' AND IdC= " & IdC & "")
+                MiBool = SelectSinGridMy("machea", "SELECT LegajoNro, ApyNom, MatrizLF, DivLegajo FROM evnevia.alumnos WHERE DNI = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.TxFilDNI.Text) & "' AND IdC= " & IdC & "")
                 If MiBool = False Then
                     Menbox("DNI no registrado en la carrera")
                     Exit Sub
@@ -185,6 +185,7 @@ Public Class FAlumnosReinscripAnual
                     Else
                         Me.TxMatrizLibroFolio.Text = ""
                     End If
+                    If IsDBNull(.Item("DivLegajo")) = False Then Me.LBDivEnLegajo.Text = .Item("DivLegajo") Else Me.LBDivEnLegajo.Text = "..."
                 End With
 
                 PoneSitAca()

@@ -106,6 +106,7 @@ Partial Public Class FEgresadosDatos
             TxHijos.Text = ""
             LBEdad.Text = "..."
             LBLegajo.Text = "..."
+            LBOrigen.Text = "Origen de la Carga:"
             TxFechaEgreso.Text = ""
             CHEgreso.Checked = False
             PicFoto.Image = Nothing

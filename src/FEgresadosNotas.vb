@@ -237,7 +237,7 @@ Public Class FEgresadosNotas
                     ' first and quotes are doubled after. For example, O'x becomes 'O''x'.
                     ' Reversing the two Replace calls would double the backslashes added for
                     ' quotes.
-                    MiBool = SelectSinGridMy("xA", "SELECT LegajoNro, ApyNom, MigradoDe FROM evnevia.egresados_datos WHERE IdC = " & IdC & " AND DNI = '" & Replace(Replace(TxFilDNI.Text, "\", "\\"), "'", "''") & "'")
+                    MiBool = SelectSinGridMy("xA", "SELECT LegajoNro, ApyNom, MigradoDe, MatrizLF FROM evnevia.egresados_datos WHERE IdC = " & IdC & " AND DNI = '" & Replace(Replace(TxFilDNI.Text, "\", "\\"), "'", "''") & "'")
                     If Not MiBool Then
                         Menbox("No se encontró el Documento " & TxFilDNI.Text & " en la carrera " & CBCarreras.Text & "")
                     Else
@@ -255,6 +255,7 @@ Public Class FEgresadosNotas
                             Else
                                 LBOrigen.Text = "..."
                             End If
+                            If Not IsDBNull(miFila("MatrizLF")) Then TxMatrizLibroFolio.Text = miFila("MatrizLF") Else TxMatrizLibroFolio.Text = ""
                             PoneSitAca()
                         Else
                             Menbox("Error de registro para el DNI solicitado")

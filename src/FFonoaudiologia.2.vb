@@ -164,6 +164,7 @@ Partial Public Class FFonoaudiologia
             TxHijos.Text = ""
             LBEdad.Text = "..."
             LBLegajo.Text = "..."
+            LBOrigen.Text = "Origen de la Carga:"
             TxFechaEgreso.Text = ""
             CHEgreso.Checked = False
             PicFoto.Image = Nothing

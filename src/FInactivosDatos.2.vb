@@ -60,6 +60,7 @@ Partial Public Class FInactivosDatos
             ' The labels show "..." rather than blank to mark that no student is loaded.
             LBEdad.Text = "..."
             LBLegajo.Text = "..."
+            LBOrigen.Text = "Origen de la Carga:"
             PicFoto.Image = Nothing
 
         Catch ex As Exception

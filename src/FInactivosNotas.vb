@@ -250,7 +250,7 @@ Public Class FInactivosNotas
                 If CBCarreras.Text <> "" And IdC <> 0 Then
                     ' The typed document is escaped with MySqlHelper.EscapeString before going
                     ' into the quoted literal. Only the first matching row is used.
-                    MiBool = SelectSinGridMy("xA", "SELECT LegajoNro, ApyNom, MigradoDe FROM evnevia.inactivos_datos WHERE IdC = " & IdC & " AND DNI = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TxFilDNI.Text) & "'")
+                    MiBool = SelectSinGridMy("xA", "SELECT LegajoNro, ApyNom, MigradoDe, MatrizLF FROM evnevia.inactivos_datos WHERE IdC = " & IdC & " AND DNI = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TxFilDNI.Text) & "'")
                     If MiBool = False Then
                         Menbox("No se encontró el Documento " & TxFilDNI.Text & " en la carrera " & CBCarreras.Text & "")
                     Else
@@ -268,6 +268,7 @@ Public Class FInactivosNotas
                             Else
                                 LBOrigen.Text = "..."
                             End If
+                            If IsDBNull(R.Item("MatrizLF")) = False Then TxMatrizLibroFolio.Text = R.Item("MatrizLF") Else TxMatrizLibroFolio.Text = ""
                             PoneSitAca()
                         Else
                             Menbox("Error de registro para el DNI solicitado")
