@@ -288,13 +288,17 @@ Partial Public Class FAlumnos
         Try
 
             ' KeyDown fires before the grid moves its current row, so the target row is predicted
-            ' as the current index plus or minus one.
+            ' as the current index plus or minus one; nothing loads past the first or last row.
             If e.KeyCode = Keys.Up Then
-                IRowSelec = DGAlumnos.CurrentRow.Index - 1
-                TomaDatosAlumnos()
+                If DGAlumnos.CurrentRow.Index > 0 Then
+                    IRowSelec = DGAlumnos.CurrentRow.Index - 1
+                    TomaDatosAlumnos()
+                End If
             ElseIf e.KeyCode = Keys.Down Then
-                IRowSelec = DGAlumnos.CurrentRow.Index + 1
-                TomaDatosAlumnos()
+                If DGAlumnos.CurrentRow.Index < DGAlumnos.Rows.Count - 1 Then
+                    IRowSelec = DGAlumnos.CurrentRow.Index + 1
+                    TomaDatosAlumnos()
+                End If
             End If
 
         Catch ex As Exception
