@@ -133,7 +133,7 @@ Partial Public Class FEgresadosDatos
                 End If
 
                 'revisar que todas las materias estén aprobadas 
-                MiBox = SelectValorMy("unadesap", "SELECT IdCursante FROM evnevia.notas WHERE LegajoNro= " & LegajoNro & " AND NotaDefinitiva <4")
+                MiBox = SelectValorMy("unadesap", "SELECT IdNotaEgre FROM evnevia.egresados_notas WHERE LegajoNro= " & LegajoNro & " AND NotaDefinitiva <4")
                 ' Any row with a final grade under 4 counts as a subject not passed. Graduation is
                 ' refused unless the lookup returns "Nulo", meaning no such row exists.
                 If MiBox <> "Nulo" Then
