@@ -114,6 +114,13 @@ Public Class AlumnosTests
             Assert.Equal(2, F.DGAlumnos.Rows.Count)
             F.CBCarreras.SelectedValue = 1
             Assert.Equal({"PEREZ, Ana"}, Celdas(F.DGAlumnos, "ApyNom"))
+            ' Issue 17: a career other than the first, cleared and picked again.
+            For Each Vez In {1, 2}
+                F.BtnQuitarFiltros.PerformClick()
+                Assert.Equal((3, -1), (F.DGAlumnos.Rows.Count, F.CBCarreras.SelectedIndex))
+                F.CBCarreras.SelectedValue = 2
+                Assert.Equal({"PEREZ, Juan"}, Celdas(F.DGAlumnos, "ApyNom"))
+            Next
             F.BtnQuitarFiltros.PerformClick()
             F.CBCohortes.SelectedValue = 2022
             Assert.Equal({"GOMEZ, Luis", "PEREZ, Juan"}, Celdas(F.DGAlumnos, "ApyNom"))
@@ -123,6 +130,12 @@ Public Class AlumnosTests
             Assert.Equal("04/05/2000", F.TxFechaNacimiento.Text)
             Assert.Equal("30222222", F.TxNroDocumento.Text)
             Assert.Equal("Origen del carga: Excel", F.LBOrigen.Text)
+            ' Up on the first row and Down on the last stay there; Down shows the next student, with no origin of its own.
+            Evento(F.DGAlumnos, "OnKeyDown", New KeyEventArgs(Keys.Up))
+            Evento(F.DGAlumnos, "OnKeyDown", New KeyEventArgs(Keys.Down))
+            Assert.Equal(("30333333", "Origen de la Carga:"), (F.TxNroDocumento.Text, F.LBOrigen.Text))
+            F.DGAlumnos.CurrentCell = F.DGAlumnos.Rows(1).Cells("ApyNom")
+            Evento(F.DGAlumnos, "OnKeyDown", New KeyEventArgs(Keys.Down))
             Assert.Equal("", Ventanas.Todo)
         End Using
     End Sub
@@ -132,6 +145,7 @@ Public Class AlumnosTests
     Public Sub FAlumnos_FotoSubeYBajaPorFtp()
         Carrera(1, "ENF")
         Alumno(1, 7, "30111111", "PEREZ, Ana")
+        Alumno(1, 8, "30222222", "RUIZ, Eva")
         BorraFoto("ENF00007.png")
         Dim Jpg = Path.Combine(Path.GetTempPath(), "foto-alumno.jpg")
         Using B As New Bitmap(8, 8)
@@ -147,6 +161,12 @@ Public Class AlumnosTests
             Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
             Assert.Equal(File.ReadAllBytes(Jpg), File.ReadAllBytes(F.PicFoto.ImageLocation))
             Assert.EndsWith("ENF00007.png", F.PicFoto.ImageLocation)
+            ' Issue 17: "Guardar Foto" for another student with no photo chosen saves nothing.
+            F.DGAlumnos.CurrentCell = F.DGAlumnos.Rows(1).Cells("ApyNom")
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 1))
+            F.BtnGuardaFoto.PerformClick()
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 1))
+            Assert.Equal(False, Bd.Valor("SELECT Foto FROM evnevia.alumnos WHERE DNI = '30222222'"))
             Assert.Equal("", Ventanas.Todo)
         End Using
     End Sub
@@ -257,7 +277,7 @@ Public Class AlumnosTests
     <Fact>
     Public Sub AgregarBreve_NumeraLegajoYCreaLaCurricula()
         Carrera(1, "ENF") : Carrera(2, "PMA")
-        Dim Hecho = False
+        Dim Hecho = False, Queda = ""
         Dim Agrega = Sub(A As FAlumnosAgregarBreve, idc As Integer, dni As String, ape As String, nom As String)
                          A.CBCarreras.SelectedValue = idc
                          A.TxDNI.Text = dni : Enter(A.TxDNI)
@@ -273,6 +293,7 @@ Public Class AlumnosTests
                                                          Agrega(A, 1, "35000002", "ruiz", "juan")
                                                          Agrega(A, 1, "35000001", "otro", "nombre")
                                                          Agrega(A, 2, "35000001", "", "")
+                                                         Queda = A.CBCarreras.SelectedIndex & A.CBCarreras.Text
                                                          A.BtnCerrar.PerformClick()
                                                      End Sub)
                                       End Sub)
@@ -280,6 +301,8 @@ Public Class AlumnosTests
             F.BtnAgregarAlumno.PerformClick()
             Assert.Equal(3, F.DGAlumnos.Rows.Count)
             Assert.Contains("No se admiten duplicados", Ventanas.Todo)
+            ' Issue 17: after an add to a career other than the first, no career is left picked.
+            Assert.Equal("-1", Queda)
         End Using
         Dim Filas = Bd.Filas("SELECT CONCAT_WS(' ', DNI, IdC, LegajoNro, IdLegajo, LegajoCarrera, ApyNom) FROM evnevia.alumnos ORDER BY IdC, LegajoNro").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToList()
         Assert.Equal({"35000001 1 10100001 1 ENF00001 LOPEZ, Ana Maria", "35000002 1 10100002 2 ENF00002 RUIZ, Juan", "35000001 2 10200001 1 PMA00001 LOPEZ, Ana Maria"}, Filas)
@@ -372,11 +395,14 @@ Public Class AlumnosTests
     End Sub
 
     ' Annual re-enrolment: subjects ticked Regular or Libre (a subject not enabled, or both ticks on one row,
-    ' refused) are saved in reinscripcionanual and mark notas.AnioCursada with the school year.
+    ' refused) are saved in reinscripcionanual and mark notas.AnioCursada with the school year. The student is found
+    ' by DNI after another was picked by name, and shows its own División en Legajo (issue 17).
     <Fact>
     Public Sub ReinscripAnual_GuardaRegularYLibre()
         Carrera(1, "ENF")
         Dim Legajo = Alumno(1, 1, "30111111", "PEREZ, Ana")
+        Alumno(1, 2, "30222222", "GOMEZ, Luis")
+        Bd.Ejecuta("UPDATE evnevia.alumnos SET DivLegajo = IF(DNI = '30222222', 'B', 'A')")
         Bd.Ejecuta("UPDATE evnevia.notas SET Situacion = 1 WHERE IdM = 13")
         Sesion.Entra("SEC", "20300400")
         Using Ventanas As New Modales()
@@ -384,6 +410,9 @@ Public Class AlumnosTests
             F.CBCarreras.SelectedValue = 1
             F.CBAlumnos.SelectedIndex = 0
             Application.DoEvents()
+            Assert.Equal("B", F.LBDivEnLegajo.Text)
+            F.TxFilDNI.Text = "30111111" : Enter(F.TxFilDNI)
+            Assert.Equal(("PEREZ, Ana", "A"), (F.TxAlumnoActivo.Text, F.LBDivEnLegajo.Text))
             Dim G = F.DGMaterias
             Dim Tilda = Sub(fila As Integer, columna As String)
                             G.CurrentCell = G.Rows(fila).Cells(columna)
@@ -408,6 +437,7 @@ Public Class AlumnosTests
         Carrera(1, "ENF") : Carrera(2, "PMA")
         Alumno(1, 8, "30111111", "PEREZ, Ana")
         Dim Legajo = Alumno(2, 9, "30222222", "GOMEZ, Luis")
+        Bd.Ejecuta("UPDATE evnevia.alumnos SET MigradoDe = 'Excel' WHERE LegajoNro = @p0", Legajo)
         BorraFoto("PMA00009.png")
         Dim Jpg = Path.Combine(Path.GetTempPath(), "foto-fono.jpg")
         Using B As New Bitmap(6, 6)
@@ -428,6 +458,15 @@ Public Class AlumnosTests
             F.PicFoto.ImageLocation = Nothing
             Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
             Assert.Equal(File.ReadAllBytes(Jpg), File.ReadAllBytes(F.PicFoto.ImageLocation))
+            ' Issue 17: all the students again, the other one with no origin; "Guardar Foto" with no photo chosen saves nothing.
+            F.BtnQuitarFiltros.PerformClick()
+            F.DGAlumnos.CurrentCell = F.DGAlumnos.Rows(1).Cells("ApyNom")
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 1))
+            Assert.Equal(("PEREZ, Ana", "Origen de la Carga:"), (F.TxApellidoyNombres.Text, F.LBOrigen.Text))
+            F.BtnGuardaFoto.PerformClick()
+            Assert.Equal(False, Bd.Valor("SELECT Foto FROM evnevia.alumnos WHERE DNI = '30111111'"))
+            F.DGAlumnos.CurrentCell = F.DGAlumnos.Rows(0).Cells("ApyNom")
+            Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
             Assert.Empty(Ventanas.Textos)
             F.BtnEliminarAlumno.PerformClick()
             Assert.Equal(0L, Bd.Valor("SELECT COUNT(*) FROM evnevia.alumnos WHERE LegajoNro = @p0", Legajo))

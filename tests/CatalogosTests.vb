@@ -244,14 +244,17 @@ Public Class CatalogosTests
         F.Close()
     End Sub
 
-    ' Issue 6 too: the grid's export leaves a workbook holding the teachers in salidas/.
+    ' Issue 6 too: the grid's export leaves a workbook holding the teachers in salidas/. Issue 17: the career filter
+    ' starts with nothing picked.
     <Fact>
     Public Sub Profesores_AltaEdicionExportacionYBaja()
         Sesion.Entra("DIR", "30222333")
-        Bd.Vacia("profesores")
+        Bd.Vacia("profesores", "carreras")
         Bd.Ejecuta("INSERT INTO evnevia.profesores (Profesor, DNI) VALUES ('GÓMEZ, Luis', '20111222')")
+        Bd.Ejecuta("INSERT INTO evnevia.carreras (IdC, DenomInter, Vigente) VALUES (1, 'Matemática', 1), (2, 'Historia', 1)")
         Abre("Profesores")
         Dim F = Formas.FProfesores
+        Assert.Equal((-1, ""), (F.CBCarreras.SelectedIndex, F.CBCarreras.Text))
         F.BtnModificar.PerformClick()
         Corre(Sub() F.BtnAgregarProfesor.PerformClick(), "PÉREZ, Juan")
         Assert.Equal("GÓMEZ, Luis,PÉREZ, Juan", Columna(F.DGProfesores, "Profesor"))

@@ -20,8 +20,8 @@ Public Class EgresadosTests
     ' A student of career 7 in datos (alumnos, egresados_datos, inactivos_datos) and its final grades for subjects
     ' 701.. in notas: a grade above 3 is approved (Situacion 7), 0 is not (Situacion 2).
     Private Sub Alumno(datos As String, notas As String, legajo As Integer, apyNom As String, dni As String, cohorte As Integer, ParamArray finales As Integer())
-        Bd.Ejecuta("INSERT INTO evnevia." & datos & " (IdC, LegajoNro, LegajoCarrera, Cohorte, ApyNom, DNI, FechaEgreso, MigradoDe) VALUES (7, @p0, @p1, @p2, @p3, @p4, @p5, 'Sistema anterior')",
-                   legajo, "EG" & Right(CStr(legajo), 5), cohorte, apyNom, dni, If(datos = "alumnos", "2024-12-10", Nothing))
+        Bd.Ejecuta("INSERT INTO evnevia." & datos & " (IdC, LegajoNro, LegajoCarrera, Cohorte, ApyNom, DNI, FechaEgreso, MigradoDe, MatrizLF) VALUES (7, @p0, @p1, @p2, @p3, @p4, @p5, 'Sistema anterior', @p6)",
+                   legajo, "EG" & Right(CStr(legajo), 5), cohorte, apyNom, dni, If(datos = "alumnos", "2024-12-10", Nothing), "LF-" & legajo Mod 10)
         For i = 0 To finales.Length - 1
             Bd.Ejecuta("INSERT INTO evnevia." & notas & " (LegajoNro, IdC, IdM, AnioCursada, FinalNota, FinalFecha, Situacion, NotaDefinitiva) VALUES (@p0, 7, @p1, 2023, @p2, @p3, @p4, @p2)",
                        legajo, 701 + i, finales(i), If(finales(i) > 3, "2024-07-15", Nothing), If(finales(i) > 3, 7, 2))
@@ -99,8 +99,9 @@ Public Class EgresadosTests
     <Fact>
     Public Sub Egresados_ListaFiltraMuestraYModifica()
         Prepara()
-        Alumno("egresados_datos", "egresados_notas", 10700001, "GOMEZ, Ana", "30111001", 2019, 8, 7, 6, 9)
+        Alumno("egresados_datos", "egresados_notas", 10700001, "GOMEZ, Ana", "30111001", 2019, 8, 7, 6, 0)
         Alumno("egresados_datos", "egresados_notas", 10700002, "PEREZ, Luis", "30111002", 2020, 8, 7, 6, 9)
+        Bd.Ejecuta("UPDATE evnevia.egresados_datos SET MigradoDe = NULL WHERE LegajoNro = 10700001")
         Using Ventanas As New Modales(Sub(w) Responde(w, Png))
             Dim F = Abre("FEgresadosDatos")
             Assert.Equal("GOMEZ, Ana;PEREZ, Luis", Nombres(F, "DGEgresados"))
@@ -112,6 +113,11 @@ Public Class EgresadosTests
             CType(Ctl(F, "BtnQuitarFiltros"), Button).PerformClick()
             Ctl(F, "TxFilApYNom").Text = "E"
             CType(Ctl(F, "CBCarreras"), ComboBox).SelectedValue = 7
+            CType(Ctl(F, "CBCohortes"), ComboBox).SelectedValue = 2020
+            Assert.Equal("PEREZ, Luis", Nombres(F, "DGEgresados"))
+            ' Issue 17: cleared, the cohort picked before can be picked again.
+            CType(Ctl(F, "BtnQuitarFiltros"), Button).PerformClick()
+            Assert.Equal("GOMEZ, Ana;PEREZ, Luis", Nombres(F, "DGEgresados"))
             CType(Ctl(F, "CBCohortes"), ComboBox).SelectedValue = 2020
             Assert.Equal("PEREZ, Luis", Nombres(F, "DGEgresados"))
 
@@ -146,6 +152,15 @@ Public Class EgresadosTests
             Assert.Equal(8, Fila("IdC"))
             Assert.StartsWith("TEC", CStr(Fila("LegajoCarrera")))
             Assert.Equal("", Ventanas.Todo)
+
+            ' Issue 17: another graduate, with no origin, no photo chosen and a subject not passed (egresados_notas).
+            CType(Ctl(F, "BtnQuitarFiltros"), Button).PerformClick()
+            Elige(F, "DGEgresados", 0)
+            Assert.Equal(("GOMEZ, Ana", "Origen de la Carga:"), (Ctl(F, "TxApellidoyNombres").Text, Ctl(F, "LBOrigen").Text))
+            CType(Ctl(F, "BtnGuardaFoto"), Button).PerformClick()
+            Escribe(F, "TxFechaEgreso", "10/12/2024")
+            Assert.Equal("0|", Bd.Valor("SELECT CONCAT(Foto, '|', IFNULL(FechaEgreso, '')) FROM evnevia.egresados_datos WHERE LegajoNro = 10700001"))
+            Assert.Equal("Al menos una materia NO está aprobada.", Ventanas.Todo)
             F.Close()
             BorraFoto("EG00002.png")
             BorraFoto(Fila("LegajoCarrera") & ".png")
@@ -175,6 +190,7 @@ Public Class EgresadosTests
         Prepara()
         Alumno("alumnos", "notas", 10700003, "RUIZ, Eva", "30111003", 2021, 8, 7, 0, 0)
         Alumno("inactivos_datos", "inactivos_notas", 10700004, "ALVAREZ, Juan", "30111004", 2020, 6)
+        Bd.Ejecuta("UPDATE evnevia.inactivos_datos SET MigradoDe = NULL")
         Const Notas = "SELECT IdM, Situacion, NotaDefinitiva, DATE_FORMAT(FinalFecha, '%Y-%m-%d') FROM evnevia.{0} WHERE LegajoNro = 10700003 ORDER BY IdM"
         Dim Antes = Bd.Filas(String.Format(Notas, "notas"))
         Using Ventanas As New Modales(Sub(w) Responde(w, Png))
@@ -200,7 +216,12 @@ Public Class EgresadosTests
             CType(Ctl(F, "CBCarreras"), ComboBox).SelectedValue = 7
             CType(Ctl(F, "CBCohortes"), ComboBox).SelectedValue = 2021
             Assert.Equal("RUIZ, Eva", Nombres(F, "DGAlumnos"))
+            ' Issue 17: cleared, the cohort picked before can be picked again.
             CType(Ctl(F, "BtnQuitarFiltros"), Button).PerformClick()
+            CType(Ctl(F, "CBCohortes"), ComboBox).SelectedValue = 2021
+            Assert.Equal("RUIZ, Eva", Nombres(F, "DGAlumnos"))
+            CType(Ctl(F, "BtnQuitarFiltros"), Button).PerformClick()
+            Assert.Equal("ALVAREZ, Juan;RUIZ, Eva", Nombres(F, "DGAlumnos"))
 
             ' Shown row by row; the arrows stop at the ends of the list.
             Elige(F, "DGAlumnos", 0)
@@ -218,6 +239,13 @@ Public Class EgresadosTests
             Dim Foto = SubeFoto(F, "DGAlumnos", 1)
             Assert.EndsWith("EG00003.png", Foto)
             Assert.True(File.Exists(Foto.Replace("\", "/")))
+            Assert.Contains("Sistema anterior", Ctl(F, "LBOrigen").Text)
+            ' Issue 17: the other student, with no origin and no photo chosen: "Guardar Foto" saves nothing.
+            Elige(F, "DGAlumnos", 0)
+            Assert.Equal("Origen de la Carga:", Ctl(F, "LBOrigen").Text)
+            CType(Ctl(F, "BtnGuardaFoto"), Button).PerformClick()
+            Assert.Equal(False, Bd.Valor("SELECT Foto FROM evnevia.inactivos_datos WHERE LegajoNro = 10700004"))
+            Elige(F, "DGAlumnos", 1)
             Assert.Equal("", Ventanas.Todo)
 
             CType(Ctl(F, "BtnReactivarAlumno"), Button).PerformClick()
@@ -253,7 +281,8 @@ Public Class EgresadosTests
     End Function
 
     ' The Libro Matriz of an archive (egresados or inactivos) for career 7 with GOMEZ, Ana (8, 7, 6, 0) and
-    ' RUIZ, Eva: a student by name, then one by DNI, a subject's detail and both certificates.
+    ' RUIZ, Eva: a student by name, then one by DNI (with its own Matriz Libro-Folio), a subject's detail, both
+    ' certificates, and the first student by name again.
     Private Sub LibroMatriz(forma As String)
         Using Ventanas As New Modales()
             Dim F = Abre(forma)
@@ -265,7 +294,7 @@ Public Class EgresadosTests
             Assert.Equal("30111003", Ctl(F, "LBDNI").Text)
             Escribe(F, "TxFilDNI", "30111001", "_KeyDown")
             Assert.Equal("GOMEZ, Ana", Ctl(F, "TxAlumnoActivo").Text)
-            Assert.Equal("30111001", Ctl(F, "LBDNI").Text)
+            Assert.Equal(("30111001", "LF-1"), (Ctl(F, "LBDNI").Text, Ctl(F, "TxMatrizLibroFolio").Text))
             Dim DG1 As DataGridView = Ctl(F, "DG1"), DG2 As DataGridView = Ctl(F, "DG2")
             Assert.Equal({"Pedagogía", "Didáctica"}, DG1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Nombre").Value)))
             Assert.Equal({"Aprobada", "Puede cursar"}, DG2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Habilitacion").Value)))
@@ -287,6 +316,10 @@ Public Class EgresadosTests
             Assert.Contains("Profesorado de Prueba. Sobre un total de 4 asignaturas.", Hoja.Cell("A13").GetString())
             Assert.Equal("Didáctica|Pedagogía|Psicología|", String.Join("|", Enumerable.Range(22, 4).Select(Function(r) Hoja.Cell(r, 2).GetString())))
             Assert.Equal("SIETE 00/100", Hoja.Cell("E74").GetString())
+            ' The student picked by name before the DNI search can be picked again.
+            Alumnos.SelectedValue = 10700003
+            Application.DoEvents()
+            Assert.Equal(("RUIZ, Eva", "30111003", "LF-3"), (Ctl(F, "TxAlumnoActivo").Text, Ctl(F, "LBDNI").Text, Ctl(F, "TxMatrizLibroFolio").Text))
             Assert.Equal("", Ventanas.Todo)
             F.Close()
         End Using

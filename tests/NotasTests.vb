@@ -64,7 +64,7 @@ Public Class NotasTests
             Elige(F.CBAlumnos, CInt(Bruno))
             Tecla(F.TxFilDNI, "40111222")
             Assert.Equal("ÁLVAREZ, Ana", F.TxAlumnoActivo.Text)
-            Assert.Equal("40111222", F.LBDNI.Text)
+            Assert.Equal(("40111222", "2-15"), (F.LBDNI.Text, F.TxMatrizLibroFolio.Text))
             Assert.Equal(2, F.DG1.Rows.Count)
             Assert.Equal(Color.Red, F.DG2.Rows(0).Cells("Habilitacion").Style.BackColor)
 
