@@ -97,7 +97,7 @@ Public Class FEgresadosNotas
                     ' Text and SelectedText are blanked after binding so the box opens empty
                     ' rather than showing the first row. The dropdown is twice as wide so long
                     ' names fit.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -123,7 +123,7 @@ Public Class FEgresadosNotas
                         .DataSource = miTabla
                         .ValueMember = "LegajoNro"
                         .DisplayMember = "ApyNom"
-                        .SelectedIndex = -1
+                        LimpiaCombo(CBAlumnos)
                         .DropDownWidth = .Width * 2
                         .SelectedText = ""
                     End If
@@ -150,7 +150,7 @@ Public Class FEgresadosNotas
                     .DataSource = miTabla
                     .ValueMember = "IdCausa"
                     .DisplayMember = "Causas"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBOtrosTipo)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -237,7 +237,7 @@ Public Class FEgresadosNotas
                     ' first and quotes are doubled after. For example, O'x becomes 'O''x'.
                     ' Reversing the two Replace calls would double the backslashes added for
                     ' quotes.
-                    MiBool = SelectSinGridMy("xA", "SELECT LegajoNro, ApyNom, MigradoDe FROM evnevia.egresados_datos WHERE IdC = " & IdC & " AND DNI = '" & Replace(Replace(TxFilDNI.Text, "\", "\\"), "'", "''") & "'")
+                    MiBool = SelectSinGridMy("xA", "SELECT LegajoNro, ApyNom, MigradoDe, MatrizLF FROM evnevia.egresados_datos WHERE IdC = " & IdC & " AND DNI = '" & Replace(Replace(TxFilDNI.Text, "\", "\\"), "'", "''") & "'")
                     If Not MiBool Then
                         Menbox("No se encontró el Documento " & TxFilDNI.Text & " en la carrera " & CBCarreras.Text & "")
                     Else
@@ -249,12 +249,13 @@ Public Class FEgresadosNotas
                             TxAlumnoActivo.Text = miFila("ApyNom")
                             ' The combo is blanked so it does not show a different student from
                             ' the one found by DNI.
-                            CBAlumnos.Text = ""
+                            LimpiaCombo(CBAlumnos)
                             If Not IsDBNull(miFila("MigradoDe")) Then
                                 LBOrigen.Text = miFila("MigradoDe")
                             Else
                                 LBOrigen.Text = "..."
                             End If
+                            If Not IsDBNull(miFila("MatrizLF")) Then TxMatrizLibroFolio.Text = miFila("MatrizLF") Else TxMatrizLibroFolio.Text = ""
                             PoneSitAca()
                         Else
                             Menbox("Error de registro para el DNI solicitado")

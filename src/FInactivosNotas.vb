@@ -104,7 +104,7 @@ Public Class FInactivosNotas
                     .DisplayMember = "DenomInter"
                     ' Text is blanked after binding so no career shows as chosen. IdC is set only
                     ' through the SelectedValueChanged handler.
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBCarreras)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -128,7 +128,7 @@ Public Class FInactivosNotas
                         .DataSource = T
                         .ValueMember = "LegajoNro"
                         .DisplayMember = "ApyNom"
-                        .SelectedIndex = -1
+                        LimpiaCombo(CBAlumnos)
                         .DropDownWidth = .Width * 2
                         .SelectedText = ""
                     End If
@@ -152,7 +152,7 @@ Public Class FInactivosNotas
                     .DataSource = T
                     .ValueMember = "IdCausa"
                     .DisplayMember = "Causas"
-                    .SelectedIndex = -1
+                    LimpiaCombo(CBOtrosTipo)
                     .DropDownWidth = .Width * 2
                     .SelectedText = ""
                 End If
@@ -250,7 +250,7 @@ Public Class FInactivosNotas
                 If CBCarreras.Text <> "" And IdC <> 0 Then
                     ' The typed document is escaped with MySqlHelper.EscapeString before going
                     ' into the quoted literal. Only the first matching row is used.
-                    MiBool = SelectSinGridMy("xA", "SELECT LegajoNro, ApyNom, MigradoDe FROM evnevia.inactivos_datos WHERE IdC = " & IdC & " AND DNI = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TxFilDNI.Text) & "'")
+                    MiBool = SelectSinGridMy("xA", "SELECT LegajoNro, ApyNom, MigradoDe, MatrizLF FROM evnevia.inactivos_datos WHERE IdC = " & IdC & " AND DNI = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(TxFilDNI.Text) & "'")
                     If MiBool = False Then
                         Menbox("No se encontró el Documento " & TxFilDNI.Text & " en la carrera " & CBCarreras.Text & "")
                     Else
@@ -262,12 +262,13 @@ Public Class FInactivosNotas
                             TxAlumnoActivo.Text = R.Item("ApyNom")
                             ' Blanks the name combo so it does not show a different student than
                             ' the one found by document.
-                            CBAlumnos.Text = ""
+                            LimpiaCombo(CBAlumnos)
                             If IsDBNull(R.Item("MigradoDe")) = False Then
                                 LBOrigen.Text = R.Item("MigradoDe")
                             Else
                                 LBOrigen.Text = "..."
                             End If
+                            If IsDBNull(R.Item("MatrizLF")) = False Then TxMatrizLibroFolio.Text = R.Item("MatrizLF") Else TxMatrizLibroFolio.Text = ""
                             PoneSitAca()
                         Else
                             Menbox("Error de registro para el DNI solicitado")
