@@ -176,11 +176,12 @@ CREATE TABLE hisobsalu (
   Fecha DATE, Profesor VARCHAR(255), IdP INT, IdC INT, IdM INT, LegajoNro INT, Observacion TEXT
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
--- Yearly timetable (read only in the code); Hora is shown through Hora5, Dia by its first letters.
+-- Yearly timetable, written by FHorarioLorveLor2: one Grupo 1 row a placed cell (its teacher in charge and titular),
+-- a Grupo 2 row for the pair. Hora is shown through Hora5, Dia by its first letters.
 CREATE TABLE horarioanual (
   Idhor INT AUTO_INCREMENT PRIMARY KEY,
   AnioLec INT, IdC INT, IdM INT, Division VARCHAR(10), Grupo INT, ProfeACargo VARCHAR(255),
-  Dia VARCHAR(20), Hora TIME, Horas INT
+  Dia VARCHAR(20), Hora TIME, Horas INT, Titular VARCHAR(255)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 -- Timetable of subjects taught in groups (FHorarioMateXGrupos). Horas is written as a decimal.

@@ -40,7 +40,8 @@ Partial Public Class FHorarioLorveLor2
     ' The Load's steps have no Try of their own: an exception goes to the Load's Catch, as it says.
 
     ''' <summary>
-    ''' Fills the per-cell control arrays, indexed by the panel Tag 0..28. PSa0 has no Tag and no cell.
+    ''' Fills the per-cell control arrays, indexed by the panel Tag 0..28, and hooks each cell's M, P and R buttons
+    ''' to their handlers. PSa0 has no Tag and no cell.
     ''' </summary>
     Private Sub TomaReferencias()
         ReDim misPanels(28), misDGs(28), misBtMate(28), misBtProfeTit(28), misBtProfeAcargo(28), misBtHs(28)
@@ -55,24 +56,28 @@ Partial Public Class FHorarioLorveLor2
                 misBtProfeTit(N) = Controls.Find("BProfe" & Dia & H, True)(0)
                 misBtProfeAcargo(N) = Controls.Find("BRese" & Dia & H, True)(0)
                 misBtHs(N) = Controls.Find("BHs" & Dia & H, True)(0)
+                AddHandler misBtMate(N).Click, AddressOf BtnMate_Click
+                AddHandler misBtProfeTit(N).Click, AddressOf BtnProfeTit_Click
+                AddHandler misBtProfeAcargo(N).Click, AddressOf BtnProfeAcargo_Click
             Next
         Next
     End Sub
 
     ''' <summary>
     ''' Day text and order (Lunes 1 .. Sábado 6), slot start time and order (PH 0, 1ra..4ta 1..4) and
-    ''' hours of each cell, read from the headers and the hours buttons. Cells 0..24 are Monday..Friday,
+    ''' hours of each cell, read from the headers (the day as the dias rows spell it) and the hours buttons.
+    ''' MatePareja marks the cells whose subject is taught in pairs. Cells 0..24 are Monday..Friday,
     ''' 5 per day; cells 25..28 are Saturday slots 1..4, whose times are the "S:8 hs".."S:11 hs" labels.
     ''' </summary>
     Private Sub TomaCeldas()
-        ReDim DiaTxs(28), DiaOrds(28), HoraTxs(28), HoraOrds(28), HorasQ(28)
+        ReDim DiaTxs(28), DiaOrds(28), HoraTxs(28), HoraOrds(28), HorasQ(28), MatePareja(28)
         Dim Dias() As TextBox = {TxLunes, TxMartes, TxMiercoles, TxJueves, TxViernes, TxSabado}
         Dim Horas() As Label = {LBHoraPH, LBHora1, LBHora2, LBHora3, LBHora4}
         Dim HorasSa() As Label = {Nothing, Label3, Label5, Label7, Label8}
         For N As Integer = 0 To 28
             Dim D As Integer = If(N < 25, N \ 5, 5)
             Dim H As Integer = If(N < 25, N Mod 5, N - 24)
-            DiaTxs(N) = Dias(D).Text
+            DiaTxs(N) = StrConv(Dias(D).Text, VbStrConv.ProperCase)
             DiaOrds(N) = D + 1
             HoraTxs(N) = If(D < 5, Horas(H).Text, Format(Val(Mid(HorasSa(H).Text, 3)), "00") & ":00")
             HoraOrds(N) = H
