@@ -186,6 +186,87 @@ Public Class CursosTests
     End Sub
 
     <Fact>
+    Public Sub HorarioLorveLor2_ColocaMateriasHorasYProfesoresQueLeenLosCursos()
+        Datos()
+        Bd.Ejecuta("UPDATE evnevia.materias SET ParejaPedagogica = 1 WHERE IdM = 301")
+        Sesion.Entra("DIR", "25000007")
+        Dim f = Abre(Of FHorarioLorveLor2)()
+        Using R As New Modales(Sub(d)
+                                   If Not TypeOf d Is FProfesores Then Exit Sub
+                                   Bd.Ejecuta("INSERT INTO evnevia.profesores (Profesor, DNI) VALUES ('RUIZ, Pablo', '20000003')")
+                                   d.Close()
+                               End Sub)
+            f.CBCarreras.SelectedValue = 3
+            Assert.Equal("Prof. Historia", f.LBCarrera.Text)
+            Assert.Equal({"1º A", "1º B", "1º C"}, f.CBDivisiones.Items.Cast(Of String))
+            f.CBDivisiones.SelectedIndex = 1
+            Assert.Equal("1º B", f.LBCurso.Text)
+            Assert.Equal({"Didáctica General", "Historia Antigua"}, f.MenuMates.Items.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+            f.BtnAgregarProfesor.PerformClick()
+            Assert.Equal({"GÓMEZ, Ana", "RUIZ, Pablo", "SOSA, Luis"}, f.ToolCBPaC.ComboBox.Items.Cast(Of DataRowView).Select(Function(x) x("Profesor")))
+
+            ' Monday PH: a subject, then 3 hours and its teachers; Wednesday 2nd: 2 hours, then the subject taught in pairs.
+            Mate(f, 0, 0)
+            Horas(f, 0, 3)
+            Elige(f.misBtProfeAcargo(0), f.ToolCBPaC, 2, f.ToolPaCElegido)
+            Elige(f.misBtProfeTit(0), f.ToolCBTit, 0, f.ToolItemElegido)
+            Horas(f, 12, 2)
+            Mate(f, 12, 1)
+            Elige(f.misBtProfeAcargo(12), f.ToolCBPaC, 0, f.ToolPaCElegido)
+            Elige(f.misBtProfeAcargo(12), f.ToolCBPaCPareja, 1, f.ToolParejaElegido)
+            Assert.True(R.Textos.Count = 0, R.Todo)
+        End Using
+        Assert.Equal({Anio & "|3|300|B|1|Lunes|17:30|3|SOSA, Luis|GÓMEZ, Ana", Anio & "|3|301|B|1|Miércoles|19:30|2|GÓMEZ, Ana|", Anio & "|3|301|B|2|Miércoles|19:30|2|RUIZ, Pablo|"},
+                     Bd.Filas("SELECT CONCAT_WS('|', AnioLec, IdC, IdM, Division, Grupo, Dia, TIME_FORMAT(Hora, '%H:%i'), Horas, ProfeACargo, IFNULL(Titular, '')) FROM evnevia.horarioanual ORDER BY Idhor").Rows.Cast(Of DataRow).Select(Function(x) x(0)))
+        f.Close()
+
+        ' Open again: the course shows its cells.
+        f = Abre(Of FHorarioLorveLor2)()
+        f.CBCarreras.SelectedValue = 3
+        f.CBDivisiones.SelectedIndex = 1
+        Dim Muestra = Function(n As Integer) Columna(f.misDGs(n), f.misDGs(n).Columns(1).Name).Append(f.misBtHs(n).Text)
+        Assert.Equal({"Didáctica General", "GÓMEZ, Ana", "SOSA, Luis", "3"}, Muestra(0))
+        Assert.Equal({"Historia Antigua", "", "GÓMEZ, Ana", "RUIZ, Pablo", "2"}, Muestra(12))
+        f.Close()
+
+        ' Armado de cursos shows the timetable of 1º B; the teacher in charge finds the course.
+        Dim a = Abre(Of FArmadoDeCursos)()
+        a.CBCarreras.SelectedValue = 3
+        a.CBMaterias.SelectedValue = 301
+        a.BtnVerListas.PerformClick()
+        Assert.Equal({"GÓMEZ, Ana Miércoles 19:30 2", "RUIZ, Pablo Miércoles 19:30 2"}, a.DGHorB.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" ", {"cProfeB", "cDiaB", "cHoraB", "cHsB"}.Select(Function(c) r.Cells(c).Value))))
+        a.Close()
+        Principal.Dispose()
+        Sesion.Entra("PRO", "20000001")
+        Dim Cursos = CType(Sesion.Opciones().First(Function(i) i.Text = "Calificaciones por curso"), ToolStripMenuItem)
+        GetType(ToolStripDropDownItem).GetMethod("OnDropDownShow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cursos, {EventArgs.Empty})
+        Assert.Equal({"Prof. Historia - Historia Antigua - División B"}, Cursos.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text))
+        Principal.Dispose()
+    End Sub
+
+    ' A board cell's hours from its hours button's right-click menu (the context-menu message opens it, as a right click
+    ' does); its subject from its M button's menu.
+    Private Sub Horas(f As FHorarioLorveLor2, n As Integer, hs As Integer)
+        Llama(f.misBtHs(n), "WndProc", Message.Create(f.misBtHs(n).Handle, &H7B, f.misBtHs(n).Handle, New IntPtr(-1)))
+        f.MenuHs.Items(hs - 1).PerformClick()
+        f.MenuHs.Close()
+    End Sub
+
+    Private Sub Mate(f As FHorarioLorveLor2, n As Integer, materia As Integer)
+        f.misBtMate(n).PerformClick()
+        f.MenuMates.Items(materia).PerformClick()
+        f.MenuMates.Close()
+    End Sub
+
+    ' A teacher button's menu: a teacher picked in its combo, then the menu item that stores it.
+    Private Sub Elige(boton As Button, combo As ToolStripComboBox, profe As Integer, item As ToolStripMenuItem)
+        boton.PerformClick()
+        combo.SelectedIndex = profe
+        item.PerformClick()
+        CType(item.Owner, ToolStripDropDown).Close()
+    End Sub
+
+    <Fact>
     Public Sub InscFinales_GeneraMuestraTildaMueveEImprime()
         Datos()
         ' Only division B has a timetable row.
@@ -268,8 +349,9 @@ Public Class CursosTests
         Return Application.OpenForms.OfType(Of T).Single()
     End Function
 
-    ' Runs the form's handler of a control event that a test cannot raise (keys, mouse, cell edits).
-    Private Sub Llama(f As Form, handler As String, ParamArray args As Object())
+    ' Runs the form's handler of a control event that a test cannot raise (keys, mouse, cell edits), or a control's own
+    ' window procedure.
+    Private Sub Llama(f As Control, handler As String, ParamArray args As Object())
         f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
     End Sub
 
