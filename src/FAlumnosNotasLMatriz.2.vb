@@ -172,6 +172,9 @@ Partial Public Class FAlumnosNotasLMatriz
                 .Text = "Impacta en"
                 .DataSource = Nothing
             End With
+            ' No subject is open until TomaMateria takes one: nothing can be written to the previous one.
+            IdCursante = 0 : IdM = 0
+            Deshabilitar()
         Catch ex As Exception
             Menbox(ex.Message)
         End Try
