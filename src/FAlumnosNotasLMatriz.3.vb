@@ -348,14 +348,14 @@ Partial Public Class FAlumnosNotasLMatriz
                     End Select
                     For I = 0 To wDG.Rows.Count - 1
                         If wDG.Rows(I).Cells("IdM").Value = Modificada(K) Then
-                            wDG.Rows(I).Cells("Cod").Value = CambiaA(K) : wDG.Rows(I).Cells("Situacion").Value = SituacionHabilitacion(CambiaA(K))
+                            wDG.Rows(I).Cells("Cod").Value = CambiaA(K) : wDG.Rows(I).Cells("Situacion").Value = SituacionTx(CambiaA(K))
                             cellStyle = wDG.Rows(I).Cells("Habilitacion")
                             cellStyle.Value = SituacionHabilitacion(CambiaA(K))
                             ' Only slot 0, the subject being edited, updates the academic-status
                             ' box.
                             If K = 0 Then
                                 NoJodas = True
-                                TxSitAcademica.Text = SituacionHabilitacion(CambiaA(K))
+                                TxSitAcademica.Text = SituacionTx(CambiaA(K))
                                 NoJodas = False
                             End If
                             ' Colours by status code: 1 is red, 2, 3, 4 and 8 are yellow, 5 and 6

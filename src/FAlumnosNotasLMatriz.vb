@@ -56,8 +56,8 @@ Partial Public Class FAlumnosNotasLMatriz
             For Each xDR In GDataSet.Tables("XSit").Rows
                 n = n + 1
                 MEvnevia.CodsSit(n) = xDR("Cod")
-                MEvnevia.SituacionTx(n) = xDR("Habilitacion")
-                MEvnevia.SituacionHabilitacion(n) = xDR("Situacion")
+                MEvnevia.SituacionTx(n) = xDR("Situacion")
+                MEvnevia.SituacionHabilitacion(n) = xDR("Habilitacion")
             Next
         Catch ex As Exception
             MGral.Menbox(ex.Message)
