@@ -166,9 +166,10 @@ Public Class FAlumnosNuevaCohorte
             ' already listed for this programme and cohort.
             If SelectValorMy("qqq", "SELECT IdIng FROM evnevia.ingresantes WHERE DNI='" & EscapaTexto(TxDNI.Text) & "' AND Cohorte = " & CohorteIngreso & " AND IdC = " & IdC & "") <> "Nulo" Then
                 Menbox("El DNI " & TxDNI.Text & " ya se encuentra en el listado")
+                LBCoincidenciaNOAdmitida.Visible = True
                 Exit Sub
             End If
-            ' Only "Existe" shows the red label, and BtnIntegrar refuses while that label is
+            ' "Existe" shows the red label too, and BtnIntegrar refuses while that label is
             ' visible. "No existe" shows the teal label, and any other answer shows neither.
             MiStr = ChequeaDniIdC(IdC, TxDNI.Text, Carrera)
             If MiStr = "Existe" Then
