@@ -595,6 +595,7 @@ Partial Class FMaterias
         Me.BtnTodasAnioAnt.TabIndex = 32
         Me.BtnTodasAnioAnt.Text = "Todas las del Año Anterior"
         Me.BtnTodasAnioAnt.UseVisualStyleBackColor = True
+        Me.BtnTodasAnioAnt.Visible = False
         '
         'BtnConfirmarAgregado
         '

@@ -73,7 +73,6 @@ Public Class FMaterias
             BtnAgregarMateria.Enabled = False
             BtnEliminarMateria.Enabled = False
             BtnConfirmarAgregado.Enabled = False
-            BtnTodasAnioAnt.Enabled = False
             BtnEliminarMatRequisito.Enabled = False
             BtnReprocesarLegajosActivos.Enabled = False
             BtnSubir.Enabled = False
@@ -86,7 +85,6 @@ Public Class FMaterias
             BtnAgregarMateria.Enabled = True
             BtnEliminarMateria.Enabled = True
             BtnConfirmarAgregado.Enabled = True
-            BtnTodasAnioAnt.Enabled = True
             BtnEliminarMatRequisito.Enabled = True
             BtnReprocesarLegajosActivos.Enabled = True
             BtnSubir.Enabled = True
