@@ -310,6 +310,7 @@ Public Class FMaterias
                 QMaterias = CuantosMy("evnevia.materias", "IdM", "WHERE IdC=" & IdC & "")
                 LBQMaterias.Text = "" & QMaterias & " materias"
                 ArmaMaterias()
+                ArmaAgregarRequisito()
             End If
             PoneDatosCarrera()
 
@@ -333,6 +334,7 @@ Public Class FMaterias
             QMaterias = CuantosMy("evnevia.materias", "IdM", "WHERE IdC=" & IdC & "")
             LBQMaterias.Text = "" & QMaterias & " materias"
             ArmaMaterias()
+            ArmaAgregarRequisito()
             PoneDatosCarrera()
         Catch ex As Exception
             Menbox(ex.Message)
@@ -379,6 +381,7 @@ Public Class FMaterias
             MiBool = UpWGral("evnevia.materias", "AnioAca= " & CInt(TxAnioAca.Text) & "", "WHERE IdC = " & IdC & " AND IdM = " & IdM & "")
             Menbox("Se rearmará el cuadro de materias")
             ArmaMaterias()
+            ArmaAgregarRequisito()
         Catch ex As Exception
             Menbox(ex.Message)
         End Try
