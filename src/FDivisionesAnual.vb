@@ -75,6 +75,8 @@ Public Class FDivisionesAnual
                 .DataSource = Nothing
                 .DataSource = Populate("SELECT materias.IdM, materias.AnioAca, materias.Nombre, materias.MateXGrupos, materias.Grupos, 0 AS Regulares, 0 AS Libres, 0 AS Total FROM evnevia.materias WHERE materias.IdC = " & IdC & " ORDER BY materias.Ordenador")
                 If .Rows.Count > 0 Then
+                    ' Shown before its columns are set up: Mono makes them anew when a grid is first shown.
+                    .Visible = True
                     .Columns("IdM").Visible = False
                     .Columns("MateXGrupos").Visible = False
                     .Columns("Grupos").Visible = False
@@ -92,7 +94,6 @@ Public Class FDivisionesAnual
                     .Columns("Regulares").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     .Columns("Libres").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     .Columns("Total").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                    .Visible = True
                     LB1.Text = CStr(.Rows.Count)
                 End If
                 ' Subjects with no matching enrolments keep the 0 that the query put in Regulares
@@ -143,9 +144,8 @@ Public Class FDivisionesAnual
                     .Rows(.Rows.Count - 1).Cells("cMaximo").Value = TotMaxXAño(n)
                     .Rows(.Rows.Count - 1).Cells("cMinimo").Value = TotMinXAño(n)
                     ' The integer "/" gives a Double, which CInt rounds to even: 10 students over
-                    ' 4 subjects is 2.5, shown as 2. A year with no subjects gives 0/0 = NaN, CInt
-                    ' throws, and the catch stops the whole grid from being built.
-                    .Rows(.Rows.Count - 1).Cells("cPromedio").Value = CInt(TotAlus(n) / QYear(n))
+                    ' 4 subjects is 2.5, shown as 2. A year with no subjects shows 0.
+                    .Rows(.Rows.Count - 1).Cells("cPromedio").Value = If(QYear(n) = 0, 0, CInt(TotAlus(n) / QYear(n)))
                     ' When the current year has no row, the previous year's count is copied
                     ' forward. When neither year has one, a single division is created.
                     MiBox = SelectValorMy("xDiv", "SELECT Divisiones FROM evnevia.divisiones WHERE IdC= " & IdC & " AND AnioAca=" & n & " AND AnioLec = " & Year(Today) & "")
