@@ -99,8 +99,8 @@ Public Class FUsuariosRenovacion
                 PicDNIno.Visible = True
                 Exit Sub
             End If
+            ' Staff (no UserDNI) may give any valid DNI; BtnFinalizar writes it.
             If MUsuarios.UserDNI = "" Then
-                MGral.MiBool = MUpD.UpWGral("evnevia.usuarios", "DNI='" & SqlTexto(TxDNI.Text) & "'", "WHERE IdUser=" & MUsuarios.IdUser & "")
                 PicDNIOK.Visible = True
             Else
                 If MUsuarios.UserDNI <> TxDNI.Text Then

@@ -33,7 +33,7 @@ Module MUsuarios
     Friend Function ChequeaUsuario(XU As String, XC As String) As String
         Dim Resu As String
         Try
-            ResuLogin = "NoValido" : Resu = "NoValido" : Perfil = "" : PerfilNro = 0 : UserDNI = "" : DNI = "" : Usuario = "" : UserCompleto = "" : UserMail = "" : Profesor = ""
+            ResuLogin = "NoValido" : Resu = "NoValido" : Perfil = "" : PerfilNro = 0 : UserDNI = "" : DNI = "" : Usuario = "" : UserCompleto = "" : UserMail = "" : Profesor = "" : IdP = 0
             If XU = "" Or XC = "" Then GoTo Salida
             MiBool = SelectSinGridMy("Usuarios", "SELECT IdUser, Perfil, ApeyNom, DNI, Email FROM evnevia.usuarios WHERE Usuario = '" & SqlTx(XU) & "' AND Clave = '" & SqlTx(XC) & "' AND (Perfil='PRO' OR Perfil='ALU')")
             If MiBool = False Then Menbox("Usuario o contraseña inválido") : GoTo Salida
@@ -120,7 +120,7 @@ Salida:
 
     Friend Function ControlUsuario(txu As String, txcla As String) As Boolean
         ControlUsuario = False
-        IdUser = 0 : Usuario = "" : UserCompleto = "" : Perfil = "" : PerfilNro = 0
+        IdUser = 0 : Usuario = "" : UserCompleto = "" : Perfil = "" : PerfilNro = 0 : UserDNI = "" : Profesor = "" : IdP = 0
         Try
             If UserDesa = True Then
                 Perfil = "DES" : PerfilNro = TomaPerfilNro(Perfil) : DNI = "00000000" : Usuario = "Pedro" : UserCompleto = "Pedro Gómez" : fxInsti = 1 : fxInstiTx = "Colegio Modelo 9 - Región Central" : Return True
