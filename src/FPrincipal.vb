@@ -61,7 +61,7 @@ Public Class FPrincipal
     Private Sub ArmaMenu()
         Dim Opciones As String()
         If Perfil = "ALU" Then
-            Opciones = {"Alumna/o|Mis datos|FAlumUserMisDatos", "Alumna/o|Mis calificaciones|FAlumUserMisNotas", "Alumna/o|Mis inscripciones|FAlumUserInscripcionesEstados"}
+            Opciones = {"Alumna/o|Mis calificaciones|FAlumUserMisNotas", "Alumna/o|Mis inscripciones|FAlumUserInscripcionesEstados"}
         Else
             Opciones = {"Alumnos|Alumnos|FAlumnos", "Alumnos|Fonoaudiología|FFonoaudiologia", "Alumnos|Ingreso nueva cohorte|FAlumnosNuevaCohorte",
                         "Alumnos|Reinscripción anual|FAlumnosReinscripAnual", "Alumnos|Egresados|FEgresadosDatos", "Alumnos|Inactivos|FInactivosDatos",
@@ -69,7 +69,7 @@ Public Class FPrincipal
                         "Carreras|Carreras|FCarreras", "Carreras|Materias|FMaterias", "Carreras|Profesores|FProfesores", "Carreras|Cargos|FCargos",
                         "Carreras|Divisiones del año|FDivisionesAnual", "Carreras|Informes|FInformes", "Cursos|Armado de cursos|FArmadoDeCursos",
                         "Cursos|Armado de grupos|FArmadoDeGrupos", "Cursos|Horario por grupos|FHorarioMateXGrupos", "Cursos|Horarios unidad de carga|FHorarioLorveLor2",
-                        "Cursos|Inscripción a finales|FInscFinales", "Usuarios|Usuarios|FUsuarios", "Usuarios|Actualizar mis datos|FUsuariosRenovacion", "Usuarios|Reclamos|FReclamos"}
+                        "Cursos|Inscripción a finales|FInscFinales", "Usuarios|Usuarios|FUsuarios", "Usuarios|Actualizar mis datos|FUsuariosRenovacion"}
         End If
         For Each Op As String In Opciones
             Dim Partes As String() = Op.Split("|"c)
