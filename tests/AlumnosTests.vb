@@ -335,7 +335,8 @@ Public Class AlumnosTests
         Using Ventanas As New Modales(siPorDefecto:=True)
             Dim F = Menu(Of FAlumnosNuevaCohorte)("Ingreso nueva cohorte")
             F.CBCarreras.SelectedValue = 4
-            For Each Asp As String() In {({"43000001", "ruiz", "ana"}), ({"43000002", "vera", "juan"}), ({"43000003", "mora", "eva"})}
+            ' The second 43000002 is warned about and not added.
+            For Each Asp As String() In {({"43000001", "ruiz", "ana"}), ({"43000002", "vera", "juan"}), ({"43000002", "vera", "juan"}), ({"43000003", "mora", "eva"})}
                 F.TxDNI.Text = Asp(0) : Enter(F.TxDNI)
                 Enter(F.TxDivision)
                 F.TxApellido.Text = Asp(1) : Enter(F.TxApellido)

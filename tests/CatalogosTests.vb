@@ -238,9 +238,14 @@ Public Class CatalogosTests
         F.DGRequiereDe.CurrentCell = F.DGRequiereDe.Rows(0).Cells("Nombre")
         Corre(Sub() F.BtnEliminarMatRequisito.PerformClick())
         Assert.Equal("0 0", Fila("SELECT (SELECT COUNT(*) FROM evnevia.correlativas), (SELECT COUNT(*) FROM evnevia.correleg)"))
-        ' All the subjects of the previous year.
-        Corre(Sub() F.BtnTodasAnioAnt.PerformClick())
-        Assert.Equal("11,12 2", Fila("SELECT GROUP_CONCAT(IdMReq ORDER BY IdMReq), (SELECT QMReq FROM evnevia.notas WHERE IdM = 13) FROM evnevia.correlativas WHERE IdM = 13"))
+        ' "Todas las del Año Anterior" stays hidden; a subject added now is offered as a prerequisite at once.
+        Assert.False(F.BtnTodasAnioAnt.Visible)
+        Corre(Sub() F.BtnAgregarMateria.PerformClick(), "1", "Lógica")
+        F.DGMaterias.CurrentCell = F.DGMaterias.Rows(3).Cells("Nombre")
+        F.CBNuevoRequisito.SelectedValue = 14
+        Corre(Sub() F.BtnConfirmarAgregado.PerformClick())
+        Assert.Equal("Lógica", Columna(F.DGRequiereDe, "Nombre"))
+        Assert.Equal("1 10100001", Fila("SELECT COUNT(*), MAX(LegajoNro) FROM evnevia.correleg WHERE IdM = 13 AND IdMReq = 14"))
         F.Close()
     End Sub
 
@@ -305,6 +310,8 @@ Public Class CatalogosTests
     Public Sub DivisionesAnual_InscriptosCifrasDivisionesDelAnioAnteriorYGrupos()
         Sesion.Entra("DIR", "30222333")
         Semilla()
+        ' A 3rd year with no subjects yet.
+        Bd.Ejecuta("UPDATE evnevia.carreras SET AniosAca = 3")
         Bd.Ejecuta("INSERT INTO evnevia.secuenciacarga (IdC, Carrera, Anio) VALUES (1, 'Matemática', @p0)", Anio)
         Bd.Ejecuta("INSERT INTO evnevia.divisiones (IdC, AnioAca, AnioLec, Divisiones, A, B) VALUES (1, 1, @p0, 2, 1, 1)", Anio - 1)
         For Each Insc As String In {"11:Regular", "11:Regular", "11:Regular", "11:Libre", "12:Regular", "12:Regular", "13:Regular"}
@@ -314,12 +321,13 @@ Public Class CatalogosTests
         Dim F = Formas.FDivisionesAnual
         ' Leaving the groups box before a subject is picked saves nothing and says nothing.
         Assert.Equal("", Corre(Sub() Dispara(F.TxGrupos, "Validated")))
-        F.CBCarreras.SelectedValue = 1
-        Assert.Equal("2 3", F.TxQAnios.Text & " " & F.TxQMaterias.Text)
+        Assert.Equal("", Corre(Sub() F.CBCarreras.SelectedValue = 1))
+        Assert.Equal("3 3", F.TxQAnios.Text & " " & F.TxQMaterias.Text)
+        Assert.Equal("Materia True False", F.DGInscritosXMateria.Columns("Nombre").HeaderText & " " & F.DGInscritosXMateria.Visible & " " & F.DGInscritosXMateria.Columns("MateXGrupos").Visible)
         Assert.Equal("3/1/4,2/0/2,1/0/1", String.Join(",", F.DGInscritosXMateria.Rows.Cast(Of DataGridViewRow).Select(Function(x) x.Cells("Regulares").Value & "/" & x.Cells("Libres").Value & "/" & x.Cells("Total").Value)))
-        Assert.Equal("1:4-2-3-2,2:1-1-1-1", String.Join(",", F.DGDivisiones.Rows.Cast(Of DataGridViewRow).Select(Function(x) x.Cells("cAnioAca").Value & ":" & x.Cells("cMaximo").Value & "-" & x.Cells("cMinimo").Value & "-" & x.Cells("cPromedio").Value & "-" & x.Cells("cDivisiones").Value)))
-        ' This year's rows: 1st year carries last year's 2 divisions, 2nd year (none last year) gets 1.
-        Assert.Equal("1:2:1:1 2:1:1:0", Fila("SELECT GROUP_CONCAT(AnioAca, ':', Divisiones, ':', A, ':', B ORDER BY AnioAca SEPARATOR ' ') FROM evnevia.divisiones WHERE AnioLec = @p0", Anio))
+        Assert.Equal("1:4-2-3-2,2:1-1-1-1,3:0-0-0-1", String.Join(",", F.DGDivisiones.Rows.Cast(Of DataGridViewRow).Select(Function(x) x.Cells("cAnioAca").Value & ":" & x.Cells("cMaximo").Value & "-" & x.Cells("cMinimo").Value & "-" & x.Cells("cPromedio").Value & "-" & x.Cells("cDivisiones").Value)))
+        ' This year's rows: 1st year carries last year's 2 divisions, 2nd and 3rd years (none last year) get 1.
+        Assert.Equal("1:2:1:1 2:1:1:0 3:1:1:0", Fila("SELECT GROUP_CONCAT(AnioAca, ':', Divisiones, ':', A, ':', B ORDER BY AnioAca SEPARATOR ' ') FROM evnevia.divisiones WHERE AnioLec = @p0", Anio))
         Edita(F.DGDivisiones, 1, "cDivisiones", 3)
         Assert.Equal(3, Bd.Valor("SELECT Divisiones FROM evnevia.divisiones WHERE AnioLec = @p0 AND AnioAca = 2", Anio))
         F.DGInscritosXMateria.CurrentCell = F.DGInscritosXMateria.Rows(1).Cells("Nombre")

@@ -21,9 +21,9 @@ Public Class NotasTests
         MNotas.CreaNotasAlumno(91, Bruno)
     End Sub
 
-    ' Presses a key on a control: the control raises its KeyDown, as when the user types.
+    ' Types into a control (a read-only box takes nothing) and presses Enter: the control raises its KeyDown.
     Private Shared Sub Tecla(c As Control, Optional texto As String = Nothing)
-        If texto IsNot Nothing Then c.Text = texto
+        If texto IsNot Nothing AndAlso Not (TypeOf c Is TextBoxBase AndAlso CType(c, TextBoxBase).ReadOnly) Then c.Text = texto
         c.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(Keys.Enter)})
         Application.DoEvents()
     End Sub
@@ -73,6 +73,8 @@ Public Class NotasTests
             Assert.Equal("Didáctica I", F.TxMateriaActiva.Text)
             Tecla(F.TxAnioCursada, CStr(AnioLec - 1))
             Tecla(F.TxNotaC1, "8")
+            ' Code 4 after the edit reads as a reload reads it.
+            Assert.Equal("Puede cursar|Cursada Vencida", F.DG1.Rows(0).Cells("Habilitacion").Value & "|" & F.TxSitAcademica.Text)
             Tecla(F.TxNotaC2, "A")
             Assert.Equal(AnioLec - 1, CInt(Nota(Ana, 9101, "AnioCursada")))
             Assert.Equal("8 A A True 5", String.Join(" ", Nota(Ana, 9101, "Cuatri1"), Nota(Ana, 9101, "Cuatri1Aprob"), Nota(Ana, 9101, "Cuatri2Aprob"), Nota(Ana, 9101, "CursadaAprobada"), Nota(Ana, 9101, "Situacion")))
@@ -121,6 +123,13 @@ Public Class NotasTests
                 Assert.Equal("1ro.|Didáctica I|9|NUEVE", String.Join("|", H.Cell("A22").Value, H.Cell("B22").Value, H.Cell("D22").Value, H.Cell("E22").Value))
                 Assert.Equal("11/12/" & (AnioLec - 1) & "|- - - -|8,5|OCHO 50/100", String.Join("|", H.Cell("C23").Value, H.Cell("D24").Value, H.Cell("D25").Value, H.Cell("E25").Value))
             End Using
+
+            ' Another student picked: nothing is written (neither Ana's open subject nor Bruno's) before one of his subjects is taken.
+            Bd.Ejecuta("UPDATE evnevia.notas SET FinalLibro = 'B1' WHERE LegajoNro = @p0", Bruno)
+            Elige(F.CBAlumnos, CInt(Bruno))
+            Tecla(F.TxFinalLibro, "ZZ9")
+            Elige(F.CBOtrosTipo, 1)
+            Assert.Equal("L3 B1", Nota(Ana, 9101, "FinalLibro") & " " & Nota(Bruno, 9101, "FinalLibro"))
             F.Close()
         End Using
         Principal.Dispose()

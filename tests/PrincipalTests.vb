@@ -23,7 +23,7 @@ Public Class PrincipalTests
         Assert.Equal(7L, IdC)
         Assert.Equal("Prof. Inglés", Carrera)
         Assert.Equal(30L, QMaterias)
-        Assert.Equal(New String() {"FAlumUserMisDatos", "FAlumUserMisNotas", "FAlumUserInscripcionesEstados"},
+        Assert.Equal(New String() {"FAlumUserMisNotas", "FAlumUserInscripcionesEstados"},
                      Sesion.Opciones().Select(Function(i) CStr(i.Tag)).ToArray())
         Principal.Dispose()
 
@@ -36,6 +36,7 @@ Public Class PrincipalTests
     <Fact>
     Public Sub Menu_AbreCadaFormularioSinError()
         Sesion.Entra("DES", "25333445")
+        Assert.DoesNotContain("FReclamos", Sesion.Opciones().Select(Function(i) CStr(i.Tag)))
         Using Ventanas As New Modales(Sub(f) f.Close())
             For Each Item As ToolStripItem In Sesion.Opciones().Where(Function(i) i.Tag IsNot Nothing)
                 Item.PerformClick()

@@ -47,23 +47,27 @@ Public Class UsuariosTests
 
     <Fact>
     Public Sub Loguin_ClaveErradaOVaciaSeRechazaYElAlumnoEntraPorSuUsuario()
-        Bd.Ejecuta("INSERT INTO evnevia.usuarios (Usuario, Clave, Perfil, ApeyNom, DNI, Email) VALUES ('lperez', 'Clave1234', 'ALU', 'PÉREZ, Luis', '30111222', 'luis@correo.com')")
-        Dim Claves = {"Clave9999", "", "Clave1234"}, n = 0, Ocupado = False
+        Bd.Ejecuta("INSERT INTO evnevia.profesores (Profesor, DNI) VALUES ('GÓMEZ, Ana', '20111222')")
+        ' A teacher refused for lacking an e-mail first: nothing of hers stays in the student's session.
+        Bd.Ejecuta("INSERT INTO evnevia.usuarios (Usuario, Clave, Perfil, ApeyNom, DNI, Email) VALUES ('lperez', 'Clave1234', 'ALU', 'PÉREZ, Luis', '30111222', 'luis@correo.com'), " &
+                   "('agomez', 'Clave1234', 'PRO', 'GÓMEZ, Ana', '20111222', '')")
+        Dim Usuarios = {"agomez", "lperez", "lperez", "lperez"}, Claves = {"Clave1234", "Clave9999", "", "Clave1234"}, n = 0, Ocupado = False
         ' The answer runs after the timer's tick: a message box it raises is closed by the next tick.
         Using Ventanas As New Modales(Sub(f)
                                           Dim Login = TryCast(f, FUsuariosLoguin)
                                           If Login Is Nothing OrElse Ocupado OrElse n = Claves.Length Then Exit Sub
                                           Ocupado = True
-                                          Login.TxUser.Text = "lperez" : Login.TxClave.Text = Claves(n) : n += 1
+                                          Login.TxUser.Text = Usuarios(n) : Login.TxClave.Text = Claves(n) : n += 1
                                           Login.BeginInvoke(Sub()
                                                                 Login.BtnAceptar.PerformClick()
                                                                 Ocupado = False
                                                             End Sub)
                                       End Sub)
             Principal.Ingreso()
-            Assert.Equal(3, n)
-            Assert.Equal({"Usuario o contraseña inválido"}, Ventanas.Textos.ToArray())
+            Assert.Equal(4, n)
+            Assert.Equal({"Error de registro de usuario [Email No Válido]", "Usuario o contraseña inválido"}, Ventanas.Textos.ToArray())
         End Using
+        Assert.Equal(0L, IdP)
         Assert.Equal("ALU", Perfil)
         Assert.Equal("PÉREZ, Luis", UserCompleto)
         Assert.Equal("30111222", DNI)
@@ -131,7 +135,13 @@ Public Class UsuariosTests
         Sesion.Entra("SEC", "25333444")
         Dim Id = IdUser
         Using Ventanas As New Modales()
+            ' A DNI typed and then Cancelar: nothing is saved.
             Dim r = CType(AbreDelMenu("FUsuariosRenovacion"), FUsuariosRenovacion)
+            Escribe(r.TxDNI, "25333000")
+            r.BtnCancelar.PerformClick()
+            Application.DoEvents()
+            Assert.Equal("25333444", Bd.Valor("SELECT DNI FROM evnevia.usuarios WHERE IdUser = @p0", Id))
+            r = CType(AbreDelMenu("FUsuariosRenovacion"), FUsuariosRenovacion)
             Escribe(r.TxDNI, "25333999") : Escribe(r.TxEmail, "marta@correo.com") : Escribe(r.TxApellido, "lópez")
             Escribe(r.TxNombres, "marta") : Escribe(r.TxContraseña, "Nueva5678")
             r.BtnFinalizar.PerformClick()
@@ -207,10 +217,13 @@ Public Class UsuariosTests
         Using Ventanas As New Modales()
             Assert.Equal("Adelante", ChequeaUsuario("agomez", "Clave1234"))
             Assert.Equal({"PRO", "20", CStr(Bd.Valor("SELECT IdP FROM evnevia.profesores"))}, {Perfil, CStr(PerfilNro), CStr(IdP)})
-            Assert.Equal("NoValido", ChequeaUsuario("agomez", "clave1234"))
-            Assert.Equal("", Perfil)
+            ' A staff login after the teacher's starts from a clean session.
             Assert.True(ControlUsuario("25333444", "Clave5678"))
-            Assert.Equal({"SEC", "39", "ARCE, Sara"}, {Perfil, CStr(PerfilNro), UserCompleto})
+            Assert.Equal({"SEC", "39", "ARCE, Sara", "0", "", ""}, {Perfil, CStr(PerfilNro), UserCompleto, CStr(IdP), Profesor, UserDNI})
+            ' So does a refused teacher's login after an accepted one.
+            ChequeaUsuario("agomez", "Clave1234")
+            Assert.Equal("NoValido", ChequeaUsuario("agomez", "clave1234"))
+            Assert.Equal({"", "0"}, {Perfil, CStr(IdP)})
             Assert.False(ControlUsuario("25333444", "Clave1234"))
             Assert.Equal("Nulo", SelectValorMy("x", "SELECT IdUser FROM evnevia.usuarios WHERE Usuario = 'nadie'"))
             Application.DoEvents()
