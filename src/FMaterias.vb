@@ -73,7 +73,6 @@ Public Class FMaterias
             BtnAgregarMateria.Enabled = False
             BtnEliminarMateria.Enabled = False
             BtnConfirmarAgregado.Enabled = False
-            BtnTodasAnioAnt.Enabled = False
             BtnEliminarMatRequisito.Enabled = False
             BtnReprocesarLegajosActivos.Enabled = False
             BtnSubir.Enabled = False
@@ -86,7 +85,6 @@ Public Class FMaterias
             BtnAgregarMateria.Enabled = True
             BtnEliminarMateria.Enabled = True
             BtnConfirmarAgregado.Enabled = True
-            BtnTodasAnioAnt.Enabled = True
             BtnEliminarMatRequisito.Enabled = True
             BtnReprocesarLegajosActivos.Enabled = True
             BtnSubir.Enabled = True
@@ -312,6 +310,7 @@ Public Class FMaterias
                 QMaterias = CuantosMy("evnevia.materias", "IdM", "WHERE IdC=" & IdC & "")
                 LBQMaterias.Text = "" & QMaterias & " materias"
                 ArmaMaterias()
+                ArmaAgregarRequisito()
             End If
             PoneDatosCarrera()
 
@@ -335,6 +334,7 @@ Public Class FMaterias
             QMaterias = CuantosMy("evnevia.materias", "IdM", "WHERE IdC=" & IdC & "")
             LBQMaterias.Text = "" & QMaterias & " materias"
             ArmaMaterias()
+            ArmaAgregarRequisito()
             PoneDatosCarrera()
         Catch ex As Exception
             Menbox(ex.Message)
@@ -381,6 +381,7 @@ Public Class FMaterias
             MiBool = UpWGral("evnevia.materias", "AnioAca= " & CInt(TxAnioAca.Text) & "", "WHERE IdC = " & IdC & " AND IdM = " & IdM & "")
             Menbox("Se rearmará el cuadro de materias")
             ArmaMaterias()
+            ArmaAgregarRequisito()
         Catch ex As Exception
             Menbox(ex.Message)
         End Try
