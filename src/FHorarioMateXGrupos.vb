@@ -303,7 +303,8 @@ Public Class FHorarioMateXGrupos
     Private Sub PresentaHorarios()
         Try
             With DGHorarios
-                .Visible = False
+                ' Shown before its columns are set up: Mono makes them anew when a grid is first shown.
+                .Visible = True
                 .DataSource = Nothing
                 While .Columns.Count > 0
                     .Columns.RemoveAt(0)
@@ -349,7 +350,6 @@ Public Class FHorarioMateXGrupos
                 .Columns("Horas").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 .Columns("SedeTeoricos").HeaderText = "Sede Teóricos"
                 .Columns("Horas").HeaderText = "Hs"
-                .Visible = True
             End With
         Catch ex As Exception
             Menbox(ex.Message)
