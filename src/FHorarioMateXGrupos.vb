@@ -163,13 +163,14 @@ Public Class FHorarioMateXGrupos
                 .RowHeadersVisible = False
                 .ReadOnly = True
                 If .Rows.Count > 0 Then
+                    ' Shown before its columns are set up: Mono makes them anew when a grid is first shown.
+                    .Visible = True
                     .Columns("Grupo").Width = 70
                     .Columns("QXGrupo").Width = 70
                     .Columns("Grupo").HeaderText = "Grupo"
                     .Columns("QXGrupo").HeaderText = "Aumnos"
                     .Columns("QXGrupo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     .Columns("Grupo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                    .Visible = True
                 End If
             End With
         Catch ex As Exception

@@ -159,8 +159,8 @@ Public Class CursosTests
             Assert.Equal("1 Generalista 3,0 GÓMEZ, Ana|1 Orientación 2,0 |2 Generalista 3,0 |2 Orientación 2,0 ",
                          String.Join("|", Bd.Filas("SELECT CONCAT(Grupo, ' ', Par, ' ', REPLACE(Horas, '.', ','), ' ', IFNULL(ProfeAC, '')) FROM evnevia.horariomategrupos WHERE AnioLec = @p0 ORDER BY Grupo, Par", Anio).Rows.Cast(Of DataRow).Select(Function(x) x(0))))
             Assert.Equal(4, f.DGHorarios.Rows.Count)
-            ' The first subject picked lays the grid out as later ones do: visible columns with their headers.
-            Assert.Equal("Grupo|Par|Profesor a Cargo|Profesor Reemplazado|Seleccione Día|Seleccione Hora|Hs|Sede Teóricos", String.Join("|", f.DGHorarios.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).Select(Function(c) c.HeaderText)))
+            ' The first subject picked lays the grids out as later ones do: visible columns with their headers.
+            Assert.Equal("Grupo|Par|Profesor a Cargo|Profesor Reemplazado|Seleccione Día|Seleccione Hora|Hs|Sede Teóricos / Grupo|Aumnos", Cabeceras(f.DGHorarios, f.DGAluXGrupo))
             Assert.Equal(1L, CLng(Bd.Valor("SELECT COUNT(*) FROM evnevia.horariomategrupos WHERE AnioLec = @p0", Anio - 1)))
 
             Assert.Equal("GÓMEZ, Ana", f.DGHorarios.Rows(0).Cells("Selec ProfeAC").FormattedValue)
@@ -362,6 +362,11 @@ Public Class CursosTests
         f.Close()
         Principal.Dispose()
     End Sub
+
+    ' The headers a user sees, in display order; one grid after another.
+    Private Function Cabeceras(ParamArray dgs As DataGridView()) As String
+        Return String.Join(" / ", dgs.Select(Function(dg) String.Join("|", dg.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).Select(Function(c) c.HeaderText))))
+    End Function
 
     ' Opens a form through the start's menu, as a user does.
     Private Function Abre(Of T As Form)() As T
