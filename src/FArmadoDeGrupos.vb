@@ -211,6 +211,8 @@ Public Class FArmadoDeGrupos
                 ' student id from Cells(0).
                 .DataSource = Populate("SELECT reinscripcionanual.IdR, reinscripcionanual.LegajoNro, alumnos.ApyNom, alumnos.DNI, reinscripcionanual.Division, reinscripcionanual.Grupo, alumnos.Cohorte FROM evnevia.reinscripcionanual LEFT JOIN evnevia.alumnos ON alumnos.LegajoNro= reinscripcionanual.LegajoNro WHERE reinscripcionanual.AnioLec = " & AnioLec & " AND reinscripcionanual.IdM = " & IdM & " AND reinscripcionanual.Condicion='Regular' ORDER BY alumnos.ApyNom")
                 If .Rows.Count > 0 Then
+                    ' Shown before its columns are set up: Mono makes them anew when a grid is first shown.
+                    .Visible = True
                     .Columns("IdR").Visible = False
                     .Columns("LegajoNro").Visible = False
                     .Columns("ApyNom").Width = 130
@@ -225,7 +227,6 @@ Public Class FArmadoDeGrupos
                     .Columns("Grupo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     ' With no rows this label keeps its previous total and the grid stays hidden.
                     LBTotalAlumnos.Text = "Total alumnos: " & .Rows.Count & ""
-                    .Visible = True
                 End If
             End With
         Catch ex As Exception
@@ -245,13 +246,13 @@ Public Class FArmadoDeGrupos
                 .RowHeadersVisible = False
                 .ReadOnly = True
                 If .Rows.Count > 0 Then
+                    .Visible = True
                     .Columns("Grupo").Width = 70
                     .Columns("QXGrupo").Width = 70
                     .Columns("Grupo").HeaderText = "Grupo"
                     .Columns("QXGrupo").HeaderText = "Aumnos"
                     .Columns("QXGrupo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     .Columns("Grupo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                    .Visible = True
                 End If
             End With
         Catch ex As Exception
@@ -268,6 +269,7 @@ Public Class FArmadoDeGrupos
                 ' This list filters by the current calendar year.
                 .DataSource = Populate("SELECT reinscripcionanual.IdR, reinscripcionanual.LegajoNro, alumnos.ApyNom, alumnos.DNI, reinscripcionanual.Division, reinscripcionanual.Grupo, alumnos.Cohorte FROM evnevia.reinscripcionanual LEFT JOIN evnevia.alumnos ON alumnos.LegajoNro= reinscripcionanual.LegajoNro WHERE reinscripcionanual.AnioLec = " & Year(Today) & " AND reinscripcionanual.IdM = " & IdM & " AND reinscripcionanual.Condicion='Regular' AND reinscripcionanual.Grupo=" & nGrupo & " ORDER BY alumnos.ApyNom")
                 If .Rows.Count > 0 Then
+                    .Visible = True
                     .Columns("IdR").Visible = False
                     .Columns("LegajoNro").Visible = False
                     .Columns("ApyNom").Width = 130
@@ -280,7 +282,6 @@ Public Class FArmadoDeGrupos
                     .Columns("Grupo").HeaderText = "G"
                     .Columns("Division").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     .Columns("Grupo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-                    .Visible = True
                 End If
                 ' The label changes even when the group is empty and the grid stays hidden.
                 LBGrupo.Text = "Grupo: " & nGrupo & ""

@@ -96,6 +96,8 @@ Public Class CursosTests
     Public Sub ArmadoDeGrupos_RepartoCambiosYPlanillaPorProfesor()
         Datos()
         Bd.Ejecuta("INSERT INTO evnevia.horariomategrupos (AnioLec, IdC, IdM, AnioAca, Grupo, Par, Horas, ProfeAC, DiaTx, HoraTx) VALUES (@p0, 3, 301, 1, 1, 'Generalista', 3, 'GÓMEZ, Ana', 'Martes', '18:30'), (@p0, 3, 301, 1, 1, 'Orientación', 2.5, NULL, 'Viernes', '20:30'), (@p0, 3, 301, 1, 2, 'Generalista', 3, 'RUIZ, Pablo', 'Jueves', '19:00')", Anio)
+        ' Ana is already in group 1: its list fills when the subject is first picked.
+        Bd.Ejecuta("UPDATE evnevia.reinscripcionanual SET Grupo = 1 WHERE LegajoNro = 10300001")
         Sesion.Entra("DIR", "25000002")
         Dim f = Abre(Of FArmadoDeGrupos)()
         Dim Antes = Salidas()
@@ -105,6 +107,7 @@ Public Class CursosTests
             Assert.Equal("3", f.TxDivisiones.Text)
             Assert.Equal(3, f.DGHorarios.Rows.Count)
             Assert.Equal({"ALVAREZ, Ana", "BENÍTEZ, Bruno", "CASTRO, Carla", "DÍAZ, Diego"}, Columna(f.DGCursoCompleto, "ApyNom"))
+            Assert.Equal("Alumno/a|DNI|Div|G|Cohorte / Grupo|Aumnos / Alumno/a|DNI|Div|G|Cohorte", Cabeceras(f.DGCursoCompleto, f.DGAluXGrupo, f.DGGrupos))
 
             ' The share-out goes round the groups in list order; then F2 moves Ana, the menu moves Diego.
             f.BtnRepartoSecuencial.PerformClick()
