@@ -289,6 +289,8 @@ Partial Public Class FArmadoDeCursos
             Dim DIV As String = ""
             If Divisiones = 0 Then Exit Sub
             With DGDiviA
+                ' Shown before its columns are set up: Mono makes them anew when a grid is first shown.
+                .Visible = True
                 ' The column names used below come from these selected field names. Renaming a
                 ' field in the SELECT breaks the Columns(...) lookups.
                 .DataSource = Populate("SELECT reinscripcionanual.IdR, reinscripcionanual.LegajoNro," _
@@ -319,11 +321,11 @@ Partial Public Class FArmadoDeCursos
                 .Columns("Condicion").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 ' The label shows the number of grid rows as the division's head count.
                 LBDivA.Text = "Div. A: " & .Rows.Count & ""
-                .Visible = True
             End With
 
             If Divisiones > 1 Then
                 With DGDiviB
+                    .Visible = True
                     .DataSource = Populate("SELECT reinscripcionanual.IdR, reinscripcionanual.LegajoNro," _
                          & " alumnos.ApyNom, reinscripcionanual.Division, reinscripcionanual.Grupo," _
                          & " reinscripcionanual.Condicion, alumnos.Cohorte, alumnos.DNI" _
@@ -351,12 +353,12 @@ Partial Public Class FArmadoDeCursos
                     .Columns("Grupo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     .Columns("Condicion").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     LBDivB.Text = "Div. B: " & .Rows.Count & ""
-                    .Visible = True
                 End With
             End If
 
             If Divisiones > 2 Then
                 With DGDiviC
+                    .Visible = True
                     .DataSource = Populate("SELECT reinscripcionanual.IdR, reinscripcionanual.LegajoNro," _
                          & " alumnos.ApyNom, reinscripcionanual.Division, reinscripcionanual.Grupo, " _
                          & " reinscripcionanual.Condicion, alumnos.Cohorte, alumnos.DNI" _
@@ -384,7 +386,6 @@ Partial Public Class FArmadoDeCursos
                     .Columns("Grupo").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     .Columns("Condicion").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     LBDivC.Text = "Div. C: " & .Rows.Count & ""
-                    .Visible = True
                 End With
             End If
 

@@ -45,6 +45,7 @@ Public Class CursosTests
             f.CBMaterias.SelectedValue = 301
             Assert.Equal("3", f.TxDivisiones.Text)
             f.BtnVerListas.PerformClick()
+            Assert.Equal(String.Join(" / ", Enumerable.Repeat("Alumno/a|Div|G|Reg/Lib|Cohorte|DNI", 3)), Cabeceras(f.DGDiviA, f.DGDiviB, f.DGDiviC))
             Assert.Equal({"GÓMEZ, Ana", "RUIZ, Pablo"}, Columna(f.DGHorA, "cProfeA"))
             Assert.Equal({"SOSA, Luis"}, Columna(f.DGHorB, "cProfeB"))
             Assert.Equal({"ALVAREZ, Ana", "BENÍTEZ, Bruno", "ESPINOSA, Eva"}, Columna(f.DGDiviA, "ApyNom"))
