@@ -158,6 +158,8 @@ Partial Public Class FInscFinales
             If MEvnevia.Divisiones = 0 Then Exit Sub
 
             With DGDiviA
+                ' Shown before its columns are set up: Mono makes them anew when a grid is first shown.
+                .Visible = True
 
                 ' The WHERE test on notas.Division drops enrolments with no matching notas row for
                 ' this subject. Such a student shows in no division grid.
@@ -190,11 +192,11 @@ Partial Public Class FInscFinales
                     .Columns("LL2").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                 End If
                 LBDivA.Text = "Div. A: " & CStr(.Rows.Count) & ""
-                .Visible = True
             End With
 
             If MEvnevia.Divisiones > 1 Then
                 With DGDiviB
+                    .Visible = True
                     .DataSource = MUpD.Populate("SELECT inscripcionfinal.Idins, inscripcionfinal.LegajoNro, alumnos.ApyNom, alumnos.DNI, alumnos.Cohorte, notas.AnioCursada, notas.Division, inscripcionfinal.LL1, inscripcionfinal.LL2 FROM (evnevia.inscripcionfinal LEFT JOIN evnevia.notas ON notas.LegajoNro=inscripcionfinal.LegajoNro AND notas.IdM = inscripcionfinal.IdM) LEFT JOIN evnevia.alumnos ON alumnos.LegajoNro = inscripcionfinal.LegajoNro WHERE inscripcionfinal.IdC = " & MEvnevia.IdC & " AND inscripcionfinal.IdM = " & MEvnevia.IdM & " AND inscripcionfinal.AnioLec = " & MEvnevia.AnioLec & " AND inscripcionfinal.Mesa = " & MEvnevia.MesaFinal & " AND notas.Division = 'B' ORDER BY alumnos.ApyNom")
                     If .Rows.Count > 0 Then
                         .Columns("Idins").Visible = False
@@ -219,12 +221,12 @@ Partial Public Class FInscFinales
                         .Columns("LL2").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     End If
                     LBDivB.Text = "Div. B: " & CStr(.Rows.Count) & ""
-                    .Visible = True
                 End With
             End If
 
             If MEvnevia.Divisiones > 2 Then
                 With DGDiviC
+                    .Visible = True
                     .DataSource = MUpD.Populate("SELECT inscripcionfinal.Idins, inscripcionfinal.LegajoNro, alumnos.ApyNom, alumnos.DNI, alumnos.Cohorte, notas.AnioCursada, notas.Division, inscripcionfinal.LL1, inscripcionfinal.LL2 FROM (evnevia.inscripcionfinal LEFT JOIN evnevia.notas ON notas.LegajoNro=inscripcionfinal.LegajoNro AND notas.IdM = inscripcionfinal.IdM) LEFT JOIN evnevia.alumnos ON alumnos.LegajoNro = inscripcionfinal.LegajoNro WHERE inscripcionfinal.IdC = " & MEvnevia.IdC & " AND inscripcionfinal.IdM = " & MEvnevia.IdM & " AND inscripcionfinal.AnioLec = " & MEvnevia.AnioLec & " AND inscripcionfinal.Mesa = " & MEvnevia.MesaFinal & " AND notas.Division = 'C' ORDER BY alumnos.ApyNom")
                     If .Rows.Count > 0 Then
                         .Columns("Idins").Visible = False
@@ -249,7 +251,6 @@ Partial Public Class FInscFinales
                         .Columns("LL2").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                     End If
                     LBDivC.Text = "Div. C: " & CStr(.Rows.Count) & ""
-                    .Visible = True
                 End With
             End If
 

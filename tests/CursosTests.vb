@@ -308,6 +308,7 @@ Public Class CursosTests
             ' Situation 5 of this career only.
             Assert.Equal({"3 301 10300001", "3 301 10300002", "3 301 10300003"}, Bd.Filas("SELECT CONCAT(IdC, ' ', IdM, ' ', LegajoNro) FROM evnevia.inscripcionfinal WHERE AnioLec = @p0 AND Mesa = @p1 ORDER BY LegajoNro", Anio, MesaFinal).Rows.Cast(Of DataRow).Select(Function(x) x(0)))
             f.BtnVerLista.PerformClick()
+            Assert.Equal("Alumno/a|Cursada|Llama1|Llama2 / Alumno/a|Cursada|Llama1|Llama2", Cabeceras(f.DGDiviA, f.DGDiviB))
             Assert.Equal(0, f.DGHorA.Rows.Count)
             Assert.Equal({"SOSA, Luis"}, Columna(f.DGHorB, "cProfeB"))
             Assert.Equal({"ALVAREZ, Ana", "BENÍTEZ, Bruno"}, Columna(f.DGDiviA, "ApyNom"))
