@@ -41,7 +41,9 @@ Partial Public Class FHorarioLorveLor2
 
     ''' <summary>
     ''' Fills the per-cell control arrays, indexed by the panel Tag 0..28, and hooks each cell's M, P and R buttons
-    ''' to their handlers. PSa0 has no Tag and no cell.
+    ''' to their handlers. PSa0 has no Tag and no cell. The four buttons get the height one line of their font needs
+    ''' (Mono draws no caption in the Designer's 19 px), with a 1 px margin above and below, to fit the cell's top
+    ''' row of about 25 px.
     ''' </summary>
     Private Sub TomaReferencias()
         ReDim misPanels(28), misDGs(28), misBtMate(28), misBtProfeTit(28), misBtProfeAcargo(28), misBtHs(28)
@@ -56,6 +58,10 @@ Partial Public Class FHorarioLorveLor2
                 misBtProfeTit(N) = Controls.Find("BProfe" & Dia & H, True)(0)
                 misBtProfeAcargo(N) = Controls.Find("BRese" & Dia & H, True)(0)
                 misBtHs(N) = Controls.Find("BHs" & Dia & H, True)(0)
+                For Each B As Button In {misBtMate(N), misBtProfeTit(N), misBtProfeAcargo(N), misBtHs(N)}
+                    B.Margin = New Padding(B.Margin.Left, 1, B.Margin.Right, 1)
+                    B.Height = 23
+                Next
                 AddHandler misBtMate(N).Click, AddressOf BtnMate_Click
                 AddHandler misBtProfeTit(N).Click, AddressOf BtnProfeTit_Click
                 AddHandler misBtProfeAcargo(N).Click, AddressOf BtnProfeAcargo_Click
