@@ -94,9 +94,9 @@ Public Class FAlumUserMisNotas
                 ' run 1, 2, 3 in order.
                 CodsSit(cuenta) = LaFila("Cod")
 
-                SituacionTx(cuenta) = LaFila("Habilitacion")
+                SituacionTx(cuenta) = LaFila("Situacion")
 
-                SituacionHabilitacion(cuenta) = LaFila("Situacion")
+                SituacionHabilitacion(cuenta) = LaFila("Habilitacion")
             Next
 
         Catch ex As Exception
@@ -193,6 +193,7 @@ Public Class FAlumUserMisNotas
                         .Columns("AnioCursada").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
                         For j = 0 To .Rows.Count - 1
+                            If IsDBNull(.Rows(j).Cells("Cod").Value) Then Continue For
                             MiCod = .Rows(j).Cells("Cod").Value
                             MiCodTx = .Rows(j).Cells("Situacion").Value
                             xHabilitacion = .Rows(j).Cells("Habilitacion")
@@ -340,18 +341,25 @@ Public Class FAlumUserMisNotas
             QMRCURap = xDg.Rows(xRow).Cells("QMReqCAprob").Value
             QImpacta = xDg.Rows(xRow).Cells("QImpacta").Value
 
-            CodSituacion = xDg.Rows(xRow).Cells("Cod").Value
-            MiCodTx = xDg.Rows(xRow).Cells("Habilitacion").Value
-            ' The row's Situacion text replaces the cached entry for this code, so later lookups
-            ' of the same code get this text.
-            SituacionTx(CodSituacion) = xDg.Rows(xRow).Cells("Situacion").Value
+            If IsDBNull(xDg.Rows(xRow).Cells("Cod").Value) Then
+                CodSituacion = 0
+            Else
+                CodSituacion = xDg.Rows(xRow).Cells("Cod").Value
+                MiCodTx = xDg.Rows(xRow).Cells("Habilitacion").Value
+                ' The row's Situacion text replaces the cached entry for this code, so later lookups
+                ' of the same code get this text.
+                SituacionTx(CodSituacion) = xDg.Rows(xRow).Cells("Situacion").Value
+            End If
 
             TxSitAcademica.Text = SituacionTx(CodSituacion)
 
             MiBool = SelectSinGridMy("CUR", "SELECT Cuatri1, Cuatri1Aprob, Cuatri2, Cuatri2Aprob, AnioCursada, CursadaAprobada, FinalLibro, FinalFolio, FinalFecha, FinalNota, AprobadoPor, AprobadoPorNota, Situacion, NotaDefinitiva FROM evnevia.notas WHERE IdCursante = " & IdCursante & "")
 
 
-            If Not MiBool Then Exit Sub
+            If Not MiBool Then
+                NoJodas = False
+                Exit Sub
+            End If
 
 
             ' Only the first row for this IdCursante is used. Fields are written only when not
@@ -562,7 +570,7 @@ Public Class FAlumUserMisNotas
         End Try
     End Function
     Private Sub ConsMatApro()
-        Dim xApp As Excel.Application, AuxCod As Long
+        Dim xApp As Excel.Application = Nothing, AuxCod As Long
 
         Try
 
@@ -598,10 +606,16 @@ Public Class FAlumUserMisNotas
 
             End With
 
+            xApp.Quit()
             xApp = Nothing
         Catch ex As Exception
-            ' Failures are only kept in Resul; nothing is shown to the user.
+            ' Failures are kept in Resul and shown to the user.
             Resul = ex.Message
+            Menbox(ex.Message)
+            If xApp IsNot Nothing Then
+                xApp.DisplayAlerts = False
+                xApp.Quit()
+            End If
 
         End Try
     End Sub
@@ -634,7 +648,7 @@ Public Class FAlumUserMisNotas
         End Try
     End Function
     Private Sub AnaPar()
-        Dim xApp As Excel.Application, MiFila As Integer, MiDefiCuatri As String, MiDefiAnio As String
+        Dim xApp As Excel.Application = Nothing, MiFila As Integer, MiDefiCuatri As String, MiDefiAnio As String
 
         Try
 
@@ -742,9 +756,15 @@ Public Class FAlumUserMisNotas
             End With
 
             Me.Cursor = Cursors.Default
+            xApp.Quit()
             xApp = Nothing
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Menbox(ex.Message)
+            If xApp IsNot Nothing Then
+                xApp.DisplayAlerts = False
+                xApp.Quit()
+            End If
         End Try
 
     End Sub

@@ -64,6 +64,14 @@ Namespace Microsoft.Office.Interop.Excel
                 If value Then ActiveWorkbook.Guardar()
             End Set
         End Property
+
+        ' Excel's questions (save changes?) are never asked here.
+        Public Property DisplayAlerts As Boolean = True
+
+        ' Ends Excel: the workbooks still open are dropped unsaved.
+        Public Sub Quit()
+            Workbooks.CierraTodos()
+        End Sub
     End Class
 
 End Namespace

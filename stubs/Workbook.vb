@@ -46,6 +46,12 @@ Namespace Microsoft.Office.Interop.Excel
         Friend Sub Quita(libro As Workbook)
             Libros.Remove(libro)
         End Sub
+
+        Friend Sub CierraTodos()
+            For Each libro In Libros.ToList()
+                libro.Close()
+            Next
+        End Sub
     End Class
 
     Public Class Workbook
