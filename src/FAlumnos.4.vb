@@ -244,6 +244,7 @@ Partial Public Class FAlumnos
                 NoJodas = True
                 TxHsSemanales.Text = TxHsSemanales.Tag
                 NoJodas = False
+                Exit Sub
             End If
             ' Zero is accepted. A negative number restores the value kept in Tag.
             If CInt((TxHsSemanales.Text)) < 0 Then
@@ -267,6 +268,7 @@ Partial Public Class FAlumnos
                 NoJodas = True
                 TxHijos.Text = TxHijos.Tag
                 NoJodas = False
+                Exit Sub
             End If
             ' Zero is accepted. A negative number restores the value kept in Tag.
             If CInt((TxHijos.Text)) < 0 Then
