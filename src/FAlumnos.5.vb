@@ -126,9 +126,9 @@ Partial Public Class FAlumnos
                     ' copied.
                     MGral.MiBool = MUpD.EliW("evnevia.notas", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
                     MGral.MiBool = MUpD.EliW("evnevia.alumnos", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
+                    MGral.Menbox("Se completó la migración. Para acceder a la información entrar por egresados.")
                 End If
             End If
-            MGral.Menbox("Se completó la migración. Para acceder a la información entrar por egresados.")
             ArmaAlumnos()
         Catch ex As Exception
             MGral.Menbox(ex.Message)
@@ -160,9 +160,9 @@ Partial Public Class FAlumnos
                 Else
                     MGral.MiBool = MUpD.EliW("evnevia.notas", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
                     MGral.MiBool = MUpD.EliW("evnevia.alumnos", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
+                    MGral.Menbox("Se completó la migración. Para acceder a la información entrar por Alumnos Inactivos.")
                 End If
             End If
-            MGral.Menbox("Se completó la migración. Para acceder a la información entrar por Alumnos Inactivos.")
             ArmaAlumnos()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
