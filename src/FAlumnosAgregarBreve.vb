@@ -77,6 +77,18 @@ Public Class FAlumnosAgregarBreve
             Menbox(ex.Message)
         End Try
     End Sub
+    Private Sub TxDNI_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxDNI.TextChanged
+        Try
+            If NoJodas Then
+            Else
+                LBCoincidenciaNOAdmitida.Visible = False
+                LBCoincidenciaAdmitida.Visible = False
+                LBTodoBien.Visible = False
+            End If
+        Catch ex As Exception
+            Menbox(ex.Message)
+        End Try
+    End Sub
     Private Sub Chequeos()
         Dim MiIdCSe As String
         Try
