@@ -20,8 +20,8 @@ Partial Public Class FAlumnosNotasLMatriz
 
         Try
             With xGrid
-                ' NoJodas is raised while the boxes are filled from data and lowered again once
-                ' both lists are bound.
+                ' NoJodas is raised while the boxes are filled from data and lowered again when
+                ' the loader ends, whether or not it completes.
                 NoJodas = True
                 ' Clearing first means a field that is NULL in the database shows blank rather
                 ' than the previous subject's value.
@@ -135,10 +135,10 @@ Partial Public Class FAlumnosNotasLMatriz
 
             End With
 
-            NoJodas = False
-
         Catch ex As Exception
             Menbox(ex.Message)
+        Finally
+            NoJodas = False
         End Try
 
     End Sub
