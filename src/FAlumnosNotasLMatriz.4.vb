@@ -54,7 +54,7 @@ Partial Public Class FAlumnosNotasLMatriz
 
     Private Sub ConsMatApro()
 
-        Dim xApp As Microsoft.Office.Interop.Excel.Application
+        Dim xApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim xldo As Microsoft.Office.Interop.Excel.Application
         Dim QMatApro As Long
         Try
@@ -79,13 +79,20 @@ Partial Public Class FAlumnosNotasLMatriz
             xldo.ActiveWorkbook.PrintOut()
             ' Closing without saving leaves the template on disk unchanged for the next print.
             xldo.ActiveWorkbook.Close(SaveChanges:=0)
+            xldo.Quit()
 
             xldo = Nothing
             xApp = Nothing
 
         Catch ex As Exception
-            ' Errors are stored in Resul and never reach ImprimeConstPorcentaje's catch.
+            ' Errors are stored in Resul and shown here; they never reach ImprimeConstPorcentaje's catch.
             Resul = ex.Message
+            Menbox(ex.Message)
+            If xApp IsNot Nothing Then
+                xApp.DisplayAlerts = False
+                xApp.Quit()
+                xApp = Nothing
+            End If
         End Try
 
     End Sub
