@@ -2,8 +2,8 @@ Partial Public Class FAlumnosNotasLMatriz
     Inherits System.Windows.Forms.Form
 
     Private Sub AnaPar()
+        Dim EXApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
-            Dim EXApp As Microsoft.Office.Interop.Excel.Application
             Dim NFila, QAprobadas As Integer
             Dim NotasSuma As Integer
             Dim fila As DataRow
@@ -138,9 +138,16 @@ Partial Public Class FAlumnosNotasLMatriz
                 .ActiveWorkbook.Close(False)
             End With
             Cursor = Cursors.Default
+            EXApp.Quit()
             EXApp = Nothing
         Catch ex As Exception
+            Cursor = Cursors.Default
             MGral.Menbox(ex.Message)
+            If EXApp IsNot Nothing Then
+                ' Unsaved workbooks are discarded, so the template file is never changed.
+                EXApp.DisplayAlerts = False
+                EXApp.Quit()
+            End If
         End Try
     End Sub
 
