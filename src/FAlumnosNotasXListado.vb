@@ -356,6 +356,7 @@ Public Class FAlumnosNotasXListado
             Menbox("Legajos Actualizados")
             NoJodas = False
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Menbox(ex.Message)
         End Try
     End Sub
