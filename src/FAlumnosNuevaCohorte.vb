@@ -79,10 +79,11 @@ Public Class FAlumnosNuevaCohorte
             Carrera = CBCarreras.Text
             LBCarrera.Text = CBCarreras.Text
             LBEnLista.Text = "En lista: ..."
-            ' Divisiones is the number of first-year divisions for the current calendar year. It
-            ' decides whether divisions are derived or fixed to "A".
-            Divisiones = CInt(SelectValorMy("xDiv", "SELECT Divisiones FROM evnevia.divisiones WHERE IdC = " & IdC & " AND AnioAca=1 AND AnioLec=" & Year(Today) & ""))
             ArmaAspirantes()
+            ' Divisiones is the number of first-year divisions for the current calendar year. It
+            ' decides whether divisions are derived or fixed to "A". It is read after the list, so a
+            ' career with no divisiones row this year still shows its own applicants.
+            Divisiones = CInt(SelectValorMy("xDiv", "SELECT Divisiones FROM evnevia.divisiones WHERE IdC = " & IdC & " AND AnioAca=1 AND AnioLec=" & Year(Today) & ""))
         Catch ex As Exception
             Menbox(ex.Message)
         End Try
@@ -240,6 +241,7 @@ Public Class FAlumnosNuevaCohorte
                 Menbox("SELECCIONE carrera")
                 Exit Sub
             End If
+            Chequeos()
             If LBCoincidenciaNOAdmitida.Visible = True Then
                 Menbox("No se admiten duplicados")
                 Exit Sub
@@ -258,6 +260,10 @@ Public Class FAlumnosNuevaCohorte
             End If
             If TxDivision.Text = "" Then
                 Menbox("Complete división.")
+                Exit Sub
+            End If
+            If UCase(TxDivision.Text) <> "A" AndAlso UCase(TxDivision.Text) <> "B" AndAlso UCase(TxDivision.Text) <> "C" Then
+                Menbox("Valores permitidos 'A' - 'B' - 'C'")
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
@@ -363,39 +369,44 @@ Public Class FAlumnosNuevaCohorte
             Dim xlibro As Excel.Workbook
             Dim xHoja As Excel.Worksheet
             xApp = New Excel.Application
-            xlibro = xApp.Workbooks.Open(MiStr)
-            xHoja = xApp.ActiveSheet
-            Me.Cursor = Cursors.WaitCursor
-            For xFila = 2 To 1001
-                xDNI = xApp.Range("A" & xFila & ":A" & xFila & "").Value
-                xApe = xApp.Range("B" & xFila & ":B" & xFila & "").Value
-                xNom = xApp.Range("C" & xFila & ":C" & xFila & "").Value
-                ' Reading stops at the first row where column A, B or C is empty, and later rows
-                ' are ignored.
-                If xDNI = "" Or xApe = "" Or xNom = "" Then Exit For
-                'Integración a Visual Basic
-                VoyPor += 1
-                MatDNI(VoyPor) = xDNI
-                MatApe(VoyPor) = xApe
-                MatNom(VoyPor) = xNom
-                'Para que recuerde la dvisión anterior, en el mismo divisional
-                If Divisiones > 1 Then
-                    ' With more than one division, a D value of exactly "A", "B" or "C" is kept.
-                    ' Any other value is derived by xDivLegajo from the previous row's division in
-                    ' xLetra.
-                    If xApp.Range("D" & xFila & ":D" & xFila & "").Value = "A" Or xApp.Range("D" & xFila & ":D" & xFila & "").Value = "B" Or xApp.Range("D" & xFila & ":D" & xFila & "").Value = "C" Then
-                        MatDiv(VoyPor) = xApp.Range("D" & xFila & ":D" & xFila & "").Value
+            Try
+                xlibro = xApp.Workbooks.Open(MiStr)
+                xHoja = xApp.ActiveSheet
+                Me.Cursor = Cursors.WaitCursor
+                For xFila = 2 To 1001
+                    xDNI = xApp.Range("A" & xFila & ":A" & xFila & "").Value
+                    xApe = xApp.Range("B" & xFila & ":B" & xFila & "").Value
+                    xNom = xApp.Range("C" & xFila & ":C" & xFila & "").Value
+                    ' Reading stops at the first row where column A, B or C is empty, and later rows
+                    ' are ignored.
+                    If xDNI = "" Or xApe = "" Or xNom = "" Then Exit For
+                    'Integración a Visual Basic
+                    VoyPor += 1
+                    MatDNI(VoyPor) = xDNI
+                    MatApe(VoyPor) = xApe
+                    MatNom(VoyPor) = xNom
+                    'Para que recuerde la dvisión anterior, en el mismo divisional
+                    If Divisiones > 1 Then
+                        ' With more than one division, a D value of exactly "A", "B" or "C" is kept.
+                        ' Any other value is derived by xDivLegajo from the previous row's division in
+                        ' xLetra.
+                        If xApp.Range("D" & xFila & ":D" & xFila & "").Value = "A" Or xApp.Range("D" & xFila & ":D" & xFila & "").Value = "B" Or xApp.Range("D" & xFila & ":D" & xFila & "").Value = "C" Then
+                            MatDiv(VoyPor) = xApp.Range("D" & xFila & ":D" & xFila & "").Value
+                        Else
+                            MatDiv(VoyPor) = xDivLegajo(Divisiones, xLetra)
+                        End If
                     Else
-                        MatDiv(VoyPor) = xDivLegajo(Divisiones, xLetra)
+                        ' A programme with one division puts every row in "A", whatever column D
+                        ' holds.
+                        MatDiv(VoyPor) = "A"
                     End If
-                Else
-                    ' A programme with one division puts every row in "A", whatever column D
-                    ' holds.
-                    MatDiv(VoyPor) = "A"
-                End If
-                xLetra = MatDiv(VoyPor)
+                    xLetra = MatDiv(VoyPor)
 
-            Next
+                Next
+            Finally
+                If xlibro IsNot Nothing Then xlibro.Close(False)
+                xApp.Quit()
+            End Try
             Me.Cursor = Cursors.Default
             xApp = Nothing
             ' VoyPor is still -1 when row 2 already had an empty cell in A, B or C.
@@ -546,6 +557,7 @@ Public Class FAlumnosNuevaCohorte
             ToolStripProgressBar1.Maximum = ZSelec
             ProcesoTx = "IngresaACarrera"
             OrdSel = 0
+            Me.Enabled = False
             backgroundWorker1.RunWorkerAsync()
             ' This handler waits for the worker to finish. DoEvents keeps the form painting and
             ' receiving progress updates in the meantime.
@@ -555,6 +567,9 @@ Public Class FAlumnosNuevaCohorte
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Menbox(ex.Message)
+            Me.Cursor = Cursors.Default
+        Finally
+            Me.Enabled = True
             Me.Cursor = Cursors.Default
         End Try
     End Sub
