@@ -124,11 +124,15 @@ Public Class FAlumnosReinscripAnual
 
             LegajoNro = CBAlumnos.SelectedValue
 
+            ' Pending subjects belong to the previous student, so they are dropped here.
+            LimpiaListado()
+
             Me.TxAlumnoActivo.Text = CBAlumnos.Text
 
             ' Cleared first so that a null DNI leaves it empty rather than holding the previous
             ' student's value.
             aluDNI = ""
+            Me.LBDNI.Text = ""
 
             ' Stays "..." when DivLegajo is null.
             Me.LBDivEnLegajo.Text = "..."
@@ -174,6 +178,9 @@ Public Class FAlumnosReinscripAnual
                     Exit Sub
                 End If
 
+                ' Pending subjects belong to the previous student, so they are dropped here.
+                LimpiaListado()
+
                 With GDataSet.Tables("machea").Rows(0)
                     LegajoNro = .Item("LegajoNro")
                     ' The student is taken from the typed DNI; CBAlumnos is not changed to match.
@@ -217,8 +224,8 @@ Public Class FAlumnosReinscripAnual
 
     ''' <summary>
     ''' Slots 0 to 9 are cleared. Rows from secuencia then fill slots from 1 in Cod order, because K
-    ''' is incremented before use, so slot 0 stays empty. SituacionTx receives the Habilitacion
-    ''' column and SituacionHabilitacion receives the Situacion column.
+    ''' is incremented before use, so slot 0 stays empty. SituacionTx receives the Situacion
+    ''' column and SituacionHabilitacion receives the Habilitacion column.
     ''' </summary>
     Private Sub TomaSituaciones()
         'toma las Situaciones desde la tabla secuencia
@@ -236,8 +243,8 @@ Public Class FAlumnosReinscripAnual
             For Each MiDR In GDataSet.Tables("XSit").Rows
                 K += 1
                 CodsSit(K) = CType(MiDR("Cod"), Integer)
-                SituacionTx(K) = MiDR("Habilitacion")
-                SituacionHabilitacion(K) = MiDR("Situacion")
+                SituacionTx(K) = MiDR("Situacion")
+                SituacionHabilitacion(K) = MiDR("Habilitacion")
             Next
 
         Catch ex As Exception
@@ -329,6 +336,7 @@ Public Class FAlumnosReinscripAnual
 
                         ' Codes without a case below keep the row's band colour. The yellow set is
                         ' the same set CellEndEdit accepts for normal enrollment.
+                        If IsDBNull(.Rows(J).Cells("Cod").Value) Then Continue For
                         MiCod = CInt(.Rows(J).Cells("Cod").Value)
                         With .Rows(J).Cells("Situacion")
                             If MiCod = 1 Then 'Hay que inscribir ya
@@ -505,6 +513,10 @@ Public Class FAlumnosReinscripAnual
                                          & UserCompleto & "','" _
                                          & QuitaHora(FechaL(Today)) & "','" _
                                          & "A'")
+                        If MiBool = False Then
+                            Menbox("No se pudo guardar la materia " & .Rows(Fila).Cells("cMateria").Value & ".")
+                            Exit Sub
+                        End If
 
                         'notas: le ponemos el añolectivo al año de cursada
                         'esto no asigna nota, sólo marca el alumno con año cursada == año lectivo
