@@ -48,9 +48,10 @@ Partial Public Class FArmadoDeCursos
             End If
             ' Reloads the grids so the moved student shows in the new division.
             MuestraCursos()
-            Me.Cursor = Windows.Forms.Cursors.Default
         Catch ex As Exception
             MGral.Menbox(ex.Message)
+        Finally
+            Me.Cursor = Windows.Forms.Cursors.Default
         End Try
     End Sub
     Private Sub DGDiviB_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGDiviB.KeyDown
@@ -88,9 +89,10 @@ Partial Public Class FArmadoDeCursos
                                      & "LegajoNro = " & CLng(DGDiviB.Rows(DGDiviB.CurrentRow.Index).Cells("LegajoNro").Value) & "")
             End If
             MuestraCursos()
-            Me.Cursor = Windows.Forms.Cursors.Default
         Catch ex As Exception
             MGral.Menbox(ex.Message)
+        Finally
+            Me.Cursor = Windows.Forms.Cursors.Default
         End Try
     End Sub
 
@@ -127,9 +129,10 @@ Partial Public Class FArmadoDeCursos
                                      & "LegajoNro = " & CLng(DGDiviC.Rows(DGDiviC.CurrentRow.Index).Cells("LegajoNro").Value) & "")
             End If
             MuestraCursos()
-            Me.Cursor = Windows.Forms.Cursors.Default
         Catch ex As Exception
             MGral.Menbox(ex.Message)
+        Finally
+            Me.Cursor = Windows.Forms.Cursors.Default
         End Try
     End Sub
     Private Sub BtnImprimirListado_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnImprimirListado.Click
