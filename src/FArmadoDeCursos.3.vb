@@ -172,13 +172,13 @@ Partial Public Class FArmadoDeCursos
             If Not DGDiviB.Visible Then
                 LibroAula(DGDiviA, DGHorA)
             Else
-                ' The answer is stored in MGral.VieneDe exactly as typed, and the toolbar actions
-                ' above read that same value to choose a grid. Cancelling returns an empty string,
+                ' The answer is kept in a local variable, so MGral.VieneDe, which the toolbar
+                ' actions above read to choose a grid, stays as it was. Cancelling returns an empty string,
                 ' which matches no case, so nothing is printed.
-                MGral.VieneDe = InputBox("Indique A - B o bien C para generar el listado correspondiente", "¿Qué División?")
+                Dim xDivision As String = InputBox("Indique A - B o bien C para generar el listado correspondiente", "¿Qué División?")
 
                 ' The answer is upper-cased only for this match, so "b" selects division B here.
-                Select Case UCase(MGral.VieneDe)
+                Select Case UCase(xDivision)
                     Case "A"
                         LibroAula(DGDiviA, DGHorA)
                     Case "B"
