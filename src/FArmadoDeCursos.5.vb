@@ -3,9 +3,9 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Partial Public Class FArmadoDeCursos
 
     Private Sub PlanillaParciales(ByVal xDG As DataGridView, ByVal xDGHor As DataGridView)
+        Dim oExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Dim f As Long
-            Dim oExcel As Microsoft.Office.Interop.Excel.Application
             Dim oBooks As Microsoft.Office.Interop.Excel.Workbooks
             Dim oSheets As Microsoft.Office.Interop.Excel.Sheets
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
@@ -111,6 +111,11 @@ Partial Public Class FArmadoDeCursos
             oSheet = Nothing
             oBooks = Nothing
         Catch ex As Exception
+            If oExcel IsNot Nothing Then
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+                oExcel = Nothing
+            End If
             Menbox(ex.Message)
         End Try
     End Sub
