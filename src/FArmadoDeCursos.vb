@@ -73,7 +73,10 @@ Partial Public Class FArmadoDeCursos
                 ' would query with whatever item binding happens to select.
                 NoJodas = True
                 .DataSource = Nothing
-                If IdC = 0 Then Exit Sub
+                If IdC = 0 Then
+                    NoJodas = False
+                    Exit Sub
+                End If
                 Dim DTCC As DataTable
                 ' Subjects are listed in the order given by Ordenador, not by name.
                 DTCC = Populate("SELECT IdM, Nombre FROM evnevia.materias WHERE IdC = " & IdC & " ORDER BY Ordenador")
@@ -332,7 +335,7 @@ Partial Public Class FArmadoDeCursos
                          & " FROM evnevia.reinscripcionanual" _
                          & " LEFT JOIN evnevia.alumnos ON alumnos.LegajoNro= reinscripcionanual.LegajoNro" _
                          & " WHERE reinscripcionanual.AnioLec = " _
-                         & Year(Today) & " AND reinscripcionanual.IdM = " & IdM _
+                         & AnioLec & " AND reinscripcionanual.IdM = " & IdM _
                          & " AND reinscripcionanual.Division='" & "B" & "'" _
                          & " ORDER BY reinscripcionanual.Condicion DESC, alumnos.ApyNom")
                     .Columns("IdR").Visible = False
@@ -365,7 +368,7 @@ Partial Public Class FArmadoDeCursos
                          & " FROM evnevia.reinscripcionanual" _
                          & " LEFT JOIN evnevia.alumnos ON alumnos.LegajoNro= reinscripcionanual.LegajoNro" _
                          & " WHERE reinscripcionanual.AnioLec = " _
-                         & Year(Today) & " AND reinscripcionanual.IdM = " & IdM _
+                         & AnioLec & " AND reinscripcionanual.IdM = " & IdM _
                          & " AND reinscripcionanual.Division='" & "C" & "'" _
                          & " ORDER BY reinscripcionanual.Condicion DESC, alumnos.ApyNom")
                     .Columns("IdR").Visible = False
@@ -417,7 +420,7 @@ Partial Public Class FArmadoDeCursos
             With DGDiviA
                 ' A right click only records which enrolment, row and source division were
                 ' clicked, for a later change of division. Nothing is saved here.
-                If e.Button = Windows.Forms.MouseButtons.Right Then
+                If e.Button = Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 Then
                     ' Cells(0) is IdR only because IdR is the first field in the MuestraCursos
                     ' SELECT; it stays first even while hidden. Reordering that SELECT would make
                     ' this read another field.
@@ -434,7 +437,7 @@ Partial Public Class FArmadoDeCursos
     Private Sub DGDiviB_CellMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGDiviB.CellMouseDown
         Try
             With DGDiviB
-                If e.Button = Windows.Forms.MouseButtons.Right Then
+                If e.Button = Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 Then
                     IdR = CLng(.Rows(e.RowIndex).Cells(0).Value)
                     IRowSelec = e.RowIndex
                     VieneDe = "B"
@@ -448,7 +451,7 @@ Partial Public Class FArmadoDeCursos
     Private Sub DGDiviC_CellMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGDiviC.CellMouseDown
         Try
             With DGDiviC
-                If e.Button = Windows.Forms.MouseButtons.Right Then
+                If e.Button = Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 Then
                     IdR = CLng(.Rows(e.RowIndex).Cells(0).Value)
                     IRowSelec = e.RowIndex
                     VieneDe = "C"
