@@ -331,10 +331,9 @@ Public Class FCargos
                     MGral.Menbox("Seleccione carrera a quitar")
                     Exit Sub
                 End If
-                ' IRowSelec is shared with the DGCargos handlers. Here it holds a DGCarreras
-                ' index.
-                MGral.IRowSelec = .CurrentRow.Index
-                MEvnevia.IdC = .Rows(MGral.IRowSelec).Cells("IdC").Value
+                ' IRowSelec is shared with the DGCargos handlers, so the DGCarreras row is read
+                ' from CurrentRow.
+                MEvnevia.IdC = .CurrentRow.Cells("IdC").Value
                 If MsgBox("Se quitará la carrera " & .Rows(.CurrentRow.Index).Cells("DenomInter").Value & _
                 ". ¿Desea continuar?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical) <> MsgBoxResult.Yes Then
                     Exit Sub
