@@ -668,10 +668,14 @@ Public Class FCarreras
         ' The file is downloaded only when there is no local copy, so an existing copy is never
         ' refreshed. The timeout is 30000 ms (30 s), overwrite is on, and no progress dialog is
         ' shown.
-        Dim ArchiExist As Boolean = System.IO.File.Exists("" & MiUbi & "SecuConfi.rtf")
-        If ArchiExist = False Then
-            My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "SecuConfi.rtf", "" & MiUbi & "SecuConfi.rtf", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
-        End If
-        FSecuenciaDeConfiguracion.Show()
+        Try
+            Dim ArchiExist As Boolean = System.IO.File.Exists("" & MiUbi & "SecuConfi.rtf")
+            If ArchiExist = False Then
+                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "SecuConfi.rtf", "" & MiUbi & "SecuConfi.rtf", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+            End If
+            FSecuenciaDeConfiguracion.Show()
+        Catch ex As Exception
+            Menbox(ex.Message)
+        End Try
     End Sub
 End Class
