@@ -70,6 +70,7 @@ Partial Public Class FEgresadosDatos
                 NoJodas = True
                 TxHsSemanales.Text = TxHsSemanales.Tag
                 NoJodas = False
+                Exit Sub
             End If
 
             If CInt(TxHsSemanales.Text) < 0 Then
@@ -92,6 +93,7 @@ Partial Public Class FEgresadosDatos
                 NoJodas = True
                 TxHijos.Text = TxHijos.Tag
                 NoJodas = False
+                Exit Sub
             End If
 
             If CInt(TxHijos.Text) < 0 Then
