@@ -55,8 +55,8 @@ Public Class FEgresadosNotas
                 ' while Cod runs 1, 2, 3… in ORDER BY Cod.
                 MyI += 1
                 CodsSit(MyI) = miFila("Cod")
-                SituacionTx(MyI) = miFila("Habilitacion")
-                SituacionHabilitacion(MyI) = miFila("Situacion")
+                SituacionTx(MyI) = miFila("Situacion")
+                SituacionHabilitacion(MyI) = miFila("Habilitacion")
             Next
         Catch ex As Exception
             Menbox(ex.Message)
@@ -339,6 +339,7 @@ Public Class FEgresadosNotas
 
                         .Columns("AnioCursada").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                         For MyT = 0 To .Rows.Count - 1
+                            If IsDBNull(.Rows(CInt(MyT)).Cells("Cod").Value()) Then Continue For
                             MiCod = .Rows(CInt(MyT)).Cells("Cod").Value()
                             MiCodTx = .Rows(CInt(MyT)).Cells("Situacion").Value()
                             With .Rows(CInt(MyT)).Cells("Habilitacion")
@@ -472,7 +473,10 @@ Public Class FEgresadosNotas
             SituacionTx(CodSituacion) = MiGrid.Rows(xRow).Cells("Situacion").Value
             TxSitAcademica.Text = SituacionTx(CodSituacion)
             MiBool = SelectSinGridMy("CUR", "SELECT Cuatri1, Cuatri1Aprob, Cuatri2, Cuatri2Aprob, AnioCursada, CursadaAprobada, FinalLibro, FinalFolio, FinalFecha, FinalNota, AprobadoPor, AprobadoPorNota, Situacion, NotaDefinitiva FROM evnevia.egresados_notas WHERE IdNotaEgre = " & IdNotaEgre & "")
-            If Not MiBool Then Exit Sub
+            If Not MiBool Then
+                NoJodas = False
+                Exit Sub
+            End If
             miFila = GDataSet.Tables("CUR").Rows(0)
             If Not IsDBNull(miFila("AnioCursada")) Then
                 TxAnioCursada.Text = miFila("AnioCursada")
@@ -760,12 +764,13 @@ Public Class FEgresadosNotas
     End Function
 
     Private Sub ConsMatApro()
+        Dim MiEx As Excel.Application = Nothing
         Try
             Dim Escasos As Long
             ' Escasos counts this student's records with Situacion 7. For example, with QMaterias
             ' 40 and Escasos 30, row 8 gets 10 and StrADec2 receives 75 (30*100/40).
             Escasos = CuantosMy("evnevia.egresados_notas", "IdNotaEgre", "WHERE LegajoNro = " & LegajoNro & " AND Situacion =7")
-            Dim MiEx As New Excel.Application
+            MiEx = New Excel.Application
             With MiEx.Application
                 .Workbooks.Open("" & MiUbi & "ConstMatApro2018.xltx")
                 .Cells(2, 2) = TxAlumnoActivo.Text
@@ -784,9 +789,18 @@ Public Class FEgresadosNotas
                 .ActiveWorkbook.Close(0)
             End With
         Catch ex As Exception
-            ' Errors here are stored in Resul rather than shown with Menbox.
+            ' Errors here are stored in Resul and shown with Menbox.
             Resul = ex.Message
+            Menbox(ex.Message)
+        Finally
+            CierraExcel(MiEx)
         End Try
+    End Sub
+
+    Private Sub CierraExcel(xEx As Excel.Application)
+        If xEx Is Nothing Then Exit Sub
+        xEx.DisplayAlerts = False
+        xEx.Quit()
     End Sub
 #End Region
 #Region "Parcial"
@@ -813,9 +827,10 @@ Public Class FEgresadosNotas
     End Function
 
     Private Sub AnaPar()
+        Dim MiEx As Excel.Application = Nothing
         Try
             Dim miFila As DataRow
-            Dim MiEx As New Excel.Application
+            MiEx = New Excel.Application
             Dim I As Integer = 21
             Dim MyS As String = ""
             Dim MyS2 As String = ""
@@ -893,6 +908,9 @@ Public Class FEgresadosNotas
 
         Catch ex As Exception
             Menbox(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Default
+            CierraExcel(MiEx)
         End Try
     End Sub
 #End Region
