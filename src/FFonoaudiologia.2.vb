@@ -219,8 +219,8 @@ Partial Public Class FFonoaudiologia
                 ' These grid values are only used to build the query. The detail row below
                 ' overwrites them.
                 IdAlum = .Rows(IRowSelec).Cells("IdAlum").Value
-                LegajoCarrera = .Rows(IRowSelec).Cells("LegajoCarrera").Value
-                LegajoNro = .Rows(IRowSelec).Cells("LegajoNro").Value
+                If IsDBNull(.Rows(IRowSelec).Cells("LegajoCarrera").Value) = False Then LegajoCarrera = .Rows(IRowSelec).Cells("LegajoCarrera").Value
+                If IsDBNull(.Rows(IRowSelec).Cells("LegajoNro").Value) = False Then LegajoNro = .Rows(IRowSelec).Cells("LegajoNro").Value
             End With
             ' Only one student is queried, by IdAlum, and only the first row of the result is
             ' read. The LEFT JOIN keeps the student even without a matching degree, in which case
