@@ -465,6 +465,7 @@ Partial Public Class FFonoaudiologia
         Catch ex As Exception
             ' Keeps a failure midway from leaving NoJodas set, which would block every later save.
             MGral.NoJodas = False
+            Cursor = Cursors.Default
             MGral.Menbox(ex.Message)
         End Try
     End Sub
