@@ -159,10 +159,9 @@ CType(-1, UICancelOption))
                     MGral.MiBool = MUpD.EliW("evnevia.notas", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
                     ' Eliminar datos
                     MGral.MiBool = MUpD.EliW("evnevia.alumnos", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
-
+                    MGral.Menbox("Se completó la migración. Para acceder a la información entrar por egresados.")
                 End If
             End If
-            MGral.Menbox("Se completó la migración. Para acceder a la información entrar por egresados.")
 
             ' Reloads the list so the moved student no longer appears among active students.
             ArmaAlumnos()
@@ -203,9 +202,9 @@ CType(-1, UICancelOption))
                     MGral.MiBool = MUpD.EliW("evnevia.notas", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
                     ' Eliminar datos
                     MGral.MiBool = MUpD.EliW("evnevia.alumnos", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
+                    MGral.Menbox("Se completó la migración. Para acceder a la información entrar por Alumnos Inactivos.")
                 End If
             End If
-            MGral.Menbox("Se completó la migración. Para acceder a la información entrar por Alumnos Inactivos.")
             ArmaAlumnos()
             ' The catch block also restores the cursor, so it is reset on both the normal and the
             ' exception path.
