@@ -140,6 +140,7 @@ Public Class FHorarioMateXGrupos
                 Me.Cursor = Cursors.Default
             End With
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Menbox(ex.Message)
         End Try
     End Sub
