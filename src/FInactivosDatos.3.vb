@@ -195,8 +195,13 @@ Partial Public Class FInactivosDatos
             Cursor = Cursors.Default
             MGral.NoJodas = False
         Catch ex As Exception
-            ' The flag is cleared here as well, so a failure partway through does not leave the
+            ' As on the other exits, the combo is emptied with the flag raised and the cursor put
+            ' back. The flag then ends cleared, so a failure partway through does not leave the
             ' handler that checks it returning early from then on.
+            MGral.NoJodas = True
+            CBModifCarrera.Text = ""
+            CBModifCarrera.SelectedText = ""
+            Cursor = Cursors.Default
             MGral.NoJodas = False
             MGral.Menbox(ex.Message)
         End Try
@@ -433,6 +438,7 @@ Partial Public Class FInactivosDatos
                 MGral.NoJodas = True
                 TxHsSemanales.Text = TxHsSemanales.Tag
                 MGral.NoJodas = False
+                Exit Sub
             End If
             ' Zero is accepted. CInt rounds, so "7.6" is checked and saved as 8.
             If CInt(TxHsSemanales.Text) < 0 Then

@@ -3,13 +3,12 @@ Partial Public Class FInactivosDatos
 
     Private Sub TxHijos_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxHijos.Validated
         Try
-            ' After the Tag value is restored, execution continues, so that value is range-checked
-            ' and saved below.
             If Not IsNumeric(TxHijos.Text) Then
                 NoNum()
                 NoJodas = True
                 TxHijos.Text = TxHijos.Tag
                 NoJodas = False
+                Exit Sub
             End If
             ' Zero is allowed and only negatives are rejected.
             If CInt(TxHijos.Text) < 0 Then
