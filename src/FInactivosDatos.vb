@@ -202,7 +202,7 @@ Partial Public Class FInactivosDatos
                 xWHERE = "WHERE DNI = '" & MySqlHelper.EscapeString(TxFilDocumento.Text) & "'"
             Else
                 If TxFilApYNom.Text <> "" Then xWHERE = "WHERE ApyNom LIKE '%" & MySqlHelper.EscapeString(TxFilApYNom.Text) & "%'"
-                If CBCarreras.Text <> "" Then
+                If CBCarreras.Text <> "" AndAlso CBCarreras.SelectedValue IsNot Nothing Then
                     If xWHERE = "" Then
                         xWHERE = "WHERE IdC = " & CBCarreras.SelectedValue & ""
                     Else
