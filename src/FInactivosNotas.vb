@@ -60,8 +60,8 @@ Public Class FInactivosNotas
             For Each Elem In GDataSet.Tables("XSit").Rows
                 i = i + 1
                 CodsSit(i) = Elem.Item("Cod")
-                SituacionTx(i) = Elem.Item("Habilitacion")
-                SituacionHabilitacion(i) = Elem.Item("Situacion")
+                SituacionTx(i) = Elem.Item("Situacion")
+                SituacionHabilitacion(i) = Elem.Item("Habilitacion")
             Next
         Catch ex As Exception
             Menbox(ex.Message)
@@ -374,6 +374,7 @@ Public Class FInactivosNotas
                         ' 2, 3, 4 and 8 yellow; codes 5 and 6 teal; code 7 blue. Any other code
                         ' keeps the default style.
                         For Cont = 0 To .Rows.Count - 1
+                            If IsDBNull(.Rows(Cont).Cells("Cod").Value) Then Continue For
                             MiCod = .Rows(Cont).Cells("Cod").Value
                             MiCodTx = .Rows(Cont).Cells("Situacion").Value
                             myCell = .Rows(Cont).Cells("Habilitacion")
@@ -538,7 +539,7 @@ Public Class FInactivosNotas
             TxSitAcademica.Text = SituacionTx(CodSituacion)
             MiBool = SelectSinGridMy("CUR", "SELECT Cuatri1, Cuatri1Aprob, Cuatri2, Cuatri2Aprob, AnioCursada, CursadaAprobada, FinalLibro, FinalFolio, FinalFecha, FinalNota, AprobadoPor, AprobadoPorNota, Situacion, NotaDefinitiva FROM evnevia.inactivos_notas WHERE IdCursante = " & IdCursante & "")
             If MiBool = False Then
-
+                NoJodas = False
                 Exit Sub
             End If
             Elem = GDataSet.Tables("CUR").Rows(0)
@@ -874,7 +875,7 @@ Public Class FInactivosNotas
     ''' last passed through StrADec2 with 2 decimals.
     ''' </summary>
     Private Sub ConsMatApro()
-        Dim MApp As Microsoft.Office.Interop.Excel.Application
+        Dim MApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim Rap As Long
         Try
             Rap = CuantosMy("evnevia.inactivos_notas", "IdCursante", "WHERE LegajoNro = " & LegajoNro & " AND Situacion =7")
@@ -900,10 +901,17 @@ Public Class FInactivosNotas
                 ' next print.
                 .ActiveWorkbook.Close(0)
             End With
+            MApp.Quit()
             MApp = Nothing
         Catch ex As Exception
-            ' Errors here go to Resul and are not shown in a message box.
+            If MApp IsNot Nothing Then
+                MApp.DisplayAlerts = False
+                MApp.Quit()
+                MApp = Nothing
+            End If
+            ' Errors here go to Resul and are also shown in a message box.
             Resul = ex.Message
+            Menbox(ex.Message)
         End Try
     End Sub
 
@@ -936,7 +944,7 @@ Public Class FInactivosNotas
     ''' write, so the first subject lands on row 22.
     ''' </summary>
     Private Sub AnaPar()
-        Dim MApp As Microsoft.Office.Interop.Excel.Application
+        Dim MApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim Elem As DataRow
         Dim Renglon As Integer
         Dim MesS, DiaS As String
@@ -1017,9 +1025,16 @@ Public Class FInactivosNotas
                 .ActiveWorkbook.PrintOut()
                 .ActiveWorkbook.Close(0)
             End With
+            MApp.Quit()
             MApp = Nothing
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            If MApp IsNot Nothing Then
+                MApp.DisplayAlerts = False
+                MApp.Quit()
+                MApp = Nothing
+            End If
+            Me.Cursor = Cursors.Default
             Menbox(ex.Message)
         End Try
     End Sub
