@@ -88,7 +88,10 @@ Partial Public Class FInscFinales
                 Case "C"
                     DgDos = DGDiviC
             End Select
-            If DgDos.Visible = False Then Exit Sub
+            If DgDos.Visible = False Then
+                cApp.Visible = True 'Hace visible el libro Excel
+                Exit Sub
+            End If
             With DgDos
                 K = 0
                 L = 0
@@ -134,6 +137,8 @@ Partial Public Class FInscFinales
             Cursor = Cursors.Default
         Catch ex As Exception
             Menbox(ex.Message)
+        Finally
+            Cursor = Cursors.Default
         End Try
     End Sub
 
