@@ -161,11 +161,12 @@ Partial Public Class FInscFinales
 
     Private Sub ImprimeActaVolante(xDiv As String, XProf As String, xDG As DataGridView)
 
+        Dim nEXCEL As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             ' This clears only the shared field. XProf was already passed in and still holds the
             ' teacher name.
             MEvnevia.Profesor = ""
-            Dim nEXCEL As New Microsoft.Office.Interop.Excel.Application
+            nEXCEL = New Microsoft.Office.Interop.Excel.Application
             Dim libroExcel As Microsoft.Office.Interop.Excel.Application
             libroExcel = nEXCEL.Application
             libroExcel.Workbooks.Open("" & MConexiones.MiUbi & "Mesas.xlt")
@@ -212,9 +213,14 @@ Partial Public Class FInscFinales
                 .ActiveWorkbook.Close(0)
                 libroExcel = Nothing
             End With
+            nEXCEL.Quit()
             nEXCEL = Nothing
         Catch ex As Exception
             MGral.Menbox(ex.Message)
+            If nEXCEL IsNot Nothing Then
+                nEXCEL.DisplayAlerts = False
+                nEXCEL.Quit()
+            End If
         End Try
     End Sub
 #End Region
