@@ -167,9 +167,8 @@ Handles BackgroundWorker1.DoWork
     Private Sub DGDiviA_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGDiviA.CellMouseDown
         Try
             With DGDiviA
-                ' A right-click on a column header has RowIndex -1. Rows(-1) then throws, and the
-                ' message box is shown instead.
-                If e.Button = Windows.Forms.MouseButtons.Right Then
+                ' A right-click on a column header has RowIndex -1 and is ignored.
+                If e.Button = Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 Then
                     LegajoNro = .Rows(e.RowIndex).Cells("LegajoNro").Value
                     IRowSelec = e.RowIndex
                     VieneDe = "A"
@@ -183,7 +182,7 @@ Handles BackgroundWorker1.DoWork
     Private Sub DGDiviB_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGDiviB.CellMouseDown
         Try
             With DGDiviB
-                If e.Button = Windows.Forms.MouseButtons.Right Then
+                If e.Button = Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 Then
                     LegajoNro = .Rows(e.RowIndex).Cells("LegajoNro").Value
                     IRowSelec = e.RowIndex
                     VieneDe = "B"
@@ -196,7 +195,7 @@ Handles BackgroundWorker1.DoWork
     Private Sub DGDiviC_CellMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGDiviC.CellMouseDown
         Try
             With DGDiviC
-                If e.Button = Windows.Forms.MouseButtons.Right Then
+                If e.Button = Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 Then
                     LegajoNro = .Rows(e.RowIndex).Cells("LegajoNro").Value
                     IRowSelec = e.RowIndex
                     VieneDe = "C"
