@@ -106,6 +106,7 @@ Partial Public Class FInscFinales
                 ' Printing stays off until a subject is picked for the new programme; the subject
                 ' handler turns it back on.
                 BtnImprimirActaVolante.Enabled = False
+                IdM = 0
                 ArmaMaterias()
             End With
         Catch ex As Exception
