@@ -230,8 +230,18 @@ Public Class FMaterias
                 ' below read. First-year subjects cannot have requirements, and last-year subjects
                 ' are not loaded as impacting others.
                 TomaOtrosDatos(IRowSelec)
-                If AnioAca > 1 Then ArmaMatRequisito()
-                If AnioAca < AniosAca Then ArmaMatImpactadas()
+                If AnioAca > 1 Then
+                    ArmaMatRequisito()
+                Else
+                    DGRequiereDe.Visible = False
+                    DGRequiereDe.DataSource = Nothing
+                End If
+                If AnioAca < AniosAca Then
+                    ArmaMatImpactadas()
+                Else
+                    DGImpactaEn.Visible = False
+                    DGImpactaEn.DataSource = Nothing
+                End If
                 NoJodas = False
             End With
         Catch ex As Exception
@@ -249,8 +259,11 @@ Public Class FMaterias
             TxDenomInt.Text = ""
             ' A subject defaults to one group when the row has no Grupos value.
             TxGrupos.Text = 1
+            Dim xNoJodas As Boolean = NoJodas
+            NoJodas = True
             RBAnual.Checked = False
             RBCuatrimestral.Checked = False
+            NoJodas = xNoJodas
             CHMateriaXGRUPOS.Checked = False
             CHParejaPedagogica.Checked = False
         Catch ex As Exception
@@ -837,7 +850,7 @@ Public Class FMaterias
             ProcesoTx = "ProceLegajo"
             TableLayoutPanel1.RowStyles(5).Height = 30
             OrdSel = 0
-            backgroundWorker1.RunWorkerAsync()
+            backgroundWorker1.RunWorkerAsync(IdM)
             ' DoEvents keeps the form painting and lets ProgressChanged update the strip while
             ' this method waits for the worker to finish.
             While backgroundWorker1.IsBusy
@@ -888,14 +901,15 @@ Public Class FMaterias
     Private Sub backgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles backgroundWorker1.DoWork
         Try
             OrdSel = 0
+            Dim xIdM As Object = e.Argument
             If ProcesoTx = "ProceLegajo" Then
-                ' Runs on the worker thread. Only the notas rows of the currently selected subject
-                ' (IdM) are recalculated, one per student.
+                ' Runs on the worker thread. Only the notas rows of the subject selected when the
+                ' run started (IdM) are recalculated, one per student.
                 For Each Row As DataRow In GDataSet.Tables("ProceLegajo").Rows
                     OrdSel += 1
                     TextoTool = "Registro: " & OrdSel & " de " & ZSelec & ""
                     backgroundWorker1.ReportProgress(OrdSel)
-                    MiBool = UpWGral("evnevia.notas", "Situacion=" & SitUnaMateUnLeg(Row("LegajoNro"), IdM) & "", "WHERE IdM=" & IdM & " AND LegajoNro= " & Row("LegajoNro") & "")
+                    MiBool = UpWGral("evnevia.notas", "Situacion=" & SitUnaMateUnLeg(Row("LegajoNro"), xIdM) & "", "WHERE IdM=" & xIdM & " AND LegajoNro= " & Row("LegajoNro") & "")
                 Next
             End If
         Catch ex As Exception
