@@ -229,6 +229,7 @@ Public Class FProfesores
             Cursor = Cursors.Default
         Catch ex As Exception
             Resul = ex.Message
+            MGral.Menbox(ex.Message)
             Cursor = Cursors.Default
         End Try
     End Sub
@@ -262,7 +263,7 @@ Public Class FProfesores
             Dim DGEditado As DataGridView
             DGEditado = DGProfesores
             With DGEditado
-                If e.KeyCode = Keys.Delete Then
+                If e.KeyCode = Keys.Delete AndAlso Not .ReadOnly Then
                     ' Any answer other than Yes leaves the row untouched.
                     If MsgBox("Se quitará de la lista " & .Rows(.CurrentRow.Index).Cells("Profesor").Value & ". ¿Desea continuar?", MsgBoxStyle.Critical + vbYesNo, "Consulta") <> vbYes Then Exit Sub
                     MiBool = MUpD.EliW("evnevia.profesores", "WHERE IdP = " & .Rows(.CurrentRow.Index).Cells("IdP").Value & "")
