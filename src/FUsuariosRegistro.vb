@@ -279,6 +279,10 @@ Public Class FUsuariosRegistro
             End If
 
             MiBool = InsGral("evnevia.usuarios", "Usuario, Clave, Perfil, ApeyNom, DNI, Email", "'" & MySqlHelper.EscapeString(TxUsuario.Text) & "','" & MySqlHelper.EscapeString(TxContraseña.Text) & "', '" & Perfil & "','" & MySqlHelper.EscapeString(TxApellido.Text) & ", " & MySqlHelper.EscapeString(TxNombres.Text) & "', '" & MySqlHelper.EscapeString(TxDNI.Text) & "','" & MySqlHelper.EscapeString(TxEmail.Text) & "'")
+            If MiBool = False Then
+                Menbox("No se pudo registrar el usuario.")
+                Exit Sub
+            End If
 
             DNI = TxDNI.Text
 
