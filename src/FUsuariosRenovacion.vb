@@ -188,6 +188,8 @@ Public Class FUsuariosRenovacion
             If Not PicNomOK.Visible Then MGral.Menbox("Los 5 campos deben ser válidos") : Exit Sub
             If Not PicContraOK.Visible Then MGral.Menbox("Los 5 campos deben ser válidos") : Exit Sub
             MGral.MiBool = MUpD.UpWGral("evnevia.usuarios", "DNI='" & SqlTexto(TxDNI.Text) & "',Email='" & SqlTexto(TxEmail.Text) & "',ApeyNom= '" & SqlTexto(TxApellido.Text) & ", " & SqlTexto(TxNombres.Text) & "',Clave='" & SqlTexto(TxContraseña.Text) & "'", "WHERE IdUser=" & MUsuarios.IdUser & "")
+            ' UpWGral has already shown the error; the form stays open.
+            If Not MGral.MiBool Then Exit Sub
             MUsuarios.NewRegistro = True
             Me.Close()
         Catch exc As Exception
