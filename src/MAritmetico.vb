@@ -102,9 +102,9 @@ Module MAritmetico
                 Aproxima = "" & mParteEnt & SimD & mParteDec & ""
                 Exit Function
             ElseIf Q = 0 Then
-                ' With Q = 0 and a dropped digit of 5 or more, the integer part goes up by one:
-                ' "7,6" gives 8.
-                Aproxima = CLng(mParteEnt) + 1
+                ' With Q = 0 and a dropped digit of 5 or more, the integer part moves one unit away
+                ' from zero: "7,6" gives 8 and "-7,6" gives -8.
+                Aproxima = CLng(mParteEnt) + If(Left(Trim(mParteEnt), 1) = "-", -1, 1)
                 Exit Function
             Else
                 For i = 1 To Q
@@ -113,6 +113,7 @@ Module MAritmetico
                     mXX = "" & mXX & "0"
                 Next
                 MArr = 1 / mXX
+                If Left(Trim(mParteEnt), 1) = "-" Then MArr = -MArr
                 mParteDec = Left(mParteDec, Q)
                 xVal = "" & mParteEnt & SimD & mParteDec & ""
                 xVal = xVal + MArr
@@ -127,7 +128,7 @@ Module MAritmetico
 
     '--EN LUGAR DE DECIMAL DEVUELVE SIMPLE
     Friend Function SngCalcu(ByVal xVal As String) As Single
-        ' Builds the value as the integer part plus the decimal digits over a power of ten, so
+        ' Builds the value as the integer part plus (minus, if negative) the decimal digits over a power of ten, so
         ' leading zeros in the decimals count: "12,05" gives 12 + 5/100 = 12.05. Returns 0 on
         ' failure, with the message in Resul.
         SngCalcu = 0
@@ -150,7 +151,11 @@ Module MAritmetico
             For i As Integer = 1 To Len(mParteDec)
                 mBase = "" & mBase & "0"
             Next
-            SngCalcu = SngCalcu + (mAuxDec / mBase)
+            If Left(Trim(xVal), 1) = "-" Then
+                SngCalcu = SngCalcu - (mAuxDec / mBase)
+            Else
+                SngCalcu = SngCalcu + (mAuxDec / mBase)
+            End If
         Catch Ex As Exception
             Resul = Ex.Message
         End Try
@@ -271,7 +276,7 @@ Module MAritmetico
                     Arr = Replace(xVal, SimD, ".")
                     ' Decimal.Round rounds half to even, so with Aprox 2,345 gives 2,34 and 2,355
                     ' gives 2,36. Without Aprox the extra digits are cut.
-                    xVal = Decimal.Round(CDec(Arr), Q)
+                    xVal = Decimal.Round(Decimal.Parse(Arr, Globalization.CultureInfo.InvariantCulture), Q)
                     xVal = Replace(xVal, ".", SimD)
                 End If
             ElseIf mCantDec < Q Then
@@ -294,7 +299,7 @@ Module MAritmetico
             '--HAGO SINGLE, LO DECIMALIZO MENDIANTE 'SimD'
             Dim mVal As String = StrAStrCDec(xVal, Q, Aprox)
             Dim mFin As String = Replace(mVal, SimD, ".")
-            StrASing = CSng(mFin)
+            StrASing = Single.Parse(mFin, Globalization.CultureInfo.InvariantCulture)
         Catch Ex As Exception
             Resul = Ex.Message
         End Try
@@ -305,7 +310,7 @@ Module MAritmetico
         ASingSave = 0
         Try
             Dim Arr As String = Replace(xVal, SimD, ".")
-            ASingSave = CSng(Arr)
+            ASingSave = Single.Parse(Arr, Globalization.CultureInfo.InvariantCulture)
         Catch Ex As Exception
             Resul = Ex.Message
         End Try
@@ -375,7 +380,7 @@ Module MAritmetico
         fxDec = 0
         If Not IsNumeric(xVal) Then Exit Function
         ' The value passes through Single before Decimal.Round, which rounds half to even.
-        fxDec = Replace(xVal, ".", ",")
+        fxDec = Replace(xVal, ".", SimD)
         fxDec = CSng(fxDec)
         fxDec = Decimal.Round(CDec(fxDec), Q)
     End Function
@@ -443,6 +448,10 @@ Module MAritmetico
                 mCarAnt = mCarInd
                 '--POR SI HAY UN SOLO DÍGITO DE FINAL
                 If i = Len(mXX) Then
+                    If Right(OpeComple, 1) = "/" And CType(mCarTot, Decimal) = 0 Then
+                        Menbox("División por CERO. Se cancelará la operación")
+                        Exit Function
+                    End If
                     OpeComple = OpeComple & mCarTot
                     mCarTot = ""
                 End If
@@ -560,14 +569,14 @@ Module MAritmetico
             Car = NumL(Car)
             CarDef = "" & CarDef & "" & Car & ""
             ' Million and thousand words follow the digit in places 7 and 4. The singular MILLÓN
-            ' is used only when the words so far end in "UN".
+            ' is used only when the millions amount is one.
             If K = 7 Then
-                If Right(CarDef, 2) = "UN" Then
+                If Val(Left(x, i)) = 1 Then
                     CarDef = "" & CarDef & " MILLÓN "
                 Else
                     CarDef = "" & CarDef & " MILLONES "
                 End If
-            ElseIf K = 4 Then
+            ElseIf K = 4 And Val(Right(Left(x, i), 3)) <> 0 Then
                 CarDef = "" & CarDef & " MIL "
             End If
         Next
