@@ -304,14 +304,20 @@ Module MEvnevia
         Try
             If Nuevo = True Then
                 If xApYNom = "" Or xIdC = 0 Or xDNI = "" Then Menbox("Apellido y Nombres, Carrera y Nro. de Documento son OBLIGATORIOS") : Resul = "Falta información" : Exit Function
-                MiBox = MUpD.SelectValorMy("hayotro", "SELECT ApeYNom FROM evnevia.alumnos WHERE " & " IdC = " & xIdC & " AND DNI = '" & SqlTx(xDNI) & "'")
+                MiBox = MUpD.SelectValorMy("hayotro", "SELECT ApyNom FROM evnevia.alumnos WHERE " & " IdC = " & xIdC & " AND DNI = '" & SqlTx(xDNI) & "'")
                 If MiBox <> "Nulo" Then
                     Menbox("Ya está registrado el Nro. de Documento " & xDNI & ", en la carrera de " & XCodCarrera & ", con el Ap. y Nombres " & xApYNom & "")
                     Exit Function
                 End If
-                MiBox = MUpD.SelectValorMy("hayotro2", "SELECT ApeYNom FROM evnevia.alumnos WHERE DNI = '" & SqlTx(xDNI) & "'")
+                MiBox = MUpD.SelectValorMy("hayotro2", "SELECT ApyNom FROM evnevia.alumnos WHERE DNI = '" & SqlTx(xDNI) & "'")
                 If MiBox <> "Nulo" Then
-                    Menbox("El Nro. de Documento " & xDNI & " es válido, pero está registrado en la carrera de " & XCodCarrera & ", con el Ap. y Nombres " & xApYNom & "")
+                    ' The message names the career and the name registered under this DNI.
+                    ConectarMy()
+                    Dim Cmd As New MySql.Data.MySqlClient.MySqlCommand("SELECT carreras.DenomInter, alumnos.ApyNom FROM evnevia.alumnos LEFT JOIN evnevia.carreras ON carreras.IdC = alumnos.IdC WHERE alumnos.DNI = @DNI", CxEvnevia)
+                    Cmd.Parameters.AddWithValue("@DNI", xDNI)
+                    Dim Tbl As New DataTable
+                    Call New MySql.Data.MySqlClient.MySqlDataAdapter(Cmd).Fill(Tbl)
+                    Menbox("El Nro. de Documento " & xDNI & " es válido, pero está registrado en la carrera de " & Tbl.Rows(0)("DenomInter") & ", con el Ap. y Nombres " & Tbl.Rows(0)("ApyNom") & "")
                     Exit Function
                 End If
             Else
