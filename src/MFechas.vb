@@ -177,12 +177,12 @@ Module MFechas
     End Function
 
     ''' <summary>
-    ''' Returns 0 when the subtraction or the conversion fails.
+    ''' Returns 0 when a value is not a date.
     ''' </summary>
     Friend Function Dias(ByVal FeD, ByVal FeH) As Long
         Dim MiVar As Long = 0
         Try
-            MiVar = CLng(FeH - FeD)
+            MiVar = DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(FeD), CDate(FeH))
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -347,7 +347,7 @@ Module MFechas
                     A = A + 1
                 End If
             End If
-            MiV = Format("" & DP & "/" & M & "/" & A & "", "DD/MM/YYYY")
+            MiV = "" & Format(CInt(DP), "00") & "/" & Format(M, "00") & "/" & Format(A, "0000") & ""
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
