@@ -334,7 +334,7 @@ DE_Nuevo2:
                 For Each VStr In GDataSet.Tables("SC").Rows
                     MiBox = MUpD.SelectValorMy("esta", "SELECT Idsec FROM evnevia.secuenciacarga WHERE IdC = " & VStr("IdC") & " AND Anio=" & Year(Today) & "")
                     If MiBox = "Nulo" Then
-                        MiBool = MUpD.InsGral("evnevia.secuenciacarga", "IdC, Carrera, Anio,Usuario,Fecha", "" & VStr("IdC") & ",'" & VStr("DenomInter") & "', " & Year(Today) & ",'" & UserCompleto & "','" & QuitaHora(FechaL(Today)) & "'")
+                        MiBool = MUpD.InsGral("evnevia.secuenciacarga", "IdC, Carrera, Anio,Usuario,Fecha", "" & VStr("IdC") & ",'" & Replace(VStr("DenomInter").ToString, "'", "''") & "', " & Year(Today) & ",'" & Replace(UserCompleto, "'", "''") & "','" & QuitaHora(FechaL(Today)) & "'")
                     End If
                 Next
             End If
