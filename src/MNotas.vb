@@ -53,7 +53,7 @@ Module MNotas
             MGral.MiBool = MUpD.SelectSinGridMy("dosN", "SELECT NotaDefinitiva, CursadaAprobada FROM evnevia.notas WHERE LegajoNro= " & wLeg & " AND IdM = " & wIdMReq & "")
             If MGral.MiBool Then
                 rn2 = MConexiones.GDataSet.Tables("dosN").Rows(0)
-                If rn2("NotaDefinitiva") > 3 Then
+                If Not IsDBNull(rn2("NotaDefinitiva")) AndAlso rn2("NotaDefinitiva") > 3 Then
                     MGral.MiBool = MUpD.UpWGral("evnevia.correleg", "correleg.Cursada = 1, correleg.Final=1", "WHERE correleg.IdCorreleg=" & CLng(MGral.MiBox) & "")
                 ElseIf rn2("CursadaAprobada") = True Then
                     MGral.MiBool = MUpD.UpWGral("evnevia.correleg", "correleg.Cursada = 1", "WHERE correleg.IdCorreleg=" & CLng(MGral.MiBox) & "")
@@ -399,64 +399,62 @@ Module MNotas
             If MGral.MiBool Then
                 DTD = MConexiones.GDataSet.Tables("LegEnImpac").Rows(0)
 
-                If Not IsDBNull(DTD("NotaDefinitiva")) Then
-                    If DTD("NotaDefinitiva") > 3 Then
-                        ' A passed final overrides everything else. Counts are set to the full
-                        ' QMReq and CursadaAprobada is forced to 1, so later coursework recounts
-                        ' such as ProcePaDelanteCAprob include this subject.
-                        MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=QMReq,QMReqCAprob=QMReq,Situacion = 7,CursadaAprobada=1,CursadaVencida=0,CursadaAprobDefi=1", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
-                        Exit Sub
-                    End If
-                    If IsDBNull(DTD("CursadaAprobada")) Then
-                        xCursadaAprobada = 0
+                If Not IsDBNull(DTD("NotaDefinitiva")) AndAlso DTD("NotaDefinitiva") > 3 Then
+                    ' A passed final overrides everything else. Counts are set to the full
+                    ' QMReq and CursadaAprobada is forced to 1, so later coursework recounts
+                    ' such as ProcePaDelanteCAprob include this subject.
+                    MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=QMReq,QMReqCAprob=QMReq,Situacion = 7,CursadaAprobada=1,CursadaVencida=0,CursadaAprobDefi=1", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
+                    Exit Sub
+                End If
+                If IsDBNull(DTD("CursadaAprobada")) Then
+                    xCursadaAprobada = 0
+                Else
+                    If DTD("CursadaAprobada") = True Then
+                        xCursadaAprobada = 1
                     Else
-                        If DTD("CursadaAprobada") = True Then
-                            xCursadaAprobada = 1
-                        Else
-                            xCursadaAprobada = 0
-                        End If
+                        xCursadaAprobada = 0
                     End If
-                    ' With coursework approved, only prerequisite finals matter. All passed gives
-                    ' 5, or 8 if expired; fewer gives 6.
-                    If xCursadaAprobada Then
-                        If yReq = yReqFAprob Then
-                            If IsDBNull(DTD("CursadaVencida")) Then
+                End If
+                ' With coursework approved, only prerequisite finals matter. All passed gives
+                ' 5, or 8 if expired; fewer gives 6.
+                If xCursadaAprobada Then
+                    If yReq = yReqFAprob Then
+                        If IsDBNull(DTD("CursadaVencida")) Then
+                            xCursadaVencida = 0
+                        Else
+                            If DTD("CursadaVencida") = True Then
+                                xCursadaVencida = 1
+                            Else
                                 xCursadaVencida = 0
-                            Else
-                                If DTD("CursadaVencida") = True Then
-                                    xCursadaVencida = 1
-                                Else
-                                    xCursadaVencida = 0
-                                End If
                             End If
-                            If xCursadaVencida Then
-                                MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=QMReq,QMReqCAprob=QMReq,Situacion = 8,CursadaAprobDefi=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
-                            Else
-                                MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=QMReq,QMReqCAprob=QMReq,Situacion = 5,CursadaAprobDefi=0,CursadaVencida=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
-                            End If
+                        End If
+                        If xCursadaVencida Then
+                            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=QMReq,QMReqCAprob=QMReq,Situacion = 8,CursadaAprobDefi=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
+                        Else
+                            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=QMReq,QMReqCAprob=QMReq,Situacion = 5,CursadaAprobDefi=0,CursadaVencida=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
+                        End If
 
-                        Else
-                            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=" & yReqFAprob & ",QMReqCAprob=" & yReqCAprob & ",Situacion = 6,CursadaAprobDefi=0,CursadaVencida=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
-                        End If
-                    Else 'cursada aprobada false
-                        ' Without approved coursework but with all prerequisite coursework met, a
-                        ' past year gives 4 and the current year gives 3. Anything else, including
-                        ' a later year, gives 2 and resets AnioCursada to 0.
-                        If yReq = yReqCAprob Then
-                            If Not IsDBNull(DTD("AnioCursada")) Then
-                                If (DTD("AnioCursada") > 0 AndAlso DTD("AnioCursada") < Year(Today)) Then
-                                    MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=" & yReqFAprob & ",QMReqCAprob=QMReq,Situacion = 4,CursadaAprobDefi=0,CursadaVencida=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
-                                    Exit Sub
-                                ElseIf DTD("AnioCursada") = Year(Today) Then
-                                    MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=" & yReqFAprob & ",QMReqCAprob=QMReq,Situacion = 3,CursadaAprobDefi=0,CursadaVencida=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
-                                    Exit Sub
-                                End If
+                    Else
+                        MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=" & yReqFAprob & ",QMReqCAprob=" & yReqCAprob & ",Situacion = 6,CursadaAprobDefi=0,CursadaVencida=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
+                    End If
+                Else 'cursada aprobada false
+                    ' Without approved coursework but with all prerequisite coursework met, a
+                    ' past year gives 4 and the current year gives 3. Anything else, including
+                    ' a later year, gives 2 and resets AnioCursada to 0.
+                    If yReq = yReqCAprob Then
+                        If Not IsDBNull(DTD("AnioCursada")) Then
+                            If (DTD("AnioCursada") > 0 AndAlso DTD("AnioCursada") < Year(Today)) Then
+                                MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=" & yReqFAprob & ",QMReqCAprob=QMReq,Situacion = 4,CursadaAprobDefi=0,CursadaVencida=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
+                                Exit Sub
+                            ElseIf DTD("AnioCursada") = Year(Today) Then
+                                MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=" & yReqFAprob & ",QMReqCAprob=QMReq,Situacion = 3,CursadaAprobDefi=0,CursadaVencida=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
+                                Exit Sub
                             End If
-                            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=" & yReqFAprob & ",QMReqCAprob=QMReq,Situacion = 2,CursadaAprobDefi=0,CursadaVencida=0,AnioCursada=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
-                        Else
-                            ' Missing prerequisite coursework gives 1 and also clears AnioCursada.
-                            MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=" & yReqFAprob & ",QMReqCAprob=" & yReqCAprob & ",Situacion = 1,CursadaAprobDefi=0,CursadaVencida=0,AnioCursada=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
                         End If
+                        MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=" & yReqFAprob & ",QMReqCAprob=QMReq,Situacion = 2,CursadaAprobDefi=0,CursadaVencida=0,AnioCursada=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
+                    Else
+                        ' Missing prerequisite coursework gives 1 and also clears AnioCursada.
+                        MGral.MiBool = MUpD.UpWGral("evnevia.notas", "QMReqAprob=" & yReqFAprob & ",QMReqCAprob=" & yReqCAprob & ",Situacion = 1,CursadaAprobDefi=0,CursadaVencida=0,AnioCursada=0", "WHERE notas.IdCursante = " & DTD("IdCursante") & "")
                     End If
                 End If
             End If
