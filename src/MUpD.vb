@@ -338,7 +338,7 @@ Module MUpD
     End Function
 
     Friend Function MyValHoop(ByVal Tipo As String, ByVal xTbl As String, ByVal CadenaSelect As String) As VariantType
-        If Tipo = "INT" Or Tipo = "FECH" Then : MyValHoop = VariantType.Empty : Else : MyValHoop = "Nulo" : End If
+        If Tipo = "INT" Or Tipo = "FECH" Then : MyValHoop = VariantType.Empty : Else : MyValHoop = VariantType.Null : End If
         Try
             If CxEvnevia.State.ToString <> "Open" Then
                 ConectarMy()
@@ -355,7 +355,7 @@ Module MUpD
                 ResulVariant = uRow.Item(0)
             Next
         Catch xE As Exception
-            If Tipo = "INT" Or Tipo = "FECH" Then : MyValHoop = VariantType.Empty : Else : MyValHoop = "Nulo" : End If
+            If Tipo = "INT" Or Tipo = "FECH" Then : MyValHoop = VariantType.Empty : Else : MyValHoop = VariantType.Null : End If
         End Try
     End Function
 
@@ -397,10 +397,13 @@ Module MUpD
             Dim MyCommand As New MySqlCommand(StrExeCommand, CxEvnevia)
             Dim xreader As MySqlDataReader
             xreader = MyCommand.ExecuteReader()
-            While xreader.Read()
-                Resul = (xreader(0)).ToString
-            End While
-            xreader.Close()
+            Try
+                While xreader.Read()
+                    Resul = (xreader(0)).ToString
+                End While
+            Finally
+                xreader.Close()
+            End Try
             ExecuteConResul = True
 
         Catch xE As Exception
@@ -559,6 +562,7 @@ Module MUpD
                 .Visible = False : .DataSource = Nothing : .VirtualMode = True
                 .AutoSize = True
                 .DataSource = Populate("SELECT * FROM " + mTbl + " LIMIT " + CStr(MyLimit) + "")
+                If .DataSource Is Nothing Then : Exit Function : End If
                 .ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
                 .AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
                 .AllowUserToAddRows = False : .AllowUserToDeleteRows = False : .AllowUserToOrderColumns = True : .AllowUserToResizeColumns = True : .Visible = True
@@ -616,9 +620,10 @@ Module MUpD
 
     Friend Sub AddComboBoxColumns(ByVal mDG As DataGridView, ByVal strCol As String, ByVal mValor As String, ByVal mTx As String, ByVal mTbl As String, ByVal mOr As String)
         Dim MiEspacio As Integer = -1
-        For n As Integer = 0 To 9999
-            If TblCombo(n) = "" Then : MiEspacio = n : Exit For : End If
+        For n As Integer = 0 To UBound(ColCBNum)
+            If TblCombo(n) = "" Or ColCBNum(n) = strCol Then : MiEspacio = n : Exit For : End If
         Next
+        If MiEspacio = -1 Then : Exit Sub : End If
         ColCBNum(MiEspacio) = strCol
         Dim column As DataGridViewComboBoxColumn = CreateComboBoxColumn(mDG, strCol)
         With column
