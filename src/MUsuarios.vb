@@ -105,7 +105,7 @@ Salida:
     Friend Function EsComunidad(xDNI As String) As Boolean
         EsComunidad = False
         Try
-            MiBox = SelectValorMy("yaexiste", "SELECT IdUser FROM evnevia.usuarios WHERE DNI = '" & SqlTx(DNI) & "'")
+            MiBox = SelectValorMy("yaexiste", "SELECT IdUser FROM evnevia.usuarios WHERE DNI = '" & SqlTx(xDNI) & "'")
             If MiBox <> "Nulo" Then Menbox("El documento indicado ya está registrado como usuario. Ingrese con usuario y contraseña.") : MiBox = "Intenta Doble User" : Return False
             MiBox = SelectValorMy("xes", "SELECT Perfil FROM evnevia.directivosyotros WHERE DNI = '" & SqlTx(xDNI) & "'")
             If MiBox <> "Nulo" Then Perfil = MiBox : Return True
@@ -162,7 +162,12 @@ Salida:
             Dim xPos, l, N, M, Mn As Integer, K0 As String : l = 0 : N = 0 : M = 0 : Mn = 0
             If Len(xCla) < 8 Then Menbox("La clave debe tener al menos 8 caracteres") : Exit Function
             For xPos = 1 To Len(xCla)
-                K0 = Mid(xCla, xPos, 1) : If IsNumeric(K0) Then l = l + 1 Else N = N + 1 : If K0 = UCase(K0) Then M = M + 1 Else Mn = Mn + 1
+                K0 = Mid(xCla, xPos, 1)
+                If IsNumeric(K0) Then
+                    l = l + 1
+                ElseIf Char.IsLetter(K0, 0) Then
+                    N = N + 1 : If K0 = UCase(K0) Then M = M + 1 Else Mn = Mn + 1
+                End If
             Next
             If l < 2 Then Menbox("La clave debe tener al menos 2 caracteres numéricos") : Exit Function
             If N < 2 Then Menbox("Al menos 2 caracteres deben ser letras") : Exit Function
