@@ -140,13 +140,14 @@ Partial Public Class FArmadoDeCursos
         Try
             If Not DGDiviA.Visible Then Exit Sub
             ' With B hidden there is only one division, so A is used without asking. The answer is
-            ' kept in VieneDe, which the "Libre" action also reads.
+            ' kept in a local variable, so VieneDe, which the toolbar actions read, stays as it was.
+            Dim xDivision As String
             If Not DGDiviB.Visible Then
-                MGral.VieneDe = "A"
+                xDivision = "A"
             Else
-                MGral.VieneDe = InputBox("Indique A - B o bien C para generar el listado correspondiente", "¿Qué División?")
+                xDivision = InputBox("Indique A - B o bien C para generar el listado correspondiente", "¿Qué División?")
             End If
-            PicAExcel(MGral.VieneDe)
+            PicAExcel(xDivision)
         Catch ex As Exception
             MGral.Menbox(ex.Message)
         End Try
@@ -259,8 +260,8 @@ Partial Public Class FArmadoDeCursos
 
     Private Sub ToolALibre_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolALibre.Click
         Try
-            ' VieneDe is shared with the listing button, which also sets it. Any value other than
-            ' A, B or C skips the confirmation, and the update still runs.
+            ' VieneDe is set by the right-click on a division grid. Any value other than A, B or C
+            ' skips the confirmation, and the update still runs.
             Select Case MGral.VieneDe
                 Case "A"
                     If MsgBox("Se modificará la CONDICIÓN a LIBRE de " & DGDiviA.Rows(MGral.IRowSelec).Cells("ApyNom").Value & ". ¿Desea Continuar?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, "Consulta") = MsgBoxResult.Yes Then

@@ -225,10 +225,10 @@ Partial Public Class FArmadoDeCursos
                 Exit Sub
             End If
 
-            VieneDe = InputBox("Indique A - B o bien C para generar el listado correspondiente", "¿Qué División?")
+            Dim xDivision As String = InputBox("Indique A - B o bien C para generar el listado correspondiente", "¿Qué División?")
 
             ' Any answer other than A, B or C, including cancel, produces nothing.
-            Select Case UCase(VieneDe)
+            Select Case UCase(xDivision)
                 Case "A"
                     Call PlanillaParciales(DGDiviA, DGHorA)
                 Case "B"
