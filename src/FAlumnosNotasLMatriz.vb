@@ -343,6 +343,7 @@ Partial Public Class FAlumnosNotasLMatriz
                         ' 8 yellow; 5 and 6 teal; 7 blue. Any other code keeps the grid's default
                         ' colours.
                         For r = 0 To .Rows.Count - 1
+                            If IsDBNull(.Rows(r).Cells("Cod").Value) Then Continue For
                             MEvnevia.MiCod = CInt(.Rows(r).Cells("Cod").Value)
                             MEvnevia.MiCodTx = CStr(.Rows(r).Cells("Situacion").Value)
                             xC = .Rows(r).Cells("Habilitacion")
