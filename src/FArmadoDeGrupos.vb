@@ -55,9 +55,10 @@ Public Class FArmadoDeGrupos
             With CBMaterias
                 NoJodas = True
                 .DataSource = Nothing
-                ' This exit skips the reset of NoJodas at the end, so the flag stays True until
-                ' the caller clears it, as Load does.
-                If IdC = 0 Then Exit Sub
+                If IdC = 0 Then
+                    NoJodas = False
+                    Exit Sub
+                End If
                 Dim DtDuoXL As DataTable = Populate("SELECT IdM, Nombre FROM evnevia.materias WHERE IdC = " & IdC & " AND MateXGrupos=1 ORDER BY Ordenador")
                 If DtDuoXL.Rows.Count > 0 Then
                     .DataSource = DtDuoXL

@@ -54,6 +54,7 @@ Public Class FHorarioMateXGrupos
                 NoJodas = True
                 .DataSource = Nothing
                 If MEvnevia.IdC = 0 Then
+                    NoJodas = False
                     Exit Sub
                 End If
                 Dim DT As DataTable = Populate("SELECT IdM, Nombre FROM evnevia.materias WHERE IdC = " & MEvnevia.IdC & " AND MateXGrupos=1 ORDER BY Ordenador")

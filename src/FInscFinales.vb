@@ -74,6 +74,7 @@ Partial Public Class FInscFinales
                 MGral.NoJodas = True
                 .DataSource = Nothing
                 If IdC = 0 Then
+                    MGral.NoJodas = False
                     Exit Sub
                 End If
                 Dim dt As DataTable = Populate("SELECT IdM, Nombre FROM evnevia.materias " &
