@@ -9,11 +9,12 @@ Partial Public Class FInscFinales
     ''' row 6, prints once and closes without saving.
     ''' </summary>
     Private Sub ImprimeInscruipcionManual(ByVal xDiv As String, ByVal XProf As String, ByVal xDG As DataGridView)
+        Dim appExcel As Excel.Application = Nothing
         Try
 
             MEvnevia.Profesor = ""
 
-            Dim appExcel As Excel.Application = CreateObject("Excel.Application")
+            appExcel = CreateObject("Excel.Application")
             With appExcel.Application
                 .Workbooks.Open(MConexiones.MiUbi & "InscribeMesas.xlt")
                 .Range("B1:B1").Value = "Carrera: " & CBCarreras.Text & ""
@@ -64,11 +65,15 @@ Partial Public Class FInscFinales
                 ' template.
                 .ActiveWorkbook.Close(0)
             End With
-
+            appExcel.Quit()
             appExcel = Nothing
 
         Catch ex As Exception
             MGral.Menbox(ex.Message)
+            If appExcel IsNot Nothing Then
+                appExcel.DisplayAlerts = False
+                appExcel.Quit()
+            End If
         End Try
     End Sub
 
