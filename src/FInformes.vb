@@ -381,8 +381,9 @@ Public Class FInformes
             End With
             Me.Cursor = System.Windows.Forms.Cursors.Default
         Catch ex As Exception
-            ' Errors here go into MConexiones.Resul instead of a message box.
             MConexiones.Resul = ex.Message
+            MGral.Menbox(ex.Message)
+            Me.Cursor = System.Windows.Forms.Cursors.Default
         End Try
     End Sub
 
