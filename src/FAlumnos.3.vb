@@ -440,6 +440,10 @@ Partial Public Class FAlumnos
         Catch ex As Exception
             ' NoJodas is reset so that a failure part-way through does not leave every HabilitaM
             ' caller disabled.
+            MGral.NoJodas = True
+            LimpiaCombo(CBModifCarrera)
+            CBModifCarrera.SelectedText = ""
+            Me.Cursor = Cursors.Default
             MGral.NoJodas = False
             MGral.Menbox(ex.Message)
         End Try

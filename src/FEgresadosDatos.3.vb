@@ -347,6 +347,10 @@ Partial Public Class FEgresadosDatos
         Catch ex As Exception
             ' The flag is cleared here too, so a failure during the reset cannot leave the career
             ' handler ignoring every later change.
+            MGral.NoJodas = True
+            CBModifCarrera.Text = ""
+            CBModifCarrera.SelectedText = ""
+            Me.Cursor = Cursors.Default
             MGral.NoJodas = False
             MGral.Menbox(ex.Message)
         End Try

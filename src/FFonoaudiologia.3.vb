@@ -464,6 +464,9 @@ Partial Public Class FFonoaudiologia
             MGral.NoJodas = False
         Catch ex As Exception
             ' Keeps a failure midway from leaving NoJodas set, which would block every later save.
+            MGral.NoJodas = True
+            LimpiaCombo(CBModifCarrera)
+            CBModifCarrera.SelectedText = ""
             MGral.NoJodas = False
             Cursor = Cursors.Default
             MGral.Menbox(ex.Message)
