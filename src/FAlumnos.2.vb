@@ -33,7 +33,7 @@ Partial Public Class FAlumnos
                     Where = "WHERE ApyNom LIKE '%" & MySqlHelper.EscapeString(TxFilApYNom.Text) & "%'"
                 End If
 
-                If CBCarreras.Text <> "" Then
+                If CBCarreras.Text <> "" AndAlso CBCarreras.SelectedValue IsNot Nothing Then
                     If Where = "" Then
                         Where = "WHERE IdC = " & CBCarreras.SelectedValue & ""
                     Else
@@ -61,8 +61,8 @@ Partial Public Class FAlumnos
                 ' IdAlum, LegajoCarrera and LegajoNro must stay in this SELECT because
                 ' TomaDatosAlumnos reads them by name from the selected row.
                 .DataSource = Populate("SELECT alumnos.IdAlum, alumnos.DNI, alumnos.ApyNom, alumnos.LegajoCarrera, alumnos.Cohorte, alumnos.LegajoNro FROM evnevia.alumnos " & Where & " ORDER BY alumnos.ApYNom")
-                ' On an empty result the grid stays hidden, and the title label keeps its previous
-                ' count.
+                ' On an empty result the grid stays hidden, and the title label goes back to its
+                ' designer caption.
                 If .Rows.Count > 0 Then
                     .Columns("IdAlum").Visible = False
                     .Columns("LegajoNro").Visible = False
@@ -83,6 +83,8 @@ Partial Public Class FAlumnos
                     LBListadoTitulo.Text = "Alumnos esta selección: " & .Rows.Count & ""
                     IRowSelec = -1
                     .Visible = True
+                Else
+                    LBListadoTitulo.Text = "Listado de Alumnos"
                 End If
             End With
 
@@ -330,8 +332,8 @@ Partial Public Class FAlumnos
                 ' Only the id is taken from the grid; the full record is then read again from the
                 ' database by IdAlum.
                 IdAlum = .Rows(CInt(IRowSelec)).Cells("IdAlum").Value
-                LegajoCarrera = .Rows(CInt(IRowSelec)).Cells("LegajoCarrera").Value
-                LegajoNro = .Rows(CInt(IRowSelec)).Cells("LegajoNro").Value
+                If IsDBNull(.Rows(CInt(IRowSelec)).Cells("LegajoCarrera").Value) = False Then LegajoCarrera = .Rows(CInt(IRowSelec)).Cells("LegajoCarrera").Value
+                If IsDBNull(.Rows(CInt(IRowSelec)).Cells("LegajoNro").Value) = False Then LegajoNro = .Rows(CInt(IRowSelec)).Cells("LegajoNro").Value
             End With
 
 

@@ -180,8 +180,8 @@ Partial Public Class FEgresadosDatos
             LimpiaDatos()
             With DGEgresados
                 IdEgresado = CLng(.Rows(CInt(IRowSelec)).Cells("IdEgresado").Value)
-                LegajoCarrera = CStr(.Rows(CInt(IRowSelec)).Cells("LegajoCarrera").Value)
-                LegajoNro = CLng(.Rows(CInt(IRowSelec)).Cells("LegajoNro").Value)
+                If IsDBNull(.Rows(CInt(IRowSelec)).Cells("LegajoCarrera").Value) = False Then LegajoCarrera = CStr(.Rows(CInt(IRowSelec)).Cells("LegajoCarrera").Value)
+                If IsDBNull(.Rows(CInt(IRowSelec)).Cells("LegajoNro").Value) = False Then LegajoNro = CLng(.Rows(CInt(IRowSelec)).Cells("LegajoNro").Value)
             End With
 
             ' IdEgresado is a Long taken from the grid, so the WHERE clause compares against a

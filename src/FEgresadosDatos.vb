@@ -177,7 +177,7 @@ Partial Public Class FEgresadosDatos
                     SQLCont = "WHERE DNI = '" & MySqlHelper.EscapeString(TxFilDocumento.Text) & "'"
                 Else
                     If TxFilApYNom.Text <> "" Then SQLCont = "WHERE ApyNom LIKE '%" & MySqlHelper.EscapeString(TxFilApYNom.Text) & "%'"
-                    If CBCarreras.Text <> "" Then
+                    If CBCarreras.Text <> "" AndAlso CBCarreras.SelectedValue IsNot Nothing Then
                         If SQLCont = "" Then SQLCont = "WHERE IdC = " & CBCarreras.SelectedValue & "" Else SQLCont = "" & SQLCont & " AND IdC = " & CBCarreras.SelectedValue & ""
                     End If
                     If CBCohortes.Text <> "" Then

@@ -28,7 +28,7 @@ Partial Public Class FFonoaudiologia
                     If TxFilApYNom.Text <> "" Then
                         Donde = "WHERE ApyNom LIKE '%" & MySqlHelper.EscapeString(TxFilApYNom.Text) & "%'"
                     End If
-                    If CBCarreras.Text <> "" Then
+                    If CBCarreras.Text <> "" AndAlso CBCarreras.SelectedValue IsNot Nothing Then
                         If Donde = "" Then
                             Donde = "WHERE IdC = " & CBCarreras.SelectedValue & ""
                         Else
@@ -47,8 +47,8 @@ Partial Public Class FFonoaudiologia
                 End If
             End If
             With DGAlumnos
-                ' The grid stays hidden when the query returns no rows, and the count label keeps
-                ' its previous text.
+                ' The grid stays hidden when the query returns no rows, and the count label goes
+                ' back to its designer caption.
                 .Visible = False
                 ' Clearing the source first drops the columns generated for the previous result,
                 ' so the column setup below runs on fresh columns.
@@ -74,6 +74,8 @@ Partial Public Class FFonoaudiologia
                     ' No row counts as chosen until the user clicks or moves with the arrow keys.
                     IRowSelec = -1
                     .Visible = True
+                Else
+                    LBListadoTitulo.Text = "Listado de Alumnos"
                 End If
             End With
             NoJodas = False

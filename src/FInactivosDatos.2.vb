@@ -120,8 +120,8 @@ Partial Public Class FInactivosDatos
                 ' The grid must have columns named IdAlum, LegajoCarrera and LegajoNro, or these
                 ' lookups throw.
                 IdAlum = .Rows(IRowSelec).Cells("IdAlum").Value
-                LegajoCarrera = .Rows(IRowSelec).Cells("LegajoCarrera").Value
-                LegajoNro = .Rows(IRowSelec).Cells("LegajoNro").Value
+                If IsDBNull(.Rows(IRowSelec).Cells("LegajoCarrera").Value) = False Then LegajoCarrera = .Rows(IRowSelec).Cells("LegajoCarrera").Value
+                If IsDBNull(.Rows(IRowSelec).Cells("LegajoNro").Value) = False Then LegajoNro = .Rows(IRowSelec).Cells("LegajoNro").Value
             End With
 
             ' Toma Datos De la DB
