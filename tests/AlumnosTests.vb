@@ -204,6 +204,10 @@ Public Class AlumnosTests
             Assert.Contains("Año fuera de rango (1994-" & Anio & ").", Ventanas.Todo)
             Assert.Contains("Año fuera de rango (" & (Anio - 15) & "-" & (Anio - 70) & ").", Ventanas.Todo)
             Assert.Contains("Ya está registrado el Nro. de Documento 30111111", Ventanas.Todo)
+            ' Text left in an empty number field gives it back its value, with one message.
+            Ventanas.Textos.Clear()
+            Escribe(F.TxHijos, "dos")
+            Assert.Equal(("", "Se esperaba un número"), (F.TxHijos.Text, Ventanas.Todo))
             F.Close()
         End Using
         Bd.Ejecuta("DELETE FROM evnevia.profesores WHERE DNI = '20300500'")
@@ -294,6 +298,11 @@ Public Class AlumnosTests
                                                          Agrega(A, 1, "35000001", "otro", "nombre")
                                                          Agrega(A, 2, "35000001", "", "")
                                                          Queda = A.CBCarreras.SelectedIndex & A.CBCarreras.Text
+                                                         ' A DNI changed after its check, without Enter, is not taken.
+                                                         A.CBCarreras.SelectedValue = 1
+                                                         A.TxDNI.Text = "35000003" : Enter(A.TxDNI)
+                                                         A.TxDNI.Text = "35000001" : A.TxApellido.Text = "otra" : A.TxNombres.Text = "vez"
+                                                         A.BtnIntegrar.PerformClick()
                                                          A.BtnCerrar.PerformClick()
                                                      End Sub)
                                       End Sub)
@@ -301,6 +310,7 @@ Public Class AlumnosTests
             F.BtnAgregarAlumno.PerformClick()
             Assert.Equal(3, F.DGAlumnos.Rows.Count)
             Assert.Contains("No se admiten duplicados", Ventanas.Todo)
+            Assert.Contains("Presione Enter en el campo DNI", Ventanas.Todo)
             ' Issue 17: after an add to a career other than the first, no career is left picked.
             Assert.Equal("-1", Queda)
         End Using
@@ -410,17 +420,24 @@ Public Class AlumnosTests
         Using Ventanas As New Modales()
             Dim F = Menu(Of FAlumnosReinscripAnual)("Reinscripción anual")
             F.CBCarreras.SelectedValue = 1
-            F.CBAlumnos.SelectedIndex = 0
-            Application.DoEvents()
-            Assert.Equal("B", F.LBDivEnLegajo.Text)
-            F.TxFilDNI.Text = "30111111" : Enter(F.TxFilDNI)
-            Assert.Equal(("PEREZ, Ana", "A"), (F.TxAlumnoActivo.Text, F.LBDivEnLegajo.Text))
             Dim G = F.DGMaterias
             Dim Tilda = Sub(fila As Integer, columna As String)
                             G.CurrentCell = G.Rows(fila).Cells(columna)
                             G.CurrentCell.Value = True
                             Evento(G, "OnCellEndEdit", New DataGridViewCellEventArgs(G.CurrentCell.ColumnIndex, fila))
                         End Sub
+            ' A subject ticked for one student is not kept for the next one, picked by name or by DNI.
+            F.CBAlumnos.SelectedIndex = 1
+            Application.DoEvents()
+            Tilda(0, "IncripReg")
+            F.CBAlumnos.SelectedIndex = 0
+            Application.DoEvents()
+            Assert.Equal(0, F.DGAInscribir.Rows.Count)
+            Assert.Equal("B", F.LBDivEnLegajo.Text)
+            Tilda(0, "IncripReg")
+            F.TxFilDNI.Text = "30111111" : Enter(F.TxFilDNI)
+            Assert.Equal(0, F.DGAInscribir.Rows.Count)
+            Assert.Equal(("PEREZ, Ana", "A"), (F.TxAlumnoActivo.Text, F.LBDivEnLegajo.Text))
             Tilda(0, "IncripReg") : Tilda(1, "IncripLib") : Tilda(2, "IncripReg") : Tilda(1, "IncripReg")
             Assert.Equal({"Regular", "Libre"}, Celdas(F.DGAInscribir, "cCondicion"))
             F.BtnGuardarInscripcion.PerformClick()

@@ -40,7 +40,7 @@ Public Class CursosTests
         Sesion.Entra("DIR", "25000001")
         Dim f = Abre(Of FArmadoDeCursos)()
         Dim Antes = Salidas()
-        Using R As New Modales(respuestas:={"S", "S", "S", "A", "A", "A"})
+        Using R As New Modales(respuestas:={"S", "S", "S", "A", "A", "A", "S"})
             f.CBCarreras.SelectedValue = 3
             f.CBMaterias.SelectedValue = 301
             Assert.Equal("3", f.TxDivisiones.Text)
@@ -66,10 +66,14 @@ Public Class CursosTests
             Assert.Equal("B|B||Regular", Alumno(10300002))
             Assert.Equal("C|C|2|Libre", Alumno(10300003))
 
+            ' The division asked for by each print does not change the student a later action names.
+            ClicDerecho(f, f.DGDiviC, "DÍAZ, Diego")
             f.BtnImprimirListado.PerformClick()
             f.BtnPlanillaAsistencia.PerformClick()
             f.BtnPlanillaParciales.PerformClick()
             Assert.True(R.Textos.Count = 3, R.Todo)
+            f.ToolARegular.PerformClick()
+            Assert.Contains("REGULAR de DÍAZ, Diego", R.Textos.Last())
         End Using
 
         ' The listing: the timetable's visible columns from A2, list A's two rows below it.

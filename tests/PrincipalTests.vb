@@ -27,9 +27,13 @@ Public Class PrincipalTests
                      Sesion.Opciones().Select(Function(i) CStr(i.Tag)).ToArray())
         Principal.Dispose()
 
-        Sesion.Entra("DIR", "25333444")
+        ' The start records this year's load of each career, whatever the quotes in the names.
+        Bd.Ejecuta("DELETE FROM evnevia.secuenciacarga WHERE IdC = 8")
+        Bd.Ejecuta("INSERT INTO evnevia.carreras (IdC, DenomInter, Vigente, DatosBasicos, EstructuraCurricular) VALUES (8, 'Prof. d''Inglés', 1, 1, 1)")
+        Sesion.Entra("DIR", "25333444", "D'ANGELO, Ana")
         Assert.Equal("DIR", Perfil)
         Assert.True(PerfilNro >= 40)
+        Assert.Equal("Prof. d'Inglés|D'ANGELO, Ana", Bd.Valor("SELECT CONCAT(Carrera, '|', Usuario) FROM evnevia.secuenciacarga WHERE IdC = 8 AND Anio = @p0", Year(Today)))
         Principal.Dispose()
     End Sub
 
