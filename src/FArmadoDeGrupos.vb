@@ -118,6 +118,7 @@ Public Class FArmadoDeGrupos
                 Cursor = Cursors.Default
             End With
         Catch ex As Exception
+            Cursor = Cursors.Default
             Menbox(ex.Message)
         End Try
     End Sub
