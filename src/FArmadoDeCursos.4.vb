@@ -8,8 +8,8 @@ Partial Public Class FArmadoDeCursos
     ''' dates from the weekday, then one row per student.
     ''' </summary>
     Private Sub LibroAula(xDG As DataGridView, xDGHor As DataGridView)
+        Dim MiXls As Excel.Application = Nothing
         Try
-            Dim MiXls As Excel.Application
             Dim Col33 As Integer
             Dim F33 As Integer
             Dim MaxI As Long, I As Long
@@ -160,6 +160,11 @@ Partial Public Class FArmadoDeCursos
             xxls = Nothing
             MiXls = Nothing
         Catch ex As Exception
+            If MiXls IsNot Nothing Then
+                MiXls.DisplayAlerts = False
+                MiXls.Quit()
+                MiXls = Nothing
+            End If
             MGral.Menbox(ex.Message)
         End Try
     End Sub
