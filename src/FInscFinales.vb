@@ -74,6 +74,7 @@ Partial Public Class FInscFinales
                 MGral.NoJodas = True
                 .DataSource = Nothing
                 If IdC = 0 Then
+                    MGral.NoJodas = False
                     Exit Sub
                 End If
                 Dim dt As DataTable = Populate("SELECT IdM, Nombre FROM evnevia.materias " &
@@ -106,6 +107,7 @@ Partial Public Class FInscFinales
                 ' Printing stays off until a subject is picked for the new programme; the subject
                 ' handler turns it back on.
                 BtnImprimirActaVolante.Enabled = False
+                IdM = 0
                 ArmaMaterias()
             End With
         Catch ex As Exception
