@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Reflection
 Imports ClosedXML.Excel
 
-' Issue 9: the students' forms, opened from the menu after the program's start, on the real database.
+' The students' forms, opened from the menu after the program's start, on the real database.
 Public Class AlumnosTests
     Implements IDisposable
 
@@ -114,7 +114,7 @@ Public Class AlumnosTests
             Assert.Equal(2, F.DGAlumnos.Rows.Count)
             F.CBCarreras.SelectedValue = 1
             Assert.Equal({"PEREZ, Ana"}, Celdas(F.DGAlumnos, "ApyNom"))
-            ' Issue 17: a career other than the first, cleared and picked again.
+            ' A career other than the first, cleared and picked again.
             For Each Vez In {1, 2}
                 F.BtnQuitarFiltros.PerformClick()
                 Assert.Equal((3, -1), (F.DGAlumnos.Rows.Count, F.CBCarreras.SelectedIndex))
@@ -140,7 +140,7 @@ Public Class AlumnosTests
         End Using
     End Sub
 
-    ' Issue 5: a jpg chosen for a student goes up to the FTP server and comes back down when the file is shown.
+    ' A jpg chosen for a student goes up to the FTP server and comes back down when the file is shown.
     <Fact>
     Public Sub FAlumnos_FotoSubeYBajaPorFtp()
         Carrera(1, "ENF")
@@ -161,7 +161,7 @@ Public Class AlumnosTests
             Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
             Assert.Equal(File.ReadAllBytes(Jpg), File.ReadAllBytes(F.PicFoto.ImageLocation))
             Assert.EndsWith("ENF00007.png", F.PicFoto.ImageLocation)
-            ' Issue 17: "Guardar Foto" for another student with no photo chosen saves nothing.
+            ' "Guardar Foto" for another student with no photo chosen saves nothing.
             F.DGAlumnos.CurrentCell = F.DGAlumnos.Rows(1).Cells("ApyNom")
             Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 1))
             F.BtnGuardaFoto.PerformClick()
@@ -311,7 +311,7 @@ Public Class AlumnosTests
             Assert.Equal(3, F.DGAlumnos.Rows.Count)
             Assert.Contains("No se admiten duplicados", Ventanas.Todo)
             Assert.Contains("Presione Enter en el campo DNI", Ventanas.Todo)
-            ' Issue 17: after an add to a career other than the first, no career is left picked.
+            ' After an add to a career other than the first, no career is left picked.
             Assert.Equal("-1", Queda)
         End Using
         Dim Filas = Bd.Filas("SELECT CONCAT_WS(' ', DNI, IdC, LegajoNro, IdLegajo, LegajoCarrera, ApyNom) FROM evnevia.alumnos ORDER BY IdC, LegajoNro").Rows.Cast(Of DataRow).Select(Function(r) r(0)).ToList()
@@ -321,7 +321,7 @@ Public Class AlumnosTests
         Assert.Equal("13-11", Bd.Valor("SELECT GROUP_CONCAT(CONCAT(IdM, '-', IdMReq)) FROM evnevia.correleg WHERE LegajoNro = 10100001"))
     End Sub
 
-    ' Issues 6 and 7: the applicants' spreadsheet (A-C from row 2 until a blank cell, D the division when the
+    ' The applicants' spreadsheet (A-C from row 2 until a blank cell, D the division when the
     ' career has more than one, else carried on by xDivLegajo) goes into ingresantes, and the report into FMensaje.
     <Fact>
     Public Sub NuevaCohorte_ImportaLaPlanillaConInforme()
@@ -408,7 +408,7 @@ Public Class AlumnosTests
 
     ' Annual re-enrolment: subjects ticked Regular or Libre (a subject not enabled, or both ticks on one row,
     ' refused) are saved in reinscripcionanual and mark notas.AnioCursada with the school year. The student is found
-    ' by DNI after another was picked by name, and shows its own División en Legajo (issue 17).
+    ' by DNI after another was picked by name, and shows its own División en Legajo.
     <Fact>
     Public Sub ReinscripAnual_GuardaRegularYLibre()
         Carrera(1, "ENF")
@@ -477,7 +477,7 @@ Public Class AlumnosTests
             F.PicFoto.ImageLocation = Nothing
             Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 0))
             Assert.Equal(File.ReadAllBytes(Jpg), File.ReadAllBytes(F.PicFoto.ImageLocation))
-            ' Issue 17: all the students again, the other one with no origin; "Guardar Foto" with no photo chosen saves nothing.
+            ' All the students again, the other one with no origin; "Guardar Foto" with no photo chosen saves nothing.
             F.BtnQuitarFiltros.PerformClick()
             F.DGAlumnos.CurrentCell = F.DGAlumnos.Rows(1).Cells("ApyNom")
             Evento(F.DGAlumnos, "OnCellContentClick", New DataGridViewCellEventArgs(2, 1))

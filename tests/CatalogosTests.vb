@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-' Issue 12: careers, subjects, teachers, staff roles, this year's divisions and the reports, each through its form
+' Careers, subjects, teachers, staff roles, this year's divisions and the reports, each through its form
 ' as the menu opens it, after the program's start and a staff login, on the real database.
 Public Class CatalogosTests
     Private Shared ReadOnly Anio As Integer = Year(Today)
@@ -161,7 +161,7 @@ Public Class CatalogosTests
         F.Close()
     End Sub
 
-    ' Issues 5 and 7: "Ver secuencia" downloads SecuConfi.rtf from the file server into MiUbi and shows its text.
+    ' "Ver secuencia" downloads SecuConfi.rtf from the file server into MiUbi and shows its text.
     <Fact>
     Public Sub Carreras_VerSecuenciaDescargaYMuestraElRtf()
         Sesion.Entra("SEC", "30111222")
@@ -249,7 +249,7 @@ Public Class CatalogosTests
         F.Close()
     End Sub
 
-    ' Issue 6 too: the grid's export leaves a workbook holding the teachers in salidas/. Issue 17: the career filter
+    ' The grid's export leaves a workbook holding the teachers in salidas/. The career filter
     ' starts with nothing picked.
     <Fact>
     Public Sub Profesores_AltaEdicionExportacionYBaja()

@@ -115,7 +115,7 @@ Public Class EgresadosTests
             CType(Ctl(F, "CBCarreras"), ComboBox).SelectedValue = 7
             CType(Ctl(F, "CBCohortes"), ComboBox).SelectedValue = 2020
             Assert.Equal("PEREZ, Luis", Nombres(F, "DGEgresados"))
-            ' Issue 17: cleared, the cohort picked before can be picked again.
+            ' Cleared, the cohort picked before can be picked again.
             CType(Ctl(F, "BtnQuitarFiltros"), Button).PerformClick()
             Assert.Equal("GOMEZ, Ana;PEREZ, Luis", Nombres(F, "DGEgresados"))
             CType(Ctl(F, "CBCohortes"), ComboBox).SelectedValue = 2020
@@ -153,7 +153,7 @@ Public Class EgresadosTests
             Assert.StartsWith("TEC", CStr(Fila("LegajoCarrera")))
             Assert.Equal("", Ventanas.Todo)
 
-            ' Issue 17: another graduate, with no origin, no photo chosen and a subject not passed (egresados_notas).
+            ' Another graduate, with no origin, no photo chosen and a subject not passed (egresados_notas).
             CType(Ctl(F, "BtnQuitarFiltros"), Button).PerformClick()
             Elige(F, "DGEgresados", 0)
             Assert.Equal(("GOMEZ, Ana", "Origen de la Carga:"), (Ctl(F, "TxApellidoyNombres").Text, Ctl(F, "LBOrigen").Text))
@@ -216,7 +216,7 @@ Public Class EgresadosTests
             CType(Ctl(F, "CBCarreras"), ComboBox).SelectedValue = 7
             CType(Ctl(F, "CBCohortes"), ComboBox).SelectedValue = 2021
             Assert.Equal("RUIZ, Eva", Nombres(F, "DGAlumnos"))
-            ' Issue 17: cleared, the cohort picked before can be picked again.
+            ' Cleared, the cohort picked before can be picked again.
             CType(Ctl(F, "BtnQuitarFiltros"), Button).PerformClick()
             CType(Ctl(F, "CBCohortes"), ComboBox).SelectedValue = 2021
             Assert.Equal("RUIZ, Eva", Nombres(F, "DGAlumnos"))
@@ -240,7 +240,7 @@ Public Class EgresadosTests
             Assert.EndsWith("EG00003.png", Foto)
             Assert.True(File.Exists(Foto.Replace("\", "/")))
             Assert.Contains("Sistema anterior", Ctl(F, "LBOrigen").Text)
-            ' Issue 17: the other student, with no origin and no photo chosen: "Guardar Foto" saves nothing.
+            ' The other student, with no origin and no photo chosen: "Guardar Foto" saves nothing.
             Elige(F, "DGAlumnos", 0)
             Assert.Equal("Origen de la Carga:", Ctl(F, "LBOrigen").Text)
             CType(Ctl(F, "BtnGuardaFoto"), Button).PerformClick()
