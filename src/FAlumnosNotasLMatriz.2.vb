@@ -29,7 +29,7 @@ Partial Public Class FAlumnosNotasLMatriz
                 TxMateriaActiva.Text = .Rows(xRow).Cells("Nombre").Value
                 IdCursante = CType(.Rows(xRow).Cells("IdCursante").Value, Long)
                 IdM = CType(.Rows(xRow).Cells("IdM").Value, Long)
-                AnioAca = CType(.Rows(CType(xRow, Integer)).Cells("AnioAca").Value, Long)
+                AnioAca = CType(.Rows(xRow).Cells("AnioAca").Value, Long)
                 QMR = CType(.Rows(xRow).Cells("QMReq").Value, Long)
                 QMRap = CType(.Rows(xRow).Cells("QMReqAprob").Value, Long)
                 QMRCURap = CType(.Rows(xRow).Cells("QMReqCAprob").Value, Long)

@@ -27,9 +27,9 @@ Partial Public Class FArmadoDeCursos
             With TableLayoutPanel1
                 ' At start only the first column shows, at full width, until a division count is
                 ' known.
-                DirectCast(.ColumnStyles(0), System.Windows.Forms.ColumnStyle).Width = 100.0!
-                DirectCast(.ColumnStyles(1), System.Windows.Forms.ColumnStyle).Width = 0.0!
-                DirectCast(.ColumnStyles(2), System.Windows.Forms.ColumnStyle).Width = 0.0!
+                .ColumnStyles(0).Width = 100.0!
+                .ColumnStyles(1).Width = 0.0!
+                .ColumnStyles(2).Width = 0.0!
             End With
 
             NoJodas = False
@@ -170,19 +170,19 @@ Partial Public Class FArmadoDeCursos
                 ' count other than 1, 2 or 3 leaves the previous widths in place.
                 Select Case CInt(TxDivisiones.Text)
                     Case 1
-                        DirectCast(.ColumnStyles(0), System.Windows.Forms.ColumnStyle).Width = 100.0!
-                        DirectCast(.ColumnStyles(1), System.Windows.Forms.ColumnStyle).Width = 0.0!
-                        DirectCast(.ColumnStyles(2), System.Windows.Forms.ColumnStyle).Width = 0.0!
+                        .ColumnStyles(0).Width = 100.0!
+                        .ColumnStyles(1).Width = 0.0!
+                        .ColumnStyles(2).Width = 0.0!
 
                     Case 2
-                        DirectCast(.ColumnStyles(0), System.Windows.Forms.ColumnStyle).Width = 50.0!
-                        DirectCast(.ColumnStyles(1), System.Windows.Forms.ColumnStyle).Width = 50.0!
-                        DirectCast(.ColumnStyles(2), System.Windows.Forms.ColumnStyle).Width = 0.0!
+                        .ColumnStyles(0).Width = 50.0!
+                        .ColumnStyles(1).Width = 50.0!
+                        .ColumnStyles(2).Width = 0.0!
 
                     Case 3
-                        DirectCast(.ColumnStyles(0), System.Windows.Forms.ColumnStyle).Width = 34.0!
-                        DirectCast(.ColumnStyles(1), System.Windows.Forms.ColumnStyle).Width = 33.0!
-                        DirectCast(.ColumnStyles(2), System.Windows.Forms.ColumnStyle).Width = 33.0!
+                        .ColumnStyles(0).Width = 34.0!
+                        .ColumnStyles(1).Width = 33.0!
+                        .ColumnStyles(2).Width = 33.0!
                 End Select
             End With
 

@@ -20,7 +20,7 @@ Public Class FInformes
             ' binding cannot set IdC to the first career. The catch also resets the flag so the
             ' combo is not left muted.
             MGral.NoJodas = True
-            MEvnevia.IdC = CType(0, Int64)
+            MEvnevia.IdC = 0
             ArmaFilCarreras()
             LimpiaGrids()
             MGral.NoJodas = False

@@ -583,7 +583,7 @@ Module MUpD
             GDataAdapter = New MySqlDataAdapter(StringSelect, CxEvnevia)
             GDataAdapter.Fill(GDataSet, xTbl)
             If GDataSet.Tables(xTbl).Rows.Count < 1 Then : Exit Function : End If
-            Dim UnRow As DataRow = CType(GDataSet.Tables(xTbl).Rows(0), DataRow)
+            Dim UnRow As DataRow = GDataSet.Tables(xTbl).Rows(0)
             SelectValorFecha = CType(UnRow.Item(0), MySqlDateTime)
         Catch xE As Exception
             SelectValorFecha = New MySqlDateTime
