@@ -36,7 +36,7 @@ Public Class FUsuariosRegistro
 
     Private Sub TxDNI_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxDNI.KeyDown
         Try
-            If e.KeyCode = 13 Then '(VK_RETURN = 13/&HD)   'equivale a poner (en la propiedad) Keypriview=true
+            If e.KeyCode = Keys.Return Then 'equivale a poner (en la propiedad) Keypriview=true
                 e.SuppressKeyPress = True '(sin este renglón el formulario emite el "pitidito" para el ENTER)
                 TxEmail.Focus() 'tiene que ir después del anterior.
             End If
@@ -47,7 +47,7 @@ Public Class FUsuariosRegistro
     End Sub
     Private Sub TxEmail_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxEmail.KeyDown
         Try
-            If e.KeyCode = 13 Then '(VK_RETURN = 13/&HD)   'equivale a poner (en la propiedad) Keypriview=true
+            If e.KeyCode = Keys.Return Then 'equivale a poner (en la propiedad) Keypriview=true
                 e.SuppressKeyPress = True '(sin este renglón el formulario emite el "pitidito" para el ENTER)
                 TxApellido.Focus() 'tiene que ir después del anterior.
             End If
@@ -58,7 +58,7 @@ Public Class FUsuariosRegistro
     End Sub
     Private Sub TxApellido_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxApellido.KeyDown
         Try
-            If e.KeyCode = 13 Then '(VK_RETURN = 13/&HD)   'equivale a poner (en la propiedad) Keypriview=true
+            If e.KeyCode = Keys.Return Then 'equivale a poner (en la propiedad) Keypriview=true
                 e.SuppressKeyPress = True '(sin este renglón el formulario emite el "pitidito" para el ENTER)
                 TxNombres.Focus() 'tiene que ir después del anterior.
             End If
@@ -69,7 +69,7 @@ Public Class FUsuariosRegistro
     End Sub
     Private Sub TxNombres_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxNombres.KeyDown
         Try
-            If e.KeyCode = 13 Then '(VK_RETURN = 13/&HD)   'equivale a poner (en la propiedad) Keypriview=true
+            If e.KeyCode = Keys.Return Then 'equivale a poner (en la propiedad) Keypriview=true
                 e.SuppressKeyPress = True '(sin este renglón el formulario emite el "pitidito" para el ENTER)
                 TxUsuario.Focus() 'tiene que ir después del anterior.
             End If
@@ -80,7 +80,7 @@ Public Class FUsuariosRegistro
     End Sub
     Private Sub TxUsuario_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxUsuario.KeyDown
         Try
-            If e.KeyCode = 13 Then '(VK_RETURN = 13/&HD)   'equivale a poner (en la propiedad) Keypriview=true
+            If e.KeyCode = Keys.Return Then 'equivale a poner (en la propiedad) Keypriview=true
                 e.SuppressKeyPress = True '(sin este renglón el formulario emite el "pitidito" para el ENTER)
                 TxContraseña.Focus() 'tiene que ir después del anterior.
             End If
@@ -90,7 +90,7 @@ Public Class FUsuariosRegistro
     End Sub
     Private Sub TxContraseña_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxContraseña.KeyDown
         Try
-            If e.KeyCode = 13 Then '(VK_RETURN = 13/&HD)   'equivale a poner (en la propiedad) Keypriview=true
+            If e.KeyCode = Keys.Return Then 'equivale a poner (en la propiedad) Keypriview=true
                 e.SuppressKeyPress = True '(sin este renglón el formulario emite el "pitidito" para el ENTER)
                 BtnFinalizar.Focus() 'tiene que ir después del anterior.
             End If
