@@ -766,10 +766,10 @@ Public Class FEgresadosNotas
     Private Sub ConsMatApro()
         Dim MiEx As Excel.Application = Nothing
         Try
-            Dim Escasos As Long
-            ' Escasos counts this student's records with Situacion 7. For example, with QMaterias
-            ' 40 and Escasos 30, row 8 gets 10 and StrADec2 receives 75 (30*100/40).
-            Escasos = CuantosMy("evnevia.egresados_notas", "IdNotaEgre", "WHERE LegajoNro = " & LegajoNro & " AND Situacion =7")
+            Dim QMatApro As Long
+            ' QMatApro counts this student's records with Situacion 7. For example, with QMaterias
+            ' 40 and QMatApro 30, row 8 gets 10 and StrADec2 receives 75 (30*100/40).
+            QMatApro = CuantosMy("evnevia.egresados_notas", "IdNotaEgre", "WHERE LegajoNro = " & LegajoNro & " AND Situacion =7")
             MiEx = New Excel.Application
             With MiEx.Application
                 .Workbooks.Open("" & MiUbi & "ConstMatApro2018.xltx")
@@ -777,9 +777,9 @@ Public Class FEgresadosNotas
                 .Cells(3, 3) = aluDNI
                 .Cells(5, 4) = CBCarreras.Text
                 .Cells(6, 4) = QMaterias
-                .Cells(7, 4) = Escasos
-                .Cells(8, 4) = QMaterias - Escasos
-                .Cells(9, 6) = StrADec2(((Escasos * 100) / QMaterias), 2)
+                .Cells(7, 4) = QMatApro
+                .Cells(8, 4) = QMaterias - QMatApro
+                .Cells(9, 6) = StrADec2(((QMatApro * 100) / QMaterias), 2)
                 ' The leading apostrophe makes Excel store the date as text instead of converting
                 ' it to a date value.
                 .Cells(11, 3) = "'" & FechaL(Today) & ""
