@@ -68,9 +68,10 @@ Public Class NotasTests
             Assert.Equal(2, F.DG1.Rows.Count)
             Assert.Equal(Color.Red, F.DG2.Rows(0).Cells("Habilitacion").Style.BackColor)
 
-            ' The graduates' Libro Matriz, opened beside it, fills the situation texts the same way.
+            ' The graduates' Libro Matriz, opened and closed meanwhile, fills the situation texts the same way.
             Sesion.Opciones().First(Function(i) CStr(i.Tag) = "FEgresadosNotas").PerformClick()
             Application.DoEvents()
+            Application.OpenForms.OfType(Of FEgresadosNotas)().Single().Close()
             Tecla(F.TxFilDNI, "40111222")
             F.DG1.CurrentCell = F.DG1.Rows(0).Cells("Nombre")
             Application.DoEvents()
