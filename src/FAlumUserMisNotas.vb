@@ -612,10 +612,7 @@ Public Class FAlumUserMisNotas
             ' Failures are kept in Resul and shown to the user.
             Resul = ex.Message
             Menbox(ex.Message)
-            If xApp IsNot Nothing Then
-                xApp.DisplayAlerts = False
-                xApp.Quit()
-            End If
+            CierraExcel(xApp)
 
         End Try
     End Sub
@@ -761,10 +758,7 @@ Public Class FAlumUserMisNotas
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             Menbox(ex.Message)
-            If xApp IsNot Nothing Then
-                xApp.DisplayAlerts = False
-                xApp.Quit()
-            End If
+            CierraExcel(xApp)
         End Try
 
     End Sub

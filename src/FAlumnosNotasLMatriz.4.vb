@@ -88,11 +88,7 @@ Partial Public Class FAlumnosNotasLMatriz
             ' Errors are stored in Resul and shown here; they never reach ImprimeConstPorcentaje's catch.
             Resul = ex.Message
             Menbox(ex.Message)
-            If xApp IsNot Nothing Then
-                xApp.DisplayAlerts = False
-                xApp.Quit()
-                xApp = Nothing
-            End If
+            CierraExcel(xApp)
         End Try
 
     End Sub

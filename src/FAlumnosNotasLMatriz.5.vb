@@ -143,11 +143,7 @@ Partial Public Class FAlumnosNotasLMatriz
         Catch ex As Exception
             Cursor = Cursors.Default
             MGral.Menbox(ex.Message)
-            If EXApp IsNot Nothing Then
-                ' Unsaved workbooks are discarded, so the template file is never changed.
-                EXApp.DisplayAlerts = False
-                EXApp.Quit()
-            End If
+            CierraExcel(EXApp)
         End Try
     End Sub
 

@@ -160,11 +160,7 @@ Partial Public Class FArmadoDeCursos
             xxls = Nothing
             MiXls = Nothing
         Catch ex As Exception
-            If MiXls IsNot Nothing Then
-                MiXls.DisplayAlerts = False
-                MiXls.Quit()
-                MiXls = Nothing
-            End If
+            CierraExcel(MiXls)
             MGral.Menbox(ex.Message)
         End Try
     End Sub

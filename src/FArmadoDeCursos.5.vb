@@ -111,11 +111,7 @@ Partial Public Class FArmadoDeCursos
             oSheet = Nothing
             oBooks = Nothing
         Catch ex As Exception
-            If oExcel IsNot Nothing Then
-                oExcel.DisplayAlerts = False
-                oExcel.Quit()
-                oExcel = Nothing
-            End If
+            CierraExcel(oExcel)
             Menbox(ex.Message)
         End Try
     End Sub

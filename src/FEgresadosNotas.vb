@@ -797,11 +797,6 @@ Public Class FEgresadosNotas
         End Try
     End Sub
 
-    Private Sub CierraExcel(xEx As Excel.Application)
-        If xEx Is Nothing Then Exit Sub
-        xEx.DisplayAlerts = False
-        xEx.Quit()
-    End Sub
 #End Region
 #Region "Parcial"
     Private Sub ImprimeAnaParcial()

@@ -904,11 +904,7 @@ Public Class FInactivosNotas
             MApp.Quit()
             MApp = Nothing
         Catch ex As Exception
-            If MApp IsNot Nothing Then
-                MApp.DisplayAlerts = False
-                MApp.Quit()
-                MApp = Nothing
-            End If
+            CierraExcel(MApp)
             ' Errors here go to Resul and are also shown in a message box.
             Resul = ex.Message
             Menbox(ex.Message)
@@ -1029,11 +1025,7 @@ Public Class FInactivosNotas
             MApp = Nothing
             Me.Cursor = Cursors.Default
         Catch ex As Exception
-            If MApp IsNot Nothing Then
-                MApp.DisplayAlerts = False
-                MApp.Quit()
-                MApp = Nothing
-            End If
+            CierraExcel(MApp)
             Me.Cursor = Cursors.Default
             Menbox(ex.Message)
         End Try

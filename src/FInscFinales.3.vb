@@ -217,10 +217,7 @@ Partial Public Class FInscFinales
             nEXCEL = Nothing
         Catch ex As Exception
             MGral.Menbox(ex.Message)
-            If nEXCEL IsNot Nothing Then
-                nEXCEL.DisplayAlerts = False
-                nEXCEL.Quit()
-            End If
+            CierraExcel(nEXCEL)
         End Try
     End Sub
 #End Region

@@ -70,10 +70,7 @@ Partial Public Class FInscFinales
 
         Catch ex As Exception
             MGral.Menbox(ex.Message)
-            If appExcel IsNot Nothing Then
-                appExcel.DisplayAlerts = False
-                appExcel.Quit()
-            End If
+            CierraExcel(appExcel)
         End Try
     End Sub
 

@@ -584,6 +584,12 @@ DE_Nuevo2:
     Friend Sub NoNum()
         Menbox("Se esperaba un número")
     End Sub
+    ' Quits an Excel instance left hidden by a print, dropping its workbooks unsaved.
+    Friend Sub CierraExcel(xEx As Microsoft.Office.Interop.Excel.Application)
+        If xEx Is Nothing Then Exit Sub
+        xEx.DisplayAlerts = False
+        xEx.Quit()
+    End Sub
     Friend Sub NoFecha()
         Menbox("Se esperaba una Fecha")
     End Sub
