@@ -332,7 +332,8 @@ Public Class FArmadoDeGrupos
             ElseIf e.KeyCode = Keys.F9 Then
                 xGr = 9
             End If
-            If xGr > 0 Then
+            ' A key past the subject's Grupos names no group.
+            If xGr > 0 AndAlso xGr <= Grupos Then
                 Me.Cursor = Cursors.WaitCursor
                 With DGCursoCompleto
                     ' The key acts on the current row, which may differ from the last

@@ -120,6 +120,9 @@ Public Class CursosTests
             f.DGCursoCompleto.CurrentCell = f.DGCursoCompleto.Rows(0).Cells("ApyNom")
             Llama(f, "DGCursoCompleto_KeyDown", f.DGCursoCompleto, New KeyEventArgs(Keys.F2))
             Assert.Equal({"ALVAREZ, Ana", "BENÍTEZ, Bruno", "DÍAZ, Diego"}, Columna(f.DGGrupos, "ApyNom"))
+            ' The subject has two groups: F9 moves nobody.
+            Llama(f, "DGCursoCompleto_KeyDown", f.DGCursoCompleto, New KeyEventArgs(Keys.F9))
+            Assert.Equal("2", Bd.Valor("SELECT Grupo FROM evnevia.reinscripcionanual WHERE LegajoNro = 10300001").ToString())
             Llama(f, "DGCursoCompleto_CellMouseDown", f.DGCursoCompleto, New DataGridViewCellMouseEventArgs(1, 3, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)))
             Llama(f, "ContextMenuStrip1_ItemClicked", f.ContextMenuStrip1, New ToolStripItemClickedEventArgs(f.ContextMenuStrip1.Items(0)))
             Assert.Equal("1", Bd.Valor("SELECT Grupo FROM evnevia.reinscripcionanual WHERE LegajoNro = 10300004").ToString())
