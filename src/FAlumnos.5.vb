@@ -107,8 +107,8 @@ Partial Public Class FAlumnos
 
             ' Grades are copied before the student row, and nothing is deleted unless both copies
             ' report success. If the grade copy fails, no table has changed. If only the data copy
-            ' fails, the grades exist in both notas and egresados_notas, and the active records
-            ' stay in place.
+            ' fails, the grades copied are taken out of egresados_notas again, and the active
+            ' records stay in place.
             MGral.MiBool = MUpD.MandaCommand("InsNotasEgre", "INSERT INTO evnevia.egresados_notas (LegajoNro,IdC,IdM,QMReq,QMReqAprob,QMReqCAprob,AnioCursada,Cuatri1,Cuatri1Aprob,Cuatri2,Cuatri2Aprob,CursadaAprobada,CursadaVencida,CursadaAprobDefi,FinalNota,FinalFecha,FinalLibro,FinalFolio,AprobadoPor,AprobadoPorNota,Situacion,NotaDefinitiva,Division,IdMant) " & _
       " SELECT LegajoNro,IdC,IdM,QMReq,QMReqAprob,QMReqCAprob,AnioCursada,Cuatri1,Cuatri1Aprob,Cuatri2,Cuatri2Aprob,CursadaAprobada,CursadaVencida,CursadaAprobDefi,FinalNota,FinalFecha,FinalLibro,FinalFolio,AprobadoPor,AprobadoPorNota,Situacion,NotaDefinitiva,Division,IdMant" & _
         " FROM evnevia.notas WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
@@ -119,7 +119,8 @@ Partial Public Class FAlumnos
       " SELECT IdC,LegajoNro,IdLegajo,LegajoCarrera,Cohorte,ApyNom,DNI,Email,Foto,Nacimiento,NacFecha,Edad,Nacionalidad,LugarNac,Domicilio, CodPostal, Localidad, Celular, Telefono, TituloMedia, TituloMediaEsc, TituloMediaJur, TituloMediaAnio, OtrosEstudios,Ocupacion, LugarOcupacion, HsSemanales, Hijos, Egresado, FechaEgreso, Libro, Folio, TelUrgencias, ApyNomAnterior, ObraSocial,MatrizLF, MigradoDe" & _
         " FROM evnevia.alumnos WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
                 If Not MGral.MiBool Then
-                    MGral.Menbox("Error al migrar datos a egresados. Se migraron sus notas pero no sus datos.")
+                    MGral.MiBool = MUpD.EliW("evnevia.egresados_notas", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
+                    MGral.Menbox("Error al migrar datos a egresados. " & If(MGral.MiBool, "No se produjeron cambios", "Se migraron sus notas pero no sus datos."))
                 Else
                     ' Deletion happens only on this path, after both archive inserts succeeded.
                     ' Grades are removed before the student row, in the same order they were
@@ -156,7 +157,8 @@ Partial Public Class FAlumnos
       " SELECT IdC,LegajoNro,IdLegajo,LegajoCarrera,Cohorte,ApyNom,DNI,Email,Foto,Nacimiento,NacFecha,Edad,Nacionalidad,LugarNac,Domicilio, CodPostal, Localidad, Celular, Telefono, TituloMedia, TituloMediaEsc, TituloMediaJur, TituloMediaAnio, OtrosEstudios,Ocupacion, LugarOcupacion, HsSemanales, Hijos, Egresado, FechaEgreso, Libro, Folio, TelUrgencias, ApyNomAnterior, ObraSocial,MatrizLF, MigradoDe" & _
         " FROM evnevia.alumnos WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
                 If Not MGral.MiBool Then
-                    MGral.Menbox("Error al migrar datos a inactivos. Se migraron sus notas pero no sus datos.")
+                    MGral.MiBool = MUpD.EliW("evnevia.inactivos_notas", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
+                    MGral.Menbox("Error al migrar datos a inactivos. " & If(MGral.MiBool, "No se produjeron cambios", "Se migraron sus notas pero no sus datos."))
                 Else
                     MGral.MiBool = MUpD.EliW("evnevia.notas", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")
                     MGral.MiBool = MUpD.EliW("evnevia.alumnos", "WHERE LegajoNro = " & MEvnevia.LegajoNro & "")

@@ -560,7 +560,7 @@ Public Class FCarreras
                     MiBool = MandaCommand("InsNotasInac", "INSERT INTO evnevia.inactivos_notas (LegajoNro,IdC,IdM,QMReq,QMReqAprob,QMReqCAprob,AnioCursada,Cuatri1,Cuatri1Aprob,Cuatri2,Cuatri2Aprob,CursadaAprobada,CursadaVencida,CursadaAprobDefi,FinalNota,FinalFecha,FinalLibro,FinalFolio,AprobadoPor,AprobadoPorNota,Situacion,NotaDefinitiva,Division,IdMant) " & _
                      " SELECT LegajoNro,IdC,IdM,QMReq,QMReqAprob,QMReqCAprob,AnioCursada,Cuatri1,Cuatri1Aprob,Cuatri2,Cuatri2Aprob,CursadaAprobada,CursadaVencida,CursadaAprobDefi,FinalNota,FinalFecha,FinalLibro,FinalFolio,AprobadoPor,AprobadoPorNota,Situacion,NotaDefinitiva,Division,IdMant FROM evnevia.notas WHERE LegajoNro = " & uRow("LegajoNro") & "")
                     ' The student's data is copied only after their notes were copied. If either
-                    ' insert fails, the loop stops at that student.
+                    ' insert fails, the loop stops at that student, whose copied notes are taken out again.
                     If MiBool Then
                         MiBool = MandaCommand("InsInactivos", "INSERT INTO evnevia.inactivos_datos (IdC,LegajoNro,IdLegajo,LegajoCarrera,Cohorte,ApyNom,DNI,Email,Foto,Nacimiento,NacFecha,Edad,Nacionalidad,LugarNac,Domicilio, CodPostal, Localidad, Celular, Telefono, TituloMedia, TituloMediaEsc, TituloMediaJur, TituloMediaAnio, OtrosEstudios,Ocupacion, LugarOcupacion, HsSemanales, Hijos, Egresado, FechaEgreso, Libro, Folio, TelUrgencias, ApyNomAnterior, ObraSocial,MatrizLF, MigradoDe) " & _
                         " SELECT IdC,LegajoNro,IdLegajo,LegajoCarrera,Cohorte,ApyNom,DNI,Email,Foto,Nacimiento,NacFecha,Edad,Nacionalidad,LugarNac,Domicilio, CodPostal, Localidad, Celular, Telefono, TituloMedia, TituloMediaEsc, TituloMediaJur, TituloMediaAnio, OtrosEstudios,Ocupacion, LugarOcupacion, HsSemanales, Hijos, Egresado, FechaEgreso, Libro, Folio, TelUrgencias, ApyNomAnterior, ObraSocial,MatrizLF, MigradoDe FROM evnevia.alumnos WHERE LegajoNro = " & uRow("LegajoNro") & "")
@@ -569,6 +569,7 @@ Public Class FCarreras
                             MiBool = EliW("evnevia.alumnos", "WHERE LegajoNro = " & uRow("LegajoNro") & "")
                             K += 1
                         Else
+                            MiBool = EliW("evnevia.inactivos_notas", "WHERE LegajoNro = " & uRow("LegajoNro") & "")
                             Exit For
                         End If
                     Else

@@ -91,10 +91,11 @@ Partial Public Class FInactivosDatos
                 MiBool = MandaCommand("InsAlumnos", "INSERT INTO evnevia.alumnos (IdC,LegajoNro,IdLegajo,LegajoCarrera,Cohorte,ApyNom,DNI,Email,Foto,Nacimiento,NacFecha,Edad,Nacionalidad,LugarNac,Domicilio, CodPostal, Localidad, Celular, Telefono, TituloMedia, TituloMediaEsc, TituloMediaJur, TituloMediaAnio, OtrosEstudios,Ocupacion, LugarOcupacion, HsSemanales, Hijos, Egresado, FechaEgreso, Libro, Folio, TelUrgencias, ApyNomAnterior, ObraSocial,MatrizLF, MigradoDe)  " & _
                 "SELECT IdC,LegajoNro,IdLegajo,LegajoCarrera,Cohorte,ApyNom,DNI,Email,Foto,Nacimiento,NacFecha,Edad,Nacionalidad,LugarNac,Domicilio, CodPostal, Localidad, Celular, Telefono, TituloMedia, TituloMediaEsc, TituloMediaJur, TituloMediaAnio, OtrosEstudios,Ocupacion, LugarOcupacion, HsSemanales, Hijos, Egresado, FechaEgreso, Libro, Folio, TelUrgencias, ApyNomAnterior, ObraSocial,MatrizLF, MigradoDe FROM evnevia.inactivos_datos WHERE LegajoNro = " & LegajoNro & "")
                 If Not MiBool Then
-                    Menbox("Error al migrar datos a base alumnos. Se migraron sus notas pero no sus datos.")
+                    ' The grades just copied are taken out again, so a retry does not copy them twice.
+                    MiBool = EliW("evnevia.notas", "WHERE LegajoNro = " & LegajoNro & "")
+                    Menbox("Error al migrar datos a base alumnos. " & If(MiBool, "No se produjeron cambios", "Se migraron sus notas pero no sus datos."))
                 Else
-                    ' The inactive copies are deleted only after both inserts return True. If the
-                    ' data insert fails, the grades stay in both notas and inactivos_notas.
+                    ' The inactive copies are deleted only after both inserts return True.
                     MiBool = EliW("evnevia.inactivos_notas", "WHERE LegajoNro = " & LegajoNro & "")
                     MiBool = EliW("evnevia.inactivos_datos", "WHERE LegajoNro = " & LegajoNro & "")
                     Menbox("Se completó la migración. Para acceder a la información entrar por Alumnos y Libro Matriz.")
