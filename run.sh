@@ -24,7 +24,7 @@ instala() {
   fi
 }
 
-# MariaDB on 127.0.0.1, and the file server (FTP) serving files/ under the users and passwords the code names.
+# MariaDB on 127.0.0.1, and the file server (FTP) serving files/ under the users and passwords the settings name (app.config).
 servicios() {
   mysqladmin ping >/dev/null 2>&1 || service mariadb start >/dev/null
   grep -q 'files\.example' /etc/hosts || echo '127.0.0.1 files.example' >> /etc/hosts

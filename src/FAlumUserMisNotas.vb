@@ -558,7 +558,7 @@ Public Class FAlumUserMisNotas
             ' The template is fetched only when no local copy exists, so an existing copy is never
             ' refreshed. The download runs without UI, with a 30-second timeout and overwrite on.
             If Not IO.File.Exists(MiUbi & "ConstMatApro2018.xltx") Then
-                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "ConstMatApro2018.xltx", "" & MiUbi & "ConstMatApro2018.xltx", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "ConstMatApro2018.xltx", "" & MiUbi & "ConstMatApro2018.xltx", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
 
             ' Reached only when the file exists or the download finished. Any failure returns
@@ -635,7 +635,7 @@ Public Class FAlumUserMisNotas
 
         Try
             If Not IO.File.Exists(MiUbi & "AnaliticoParcialCUE.xltx") Then
-                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "AnaliticoParcialCUE.xltx", "" & MiUbi & "AnaliticoParcialCUE.xltx", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "AnaliticoParcialCUE.xltx", "" & MiUbi & "AnaliticoParcialCUE.xltx", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
 
             ChequeaPlantillaAnaPar = True

@@ -12,7 +12,7 @@ Partial Public Class FAlumnos
             Dim MiRef As String = "" & MGral.RutaFotoDestino & "" & xFotoDestino & ""
             ' The upload times out after 3000 ms with no progress dialog. If it throws, control
             ' jumps to Catch and the Foto flag below is not set.
-            My.Computer.Network.UploadFile(xRutaFotoOrigen, MiRef, "usuario.example", "<FTP_PASSWORD>", False, 3000, CType(-1, FileIO.UICancelOption))
+            My.Computer.Network.UploadFile(xRutaFotoOrigen, MiRef, My.Settings.FotosAlumnosUsuario, My.Settings.FotosAlumnosClave, False, 3000, CType(-1, FileIO.UICancelOption))
             'Actualiza referencia en la tabla
             MGral.MiBool = MUpD.UpWGral("evnevia.alumnos", "Foto=1", "WHERE LegajoCarrera='" & MySqlHelper.EscapeString(If(MEvnevia.LegajoCarrera, "")) & "' AND IdC = " & MEvnevia.IdC & "")
         Catch ex As Exception
@@ -26,7 +26,7 @@ Partial Public Class FAlumnos
     Private Sub PoneFoto(ByVal xRutaFotoDestino As String, ByVal xfototemp As String) ' C:/BD/Fotos/XXXXXXXX.jpg
         Try
             'Baja foto al disco
-            My.Computer.Network.DownloadFile(xRutaFotoDestino, xfototemp, "usuario.example", "<FTP_PASSWORD>", False, 3000, True)
+            My.Computer.Network.DownloadFile(xRutaFotoDestino, xfototemp, My.Settings.FotosAlumnosUsuario, My.Settings.FotosAlumnosClave, False, 3000, True)
 
             ' The picture is shown only when the file is on disk. Otherwise PicFoto keeps whatever
             ' image it had.

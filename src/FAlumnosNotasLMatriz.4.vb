@@ -43,7 +43,7 @@ Partial Public Class FAlumnosNotasLMatriz
             If Not IO.File.Exists("" + MiUbi + "ConstMatApro2018.xltx") Then
                 ' Waits at most 30000 ms, shows no progress window, and overwrites any partial
                 ' file.
-                My.Computer.Network.DownloadFile("" + My.Resources.micasaAV + "ConstMatApro2018.xltx", "" + MiUbi + "ConstMatApro2018.xltx", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" + My.Resources.micasaAV + "ConstMatApro2018.xltx", "" + MiUbi + "ConstMatApro2018.xltx", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
             ChequeaPlantillaConstancia = True
         Catch ex As Exception
@@ -106,7 +106,7 @@ Partial Public Class FAlumnosNotasLMatriz
 
         Try
             If Not IO.File.Exists("" + MiUbi + "AnaParCUECorto.xltx") Then
-                My.Computer.Network.DownloadFile("" + My.Resources.micasaAV + "AnaParCUECorto.xltx", "" + MiUbi + "AnaParCUECorto.xltx", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" + My.Resources.micasaAV + "AnaParCUECorto.xltx", "" + MiUbi + "AnaParCUECorto.xltx", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
             ChequeaPlantillaAnaPar = True
         Catch ex As Exception

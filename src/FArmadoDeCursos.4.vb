@@ -21,7 +21,7 @@ Partial Public Class FArmadoDeCursos
 
 
             If Not IO.File.Exists(MiUbi & "LAula.xlt") Then
-                My.Computer.Network.DownloadFile(My.Resources.micasaAV & "LAula.xlt", MiUbi & "LAula.xlt", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile(My.Resources.micasaAV & "LAula.xlt", MiUbi & "LAula.xlt", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
 
             Profesor = ""

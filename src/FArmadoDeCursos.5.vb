@@ -15,8 +15,8 @@ Partial Public Class FArmadoDeCursos
             If Not File.Exists(MiUbi & "PlantiParciales2.xlt") Then
                 My.Computer.Network.DownloadFile(My.Resources.micasaAV & "PlantiParciales2.xlt",
                                                  MiUbi & "PlantiParciales2.xlt",
-                                                 My.Resources.ftpus,
-                                                 My.Resources.ftpps, False, 30000, True)
+                                                 My.Settings.FtpUsuario,
+                                                 My.Settings.FtpClave, False, 30000, True)
             End If
             ' Clear the shared fields so that a null teacher cell leaves the header blank instead
             ' of keeping the previous course's name.

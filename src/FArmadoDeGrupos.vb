@@ -440,7 +440,7 @@ Public Class FArmadoDeGrupos
         Try
             ' The template is downloaded only when missing from MiUbi; later runs reuse the local
             ' copy.
-            If Not IO.File.Exists("" & MiUbi & "LAulaPracticas.xlt") Then My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "LAulaPracticas.xlt", "" & MiUbi & "LAulaPracticas.xlt", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+            If Not IO.File.Exists("" & MiUbi & "LAulaPracticas.xlt") Then My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "LAulaPracticas.xlt", "" & MiUbi & "LAulaPracticas.xlt", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             Dim DocuXL As Excel.Application
             ' The arrays hold two entries, so at most two teachers per group are used, matching
             ' the exit at nProfes = 2.

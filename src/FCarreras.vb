@@ -672,7 +672,7 @@ Public Class FCarreras
         Try
             Dim ArchiExist As Boolean = System.IO.File.Exists("" & MiUbi & "SecuConfi.rtf")
             If ArchiExist = False Then
-                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "SecuConfi.rtf", "" & MiUbi & "SecuConfi.rtf", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "SecuConfi.rtf", "" & MiUbi & "SecuConfi.rtf", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
             FSecuenciaDeConfiguracion.Show()
         Catch ex As Exception

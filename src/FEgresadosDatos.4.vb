@@ -233,8 +233,8 @@ Partial Public Class FEgresadosDatos
             ' The upload runs without a progress dialog and with a 3000 ms timeout.
             My.Computer.Network.UploadFile(xRutaFotoOrigen,
                                            RutaFotoServer,
-                                           "usuario_fotos",
-                                           "FTP_PASSWORD_PLACEHOLDER", False, 3000,
+                                           My.Settings.FotosEgresadosUsuario,
+                                           My.Settings.FotosEgresadosClave, False, 3000,
                                            CType(-1, FileIO.UICancelOption))
 
             ' Reached only if UploadFile did not throw, so Foto=1 is set only after the file was
@@ -253,8 +253,8 @@ Partial Public Class FEgresadosDatos
             'xfototemp es la ruta y nombre de la imagen temporal
             My.Computer.Network.DownloadFile(xRutaFotoDestino,
                                              xfototemp,
-                                             "usuario_fotos",
-                                             "FTP_PASSWORD_PLACEHOLDER", False, 3000, True)
+                                             My.Settings.FotosEgresadosUsuario,
+                                             My.Settings.FotosEgresadosClave, False, 3000, True)
 
             ' The picture is shown only when the download produced the file.
             If IO.File.Exists(xfototemp) Then

@@ -755,7 +755,7 @@ Public Class FEgresadosNotas
             If Not System.IO.File.Exists("" & MiUbi & "ConstMatApro2018.xltx") Then
                 ' The file is fetched only when missing locally. The 30000 is the connection
                 ' timeout in milliseconds, and the last True allows overwriting.
-                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "ConstMatApro2018.xltx", "" & MiUbi & "ConstMatApro2018.xltx", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "ConstMatApro2018.xltx", "" & MiUbi & "ConstMatApro2018.xltx", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
             Return True
         Catch ex As Exception
@@ -813,7 +813,7 @@ Public Class FEgresadosNotas
         ChequeaPlantillaAnaPar = False
         Try
             If Not System.IO.File.Exists("" & MiUbi & "AnaliticoParcialCUE.xltx") Then
-                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "AnaliticoParcialCUE.xltx", "" & MiUbi & "AnaliticoParcialCUE.xltx", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "AnaliticoParcialCUE.xltx", "" & MiUbi & "AnaliticoParcialCUE.xltx", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
             Return True
         Catch ex As Exception

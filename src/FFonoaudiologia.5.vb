@@ -17,7 +17,7 @@ Partial Public Class FFonoaudiologia
             ' MGral.RutaFotoDestino.
             Dim RutaUp As String = "" & MGral.RutaFotoDestino & "" & xFotoDestino & ""
             My.Computer.Network.UploadFile(xRutaFotoOrigen, _
-                                            RutaUp, "usuario.example", "PASSWORD_PLACEHOLDER", False, 3000,
+                                            RutaUp, My.Settings.FotosFonoaudiologiaUsuario, My.Settings.FotosFonoaudiologiaClave, False, 3000,
 CType(-1, UICancelOption))
 
             ' The row is matched by LegajoCarrera and IdC together. A Nothing LegajoCarrera
@@ -37,7 +37,7 @@ CType(-1, UICancelOption))
 
 
             My.Computer.Network.DownloadFile(xRutaFotoDestino,
-                                                xfototemp, "usuario.example", "PASSWORD_PLACEHOLDER", False, 3000, True)
+                                                xfototemp, My.Settings.FotosFonoaudiologiaUsuario, My.Settings.FotosFonoaudiologiaClave, False, 3000, True)
 
             ' The image is assigned only when the temp file actually exists after the download.
             If System.IO.File.Exists(xfototemp) = True Then

@@ -52,7 +52,7 @@ Partial Public Class FInactivosDatos
         Try
             ' RutaFotoDestino is prefixed as is, so it must already end with a separator.
             Dim MiDesde As String = "" & RutaFotoDestino & "" & xFotoDestino & ""
-            My.Computer.Network.UploadFile(xRutaFotoOrigen, MiDesde, "usuario_ftp", "<PASSWORD>", False, 3000, True)
+            My.Computer.Network.UploadFile(xRutaFotoOrigen, MiDesde, My.Settings.FotosInactivosUsuario, My.Settings.FotosInactivosClave, False, 3000, True)
             ' The Foto flag is set only if the upload did not throw. Backslashes and quotes are
             ' doubled to fit inside a MySQL string literal.
             MiBool = UpWGral("evnevia.inactivos_datos", "Foto=1", "WHERE LegajoCarrera='" & Replace(Replace(LegajoCarrera, "\", "\\"), "'", "''") & "' AND IdC = " & IdC & "")
@@ -64,7 +64,7 @@ Partial Public Class FInactivosDatos
     Private Sub PoneFoto(ByVal xRutaFotoDestino As String, ByVal xfototemp As String)
         Try
             ' The wait is 3000 ms with no progress UI, and an existing temp file is overwritten.
-            My.Computer.Network.DownloadFile(xRutaFotoDestino, xfototemp, "usuario_ftp", "<PASSWORD>", False, 3000, True)
+            My.Computer.Network.DownloadFile(xRutaFotoDestino, xfototemp, My.Settings.FotosInactivosUsuario, My.Settings.FotosInactivosClave, False, 3000, True)
             ' The picture is shown only if the download actually produced the file.
             If IO.File.Exists(xfototemp) Then
                 PicFoto.ImageLocation = xfototemp

@@ -861,7 +861,7 @@ Public Class FInactivosNotas
         Dim xDevuelve As Boolean = False
         Try
             If System.IO.File.Exists(MiUbi & "ConstMatApro2018.xltx") = False Then
-                My.Computer.Network.DownloadFile(My.Resources.micasaAV & "ConstMatApro2018.xltx", MiUbi & "ConstMatApro2018.xltx", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile(My.Resources.micasaAV & "ConstMatApro2018.xltx", MiUbi & "ConstMatApro2018.xltx", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
             xDevuelve = True
         Catch ex As Exception
@@ -926,7 +926,7 @@ Public Class FInactivosNotas
         Dim xDevuelve As Boolean = False
         Try
             If System.IO.File.Exists(MiUbi & "AnaliticoParcialCUE.xltx") = False Then
-                My.Computer.Network.DownloadFile(My.Resources.micasaAV & "AnaliticoParcialCUE.xltx", MiUbi & "AnaliticoParcialCUE.xltx", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile(My.Resources.micasaAV & "AnaliticoParcialCUE.xltx", MiUbi & "AnaliticoParcialCUE.xltx", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
             xDevuelve = True
         Catch ex As Exception

@@ -129,7 +129,7 @@ Partial Public Class FInscFinales
             If Not System.IO.File.Exists("" & MConexiones.MiUbi & "Mesas.xlt") Then
                 ' The template is downloaded only when it is missing locally, with no progress
                 ' dialog, a 30-second timeout and overwrite enabled.
-                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "Mesas.xlt", "" & MConexiones.MiUbi & "Mesas.xlt", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "Mesas.xlt", "" & MConexiones.MiUbi & "Mesas.xlt", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
 
             MEvnevia.Profesor = ""
@@ -227,7 +227,7 @@ Partial Public Class FInscFinales
 
         Try
             If Not System.IO.File.Exists("" & MConexiones.MiUbi & "InscribeMesas.xlt") Then
-                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "InscribeMesas.xlt", "" & MConexiones.MiUbi & "InscribeMesas.xlt", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "InscribeMesas.xlt", "" & MConexiones.MiUbi & "InscribeMesas.xlt", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
 
             MEvnevia.Profesor = ""

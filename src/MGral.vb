@@ -122,12 +122,12 @@ Module MGral
             If System.IO.File.Exists("" & CarpetaExtensiones & "\" & MiExe & "") Then
                 System.IO.File.Delete("" & CarpetaExtensiones & "\" & MiExe & "")
             End If
-            My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "" & MiExe & "", "" & CarpetaExtensiones & "\" & MiExe & "", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+            My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "" & MiExe & "", "" & CarpetaExtensiones & "\" & MiExe & "", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             If Not System.IO.File.Exists("" & MiUbi & "mysql.data.dll") Then
-                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "MySql.Data.dll", "" & MiUbi & "MySql.Data.dll", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "MySql.Data.dll", "" & MiUbi & "MySql.Data.dll", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
             If Not System.IO.File.Exists("" & CarpetaVersiones & "\" & "mysql.data.dll") Then
-                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "MySql.Data.dll", "" & CarpetaVersiones & "\" & "MySql.Data.dll", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+                My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "MySql.Data.dll", "" & CarpetaVersiones & "\" & "MySql.Data.dll", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
             End If
             VersionInstalada = CreateObject("Scripting.FileSystemObject")
             MiStr = VersionInstalada.GetFileVersion("" & CarpetaExtensiones & "\" & MiExe & "")
@@ -150,7 +150,7 @@ Module MGral
     End Function
     Friend Sub ChequeaMySQLyCarpetas()
         If Not System.IO.File.Exists("" & MiUbi & "mysql.data.dll") Then
-            My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "MySql.Data.dll", "" & MiUbi & "MySql.Data.dll", My.Resources.ftpus, My.Resources.ftpps, False, 30000, True)
+            My.Computer.Network.DownloadFile("" & My.Resources.micasaAV & "MySql.Data.dll", "" & MiUbi & "MySql.Data.dll", My.Settings.FtpUsuario, My.Settings.FtpClave, False, 30000, True)
         End If
         CarpetaVersiones = "" & MiUbi & "UltVersion"
         CarpetaExtensiones = "" & MiUbi & "Extensiones"

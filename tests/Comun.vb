@@ -109,6 +109,10 @@ Friend Module Sesion
     Friend Sub Inicia()
         Principal = New FPrincipal
         Principal.Inicio()
+        ' The program's settings from its app.config, which Mono reads from the entry program's .config (here the test host's).
+        For Each s As Configuration.SettingElement In CType(Configuration.ConfigurationManager.GetSection("applicationSettings/CalriLia.My.MySettings"), Configuration.ClientSettingsSection).Settings
+            CalriLia.My.MySettings.Default(s.Name) = s.Value.ValueXml.InnerText
+        Next
         ' A developer may point the tests at a server of their own; the program itself reads My.Settings.
         If Environment.GetEnvironmentVariable("CALRILIA_BD") <> "" Then MConexiones.mStrConn.Server = Environment.GetEnvironmentVariable("CALRILIA_BD")
     End Sub

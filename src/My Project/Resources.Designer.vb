@@ -43,17 +43,5 @@ Namespace My.Resources
                 Return ResourceManager.GetString("micasaAV", resourceCulture)
             End Get
         End Property
-
-        Friend ReadOnly Property ftpus() As String
-            Get
-                Return ResourceManager.GetString("ftpus", resourceCulture)
-            End Get
-        End Property
-
-        Friend ReadOnly Property ftpps() As String
-            Get
-                Return ResourceManager.GetString("ftpps", resourceCulture)
-            End Get
-        End Property
     End Module
 End Namespace

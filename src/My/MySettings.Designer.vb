@@ -50,6 +50,76 @@ Namespace My
                 Return CType(Me("ServidorDB"),String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>  _
+        Public ReadOnly Property FtpUsuario() As String
+            Get
+                Return CType(Me("FtpUsuario"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>  _
+        Public ReadOnly Property FtpClave() As String
+            Get
+                Return CType(Me("FtpClave"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>  _
+        Public ReadOnly Property FotosAlumnosUsuario() As String
+            Get
+                Return CType(Me("FotosAlumnosUsuario"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>  _
+        Public ReadOnly Property FotosAlumnosClave() As String
+            Get
+                Return CType(Me("FotosAlumnosClave"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>  _
+        Public ReadOnly Property FotosInactivosUsuario() As String
+            Get
+                Return CType(Me("FotosInactivosUsuario"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>  _
+        Public ReadOnly Property FotosInactivosClave() As String
+            Get
+                Return CType(Me("FotosInactivosClave"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>  _
+        Public ReadOnly Property FotosEgresadosUsuario() As String
+            Get
+                Return CType(Me("FotosEgresadosUsuario"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>  _
+        Public ReadOnly Property FotosEgresadosClave() As String
+            Get
+                Return CType(Me("FotosEgresadosClave"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>  _
+        Public ReadOnly Property FotosFonoaudiologiaUsuario() As String
+            Get
+                Return CType(Me("FotosFonoaudiologiaUsuario"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()>  _
+        Public ReadOnly Property FotosFonoaudiologiaClave() As String
+            Get
+                Return CType(Me("FotosFonoaudiologiaClave"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
